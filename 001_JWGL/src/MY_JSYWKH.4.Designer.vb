@@ -1,0 +1,4 @@
+Partial Class MY_JSYWKH
+    Inherits System.Windows.Forms.Form
+
+End Class
