@@ -571,7 +571,7 @@ Module Module1
                         destream3.Write(ret_ByteToPara, 0, ret_ByteToPara.Count)
                         destream3.Seek(0, SeekOrigin.Begin)
                         Dim datasetnej2 As New DataSet
-                        datasetnej2.ReadXml(destream3, System.Xml.XmlReadMode.ReadSchema)
+                        datasetnej2.ReadXml(destream3, XmlReadMode.ReadSchema)
                         destream3.Dispose()
                         Return datasetnej2.Tables(0)
 

@@ -3,6 +3,7 @@ Partial Friend Class MY_XSXJ
 
 
     Dim nodexsname As String = ""
+    Dim My_func As Boolean = False
 
     Private Sub tree11()
         Dim s As Object
