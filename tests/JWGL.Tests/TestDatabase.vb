@@ -3,20 +3,19 @@ Imports System.IO
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' A fresh database made from the shipped schema, in DATA beside the program, as the build makes it;
-' Module1 is pointed at it with the connection string that frmLogin builds.
+' A fresh database made from the shipped schema, in DATA beside the tests as the build puts it beside
+' the program; Module1 is pointed at it with the connection string that frmLogin builds.
 Public Module TestDatabase
+    Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+
     Public Function Fresh() As String
-        Dim folder As String = Path.Combine(Application.StartupPath, "DATA")
-        Directory.CreateDirectory(folder)
-        Dim file As String = Path.Combine(folder, "教务管理.SDF")
-        IO.File.WriteAllBytes(file, New Byte() {})
+        Directory.CreateDirectory(Path.Combine(Folder, "DATA"))
+        File.WriteAllBytes(Path.Combine(Folder, "DATA", "教务管理.SDF"), New Byte() {})
         Module1.TCPSERVERorSQLSERVER = False
-        Module1.SQLDATACONNSTRING = "Data Source=" & Application.StartupPath & "\DATA\教务管理.SDF;Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=20"
+        Module1.SQLDATACONNSTRING = "Data Source=" & Folder & "\DATA\教务管理.SDF;Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=20"
         Using connection As New SqlCeConnection(Module1.SQLDATACONNSTRING)
             connection.Open()
-            Dim schema As String = IO.File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "教务管理.sql"))
-            Call New SqlCeCommand(schema, connection).ExecuteNonQuery()
+            Call New SqlCeCommand(File.ReadAllText(Path.Combine(Folder, "教务管理.sql")), connection).ExecuteNonQuery()
         End Using
         Return Module1.SQLDATACONNSTRING
     End Function
