@@ -79,8 +79,8 @@ Friend Class MY_KSRX
         Text2.Enabled = False
         MY_SAVE.Enabled = False
 
-        ' Doubling each quote keeps the name inside the SQL literal, e.g. a'b becomes 'a''b'.
-        my_sql = "SELECT * FROM KSRX WHERE 考试类型='" & Replace(mynej, "'", "''") & "'"
+        ' Restores the field from the last selected row, using ID_STR as set by AfterSelect.
+        my_sql = "SELECT * FROM KSRX WHERE ID=" & ID_STR
         On Error Resume Next
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then

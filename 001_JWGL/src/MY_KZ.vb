@@ -69,7 +69,7 @@ Partial Friend Class MY_KZ
         MY_ADD.Enabled = True
         Text2.Enabled = False
         MY_SAVE.Enabled = False
-        my_sql = "SELECT * FROM KZNAME WHERE 科组='" & Replace(mynej, "'", "''") & "'"
+        my_sql = "SELECT * FROM KZNAME WHERE ID=" & ID_STR
         On Error Resume Next
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then

@@ -70,7 +70,7 @@ Partial Friend Class MY_NEJ
         Text2.Enabled = False
         MY_SAVE.Enabled = False
 
-        my_sql = "SELECT * FROM NEJ WHERE 年级='" & Replace(mynej, "'", "''") & "'"
+        my_sql = "SELECT * FROM NEJ WHERE ID=" & ID_STR
 
         On Error Resume Next
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)

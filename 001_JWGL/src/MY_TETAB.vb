@@ -115,8 +115,8 @@ Friend Class MY_TETAB
         MY_SAVE.Enabled = False
 
 
-        ' Quotes are doubled so a name holding an apostrophe still fits the SQL string literal.
-        my_sql = "SELECT * FROM TEZHKMTAB WHERE 特种课='" & Replace(mynej, "'", "''") & "'"
+        ' Restores the field from the last selected row, using ID_STR as set by AfterSelect.
+        my_sql = "SELECT * FROM TEZHKMTAB WHERE ID=" & ID_STR
 
         On Error Resume Next
 
