@@ -202,6 +202,7 @@ Public Class MY_HUJI
 
             DataGridView1.DataSource = adonej
             CHMYINDEX = 0
+            CHMYDESTRID = 0
             CHMYNAMESTR = Trim(DataGridView1.Rows(CHMYINDEX).Cells("学年度").Value.ToString())
             CHMYDESTR = Trim(DataGridView1.Rows(CHMYINDEX).Cells("学期").Value.ToString())
             ' ID is hidden from view but still read on row click to target updates and deletes.

@@ -133,6 +133,7 @@ Public Class MY_XSCHUFA
         If (adonej.Rows.Count <> 0) Then
             DataGridView1.DataSource = adonej
             CHMYINDEX = 0
+            CHMYDESTRID = 0
             ' After a reload these hold the year and term of the first row, not a name and a date.
             CHMYNAMESTR = Trim(DataGridView1.Rows(CHMYINDEX).Cells("学年度").Value.ToString)
             CHMYDESTR = Trim(DataGridView1.Rows(CHMYINDEX).Cells("学期").Value.ToString)

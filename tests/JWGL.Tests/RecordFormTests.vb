@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports System.Reflection
 
 ' Issue 12: 取消 in the one-field record forms, the picked record in the award and punishment
@@ -21,6 +22,34 @@ Public Class RecordFormTests
             Assert.Equal(stored, f.Text2.Text)
             Assert.True(f.MY_EDIT.Enabled)
             Assert.True(f.MY_DELE.Enabled)
+        End Using
+    End Sub
+
+    ' A record picked in one term, then 确定 on another term: 更新 asks for a row instead of
+    ' changing the record that is no longer listed (and patching the first listed row).
+    <Theory>
+    <InlineData(GetType(MY_HUJI), "HUJITAB", "奖名")>
+    <InlineData(GetType(MY_XSCHUFA), "XSJSCHUFA", "处分内容")>
+    Public Sub UpdateAfterReloadAsksForARow(ByVal formType As Type, ByVal table As String, ByVal content As String)
+        INSERTTABLE("INSERT INTO NEJ (年级)VALUES ('初一')", conn)
+        INSERTTABLE("INSERT INTO PBJ (班数)VALUES (1)", conn)
+        INSERTTABLE("INSERT INTO JSDATA (姓名)VALUES ('王老师')", conn)
+        INSERTTABLE("INSERT INTO XSXJ (姓名,班别,类别)VALUES ('张三','初一(1)',0)", conn)
+        Using form As Form = Activator.CreateInstance(formType)
+            Dim c = Function(name As String) CObj(form.Controls.Find(name, True)(0))
+            Dim cellClick As MethodInfo = formType.GetMethod("DataGridView1_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dialogs.Answering(Sub()
+                                  form.Show()
+                                  For Each term As String In {"第一学期", "第二学期"}
+                                      INSERTTABLE("INSERT INTO " & table & " (学年度,学期,类别," & content & ")VALUES ('" & c("XYDCOMM").Text & "','" & term & "','学生','甲')", conn)
+                                  Next
+                                  c("Button5").PerformClick()
+                                  cellClick.Invoke(form, {c("DataGridView1"), New DataGridViewCellEventArgs(0, 0)})
+                                  c("xqcass").Text = "第二学期" : c("Button5").PerformClick()
+                                  c("hujiname").Text = "乙" : c("hutime").Text = "2024-05-01" : c("Button3").PerformClick()
+                              End Sub, DialogResult.Yes)
+            Assert.Equal("请在表中选择更新的数据", Dialogs.Shown.Last())
+            Assert.Equal("甲", READTABLE("SELECT * FROM " & table & " WHERE ID=1", conn).Rows(0)(content))
         End Using
     End Sub
 End Class
