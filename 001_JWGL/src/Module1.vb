@@ -1764,29 +1764,29 @@ Module Module1
         For i As Integer = 1 To rowCount
 
             Dim dtt As DataRow = dt.NewRow
-            For j As Integer = cellcount To sheet.GetRow(i).Count - 1
+            For j As Integer = cellcount To colCount - 1
                 Try
-                    If Not IsNothing(sheet.GetRow(i).Cells(j)) Then
-                        If sheet.GetRow(i).Cells(j).CellType = NPOI.SS.UserModel.CellType.String Then
-                            dtt(j) = sheet.GetRow(i).Cells(j).StringCellValue
+                    If Not IsNothing(sheet.GetRow(i).GetCell(j)) Then
+                        If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.String Then
+                            dtt(j) = sheet.GetRow(i).GetCell(j).StringCellValue
                         End If
-                        If sheet.GetRow(i).Cells(j).CellType = NPOI.SS.UserModel.CellType.Boolean Then
+                        If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Boolean Then
                             dtt(j) = " "
                         End If
-                        If sheet.GetRow(i).Cells(j).CellType = NPOI.SS.UserModel.CellType.Formula Then
+                        If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Formula Then
                             dtt(j) = " "
                         End If
-                        If sheet.GetRow(i).Cells(j).CellType = NPOI.SS.UserModel.CellType.Error Then
+                        If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Error Then
                             dtt(j) = " "
                         End If
-                        If sheet.GetRow(i).Cells(j).CellType = NPOI.SS.UserModel.CellType.Blank Then
+                        If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Blank Then
                             dtt(j) = " "
                         End If
-                        If sheet.GetRow(i).Cells(j).CellType = NPOI.SS.UserModel.CellType.Unknown Then
+                        If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Unknown Then
                             dtt(j) = " "
                         End If
-                        If sheet.GetRow(i).Cells(j).CellType = NPOI.SS.UserModel.CellType.Numeric Then
-                            dtt(j) = CStr(sheet.GetRow(i).Cells(j).NumericCellValue)
+                        If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Numeric Then
+                            dtt(j) = CStr(sheet.GetRow(i).GetCell(j).NumericCellValue)
                         End If
                     Else
                         dtt(j) = " "

@@ -1,5 +1,8 @@
+Imports System.IO
 Imports System.Linq
 Imports System.Reflection
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
 
 ' Issue 12: 取消 in the one-field record forms, the picked record in the award and punishment
 ' forms, and the Excel import, each through the program's own code on a fresh database.
@@ -51,5 +54,25 @@ Public Class RecordFormTests
             Assert.Equal("请在表中选择更新的数据", Dialogs.Shown.Last())
             Assert.Equal("甲", READTABLE("SELECT * FROM " & table & " WHERE ID=1", conn).Rows(0)(content))
         End Using
+    End Sub
+End Class
+
+Public Class ExcelImportTests
+    ' An absent cell (a student's missing score) stays in its own column.
+    <Fact>
+    Public Sub ImportKeepsValuesInTheirColumnsPastABlankCell()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "jwgl-i12-成绩.xls")
+        Dim book As New HSSFWorkbook()
+        Dim sheet As ISheet = book.CreateSheet("成绩")
+        Dim header As IRow = sheet.CreateRow(0)
+        header.CreateCell(0).SetCellValue("姓名") : header.CreateCell(1).SetCellValue("语文")
+        header.CreateCell(2).SetCellValue("数学") : header.CreateCell(3).SetCellValue("英语")
+        Dim row As IRow = sheet.CreateRow(1)
+        row.CreateCell(0).SetCellValue("张三") : row.CreateCell(2).SetCellValue(90) : row.CreateCell(3).SetCellValue(85)
+        Using fs As New FileStream(file, FileMode.Create)
+            book.Write(fs)
+        End Using
+        Dim table As DataTable = btnImportexcel(file)
+        Assert.Equal(New String() {"张三", " ", "90", "85"}, table.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
     End Sub
 End Class
