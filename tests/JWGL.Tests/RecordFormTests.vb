@@ -1,0 +1,78 @@
+Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
+
+' Issue 12: 取消 in the one-field record forms, the picked record in the award and punishment
+' forms, and the Excel import, each through the program's own code on a fresh database.
+Public Class RecordFormTests
+    Private ReadOnly conn As String = TestDatabase.Fresh()
+
+    <Theory>
+    <InlineData(GetType(MY_NEJ), "INSERT INTO NEJ (年级)VALUES ('初一')", "初一")>
+    <InlineData(GetType(MY_KSRX), "INSERT INTO KSRX (考试类型)VALUES ('期中')", "期中")>
+    <InlineData(GetType(MY_KZ), "INSERT INTO KZNAME (科组)VALUES ('理科')", "理科")>
+    <InlineData(GetType(MY_TETAB), "INSERT INTO TEZHKMTAB (特种课)VALUES ('体育')", "体育")>
+    Public Sub CancelAfterEditShowsTheStoredRowAgain(ByVal formType As Type, ByVal insert As String, ByVal stored As String)
+        INSERTTABLE(insert, conn)
+        Using form As Form = Activator.CreateInstance(formType)
+            Dim f As Object = form
+            form.Show()
+            f.MY_EDIT.PerformClick()
+            f.Text2.Text = "初二"
+            f.MY_CLEA.PerformClick()
+            Assert.Equal(stored, f.Text2.Text)
+            Assert.True(f.MY_EDIT.Enabled)
+            Assert.True(f.MY_DELE.Enabled)
+        End Using
+    End Sub
+
+    ' A record picked in one term, then 确定 on another term: 更新 asks for a row instead of
+    ' changing the record that is no longer listed (and patching the first listed row).
+    <Theory>
+    <InlineData(GetType(MY_HUJI), "HUJITAB", "奖名")>
+    <InlineData(GetType(MY_XSCHUFA), "XSJSCHUFA", "处分内容")>
+    Public Sub UpdateAfterReloadAsksForARow(ByVal formType As Type, ByVal table As String, ByVal content As String)
+        INSERTTABLE("INSERT INTO NEJ (年级)VALUES ('初一')", conn)
+        INSERTTABLE("INSERT INTO PBJ (班数)VALUES (1)", conn)
+        INSERTTABLE("INSERT INTO JSDATA (姓名)VALUES ('王老师')", conn)
+        INSERTTABLE("INSERT INTO XSXJ (姓名,班别,类别)VALUES ('张三','初一(1)',0)", conn)
+        Using form As Form = Activator.CreateInstance(formType)
+            Dim c = Function(name As String) CObj(form.Controls.Find(name, True)(0))
+            Dim cellClick As MethodInfo = formType.GetMethod("DataGridView1_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dialogs.Answering(Sub()
+                                  form.Show()
+                                  For Each term As String In {"第一学期", "第二学期"}
+                                      INSERTTABLE("INSERT INTO " & table & " (学年度,学期,类别," & content & ")VALUES ('" & c("XYDCOMM").Text & "','" & term & "','学生','甲')", conn)
+                                  Next
+                                  c("Button5").PerformClick()
+                                  cellClick.Invoke(form, {c("DataGridView1"), New DataGridViewCellEventArgs(0, 0)})
+                                  c("xqcass").Text = "第二学期" : c("Button5").PerformClick()
+                                  c("hujiname").Text = "乙" : c("hutime").Text = "2024-05-01" : c("Button3").PerformClick()
+                              End Sub, DialogResult.Yes)
+            Assert.Equal("请在表中选择更新的数据", Dialogs.Shown.Last())
+            Assert.Equal("甲", READTABLE("SELECT * FROM " & table & " WHERE ID=1", conn).Rows(0)(content))
+        End Using
+    End Sub
+End Class
+
+Public Class ExcelImportTests
+    ' An absent cell (a student's missing score) stays in its own column.
+    <Fact>
+    Public Sub ImportKeepsValuesInTheirColumnsPastABlankCell()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "jwgl-i12-成绩.xls")
+        Dim book As New HSSFWorkbook()
+        Dim sheet As ISheet = book.CreateSheet("成绩")
+        Dim header As IRow = sheet.CreateRow(0)
+        header.CreateCell(0).SetCellValue("姓名") : header.CreateCell(1).SetCellValue("语文")
+        header.CreateCell(2).SetCellValue("数学") : header.CreateCell(3).SetCellValue("英语")
+        Dim row As IRow = sheet.CreateRow(1)
+        row.CreateCell(0).SetCellValue("张三") : row.CreateCell(2).SetCellValue(90) : row.CreateCell(3).SetCellValue(85)
+        Using fs As New FileStream(file, FileMode.Create)
+            book.Write(fs)
+        End Using
+        Dim table As DataTable = btnImportexcel(file)
+        Assert.Equal(New String() {"张三", " ", "90", "85"}, table.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+    End Sub
+End Class
