@@ -715,4 +715,32 @@ OUTT:
         Return minfen
     End Function
 
+    ''' <summary>
+    ''' The student's rank in one subject within the grade (pbjstr "全级") or one class, ties sharing
+    ''' a rank as in my_conndata_qs, passed through MISHSTR with the subject's full mark, so that it
+    ''' becomes a grade letter when CheckBox1 is ticked.
+    ''' </summary>
+    Function kimtoint(ByVal kimname As String, ByVal xingming As String, ByVal manfen As Double, ByVal pbjstr As String) As String
+        Dim kimtab As DataTable = pbjdatatab(publdatatab, Trim(NEJBOX.Text), pbjstr, kimname)
+        Dim DABUSHU As Integer = 1
+        Dim XUHAO As Integer = 0
+        Dim max_scr As Double = -1
+        For r = 0 To kimtab.Rows.Count - 1
+            ' Absent marks (-999) sort last and take the rank of the mark before them.
+            If kimtab.Rows(r).Item(kimname) >= 0 Then
+                If max_scr = Convert.ToDouble(kimtab.Rows(r).Item(kimname)) Then
+                    DABUSHU = DABUSHU + 1
+                Else
+                    XUHAO = XUHAO + DABUSHU
+                    DABUSHU = 1
+                End If
+                max_scr = Convert.ToDouble(kimtab.Rows(r).Item(kimname))
+            End If
+            If kimtab.Rows(r).Item("姓名").ToString = xingming Then
+                Return Trim(MISHSTR(XUHAO, kimtab.Rows(r).Item(kimname), manfen, kimtab.Rows.Count))
+            End If
+        Next
+        Return ""
+    End Function
+
 End Class

@@ -446,5 +446,21 @@ Partial Public Class QSSCRFR
         End If
     End Sub
 
+    Private Sub YSPFB_TextChanged(sender As Object, e As System.EventArgs) Handles YSPFB.TextChanged
+        ' The share of sat scores whose top and bottom averages are shown (newcoun, connecttodata).
+        If Val(YSPFB.Text) > 100 Or Val(Me.YSPFB.Text) < 1 Then
+            MsgBox("格式不对，应为大于1小于100")
+            Me.YSPFB.Text = 20
+        End If
+    End Sub
+
+    Private Sub DJFB5_TextChanged(sender As Object, e As System.EventArgs) Handles DJFB5.TextChanged
+        ' DJFB5 closes the five grade shares, which must add up to 100 (Button9, checkgoexcel).
+        Dim all As Integer = Val(DJFB1.Text) + Val(DJFB2.Text) + Val(DJFB3.Text) + Val(DJFB4.Text) + Val(DJFB5.Text)
+        If all <> 100 Then
+            MsgBox("等级参数不等于100")
+        End If
+    End Sub
+
 
 End Class
