@@ -40,7 +40,7 @@ Partial Public Class QSSCRFR
 
         Dim oldkimnum As Integer
         Dim mydataset1 As DataTable
-        DataGridView1.DataSource = DBNull.Value
+        DataGridView1.DataSource = Nothing
         ProgressBar1.Visible = True
         ProgressBar1.Value = 10
 
@@ -54,7 +54,7 @@ Partial Public Class QSSCRFR
         oldkimnum = mydataset1.Rows.Count
 
         ProgressBar1.Value = 50
-        DataGridView1.DataSource = DBNull.Value
+        DataGridView1.DataSource = Nothing
         ProgressBar1.Value = 70
 
         mydataset1 = my_conndata_qs(mydataset1, CHECKKIM, Trim(NEJBOX.Text), Trim(OBJPB.Text), False)

@@ -290,7 +290,7 @@ Partial Public Class QSSCRFR
         tmptabnew = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), "全级", checktabnew)
 
         connecttodata1(tmptabnew, checktabnew)
-        Me.DataGridView1.DataSource = DBNull.Value
+        Me.DataGridView1.DataSource = Nothing
         tmptabnew = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), Trim(OBJPB.Text), checktabnew)
         Me.DataGridView1.DataSource = connecttodata(tmptabnew, checktabnew)
         Label9.Text = NEJBOX.Text & OBJPB.Text & "成绩统计表"
@@ -337,7 +337,7 @@ Partial Public Class QSSCRFR
         Me.ProgressBar1.Visible = True
         Me.ProgressBar1.Value = 50
 
-        Me.DataGridView1.DataSource = DBNull.Value
+        Me.DataGridView1.DataSource = Nothing
         Me.DataGridView1.DataSource = allsdt1(publdatatab, checktabnew)
         Label9.Text = NEJBOX.Text & "一分三率统计表"
         Label11.Text = "备注：综合分=平均分/校平均分*" & Trim(pF1.Text) & " + 合格率/校合格率*" & Trim(pF2.Text) & " + 优秀率/校优秀率*" & Trim(pF3.Text) & " + 校学困率/学困率*" & Trim(pF4.Text)

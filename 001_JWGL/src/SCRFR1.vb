@@ -17,7 +17,7 @@ Public Class SCRFR1
             Exit Sub
         End If
         datest.Dispose()
-        DataGridView2.DataSource = DBNull.Value
+        DataGridView2.DataSource = Nothing
 
         DataGridView2.DataSource = repldatanej(datest)
     End Sub
@@ -54,7 +54,7 @@ Public Class SCRFR1
                 MsgBox("请打开需导入和导出的数据文件")
                 Exit Sub
             End If
-            DataGridView2.DataSource = DBNull.Value
+            DataGridView2.DataSource = Nothing
             DataGridView2.DataSource = gosumdata(INDB, GODB)
             MsgBox("成功汇总")
         Catch ex As Exception
