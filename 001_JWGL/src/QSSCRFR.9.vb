@@ -290,7 +290,7 @@ Partial Public Class QSSCRFR
         tmptabnew = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), "全级", checktabnew)
 
         connecttodata1(tmptabnew, checktabnew)
-        Me.DataGridView1.DataSource = DBNull.Value
+        Me.DataGridView1.DataSource = Nothing
         tmptabnew = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), Trim(OBJPB.Text), checktabnew)
         Me.DataGridView1.DataSource = connecttodata(tmptabnew, checktabnew)
         Label9.Text = NEJBOX.Text & OBJPB.Text & "成绩统计表"
@@ -337,7 +337,7 @@ Partial Public Class QSSCRFR
         Me.ProgressBar1.Visible = True
         Me.ProgressBar1.Value = 50
 
-        Me.DataGridView1.DataSource = DBNull.Value
+        Me.DataGridView1.DataSource = Nothing
         Me.DataGridView1.DataSource = allsdt1(publdatatab, checktabnew)
         Label9.Text = NEJBOX.Text & "一分三率统计表"
         Label11.Text = "备注：综合分=平均分/校平均分*" & Trim(pF1.Text) & " + 合格率/校合格率*" & Trim(pF2.Text) & " + 优秀率/校优秀率*" & Trim(pF3.Text) & " + 校学困率/学困率*" & Trim(pF4.Text)
@@ -443,6 +443,22 @@ Partial Public Class QSSCRFR
         If Val(MF4.Text) > 1 Or Val(Me.MF4.Text) < 0 Then
             MsgBox("格式不对，应为大于0小于1")
             Me.MF4.Text = 0.3
+        End If
+    End Sub
+
+    Private Sub YSPFB_TextChanged(sender As Object, e As System.EventArgs) Handles YSPFB.TextChanged
+        ' The share of sat scores whose top and bottom averages are shown (newcoun, connecttodata).
+        If Val(YSPFB.Text) > 100 Or Val(Me.YSPFB.Text) < 1 Then
+            MsgBox("格式不对，应为大于1小于100")
+            Me.YSPFB.Text = 20
+        End If
+    End Sub
+
+    Private Sub DJFB5_TextChanged(sender As Object, e As System.EventArgs) Handles DJFB5.TextChanged
+        ' DJFB5 closes the five grade shares, which must add up to 100 (Button9, checkgoexcel).
+        Dim all As Integer = Val(DJFB1.Text) + Val(DJFB2.Text) + Val(DJFB3.Text) + Val(DJFB4.Text) + Val(DJFB5.Text)
+        If all <> 100 Then
+            MsgBox("等级参数不等于100")
         End If
     End Sub
 
