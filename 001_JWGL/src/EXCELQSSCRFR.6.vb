@@ -467,6 +467,29 @@ Partial Public Class EXCELQSSCRFR
     End Function
 
     ''' <summary>
+    ''' The student's place in one subject within the grade (PBJNAME "全级") or the class, ties
+    ''' sharing a place, as MISHSTR text; "" when the name is not found.
+    ''' </summary>
+    Function kimtoint(ByVal KIMNAME As String, ByVal XMNAME As String, ByVal KIMMAXSCR As Double, ByVal PBJNAME As String) As String
+        Dim kimtab As DataTable = pbjdatatab(publdatatab, Trim(NEJBOX.Text), PBJNAME, KIMNAME)
+        Dim CURRRR, xu As Integer
+        CURRRR = 1 : xu = 0
+        Dim Xximpr As Double = -1
+        For i As Integer = 0 To kimtab.Rows.Count - 1
+            If kimtab.Rows(i).Item(KIMNAME) >= 0 Then
+                If Xximpr = Convert.ToDouble(kimtab.Rows(i).Item(KIMNAME)) Then
+                    CURRRR = CURRRR + 1
+                Else
+                    xu = xu + CURRRR : CURRRR = 1
+                End If
+                Xximpr = Convert.ToDouble(kimtab.Rows(i).Item(KIMNAME))
+            End If
+            If Trim(kimtab.Rows(i).Item("姓名")) = XMNAME Then Return MISHSTR(xu, kimtab.Rows(i).Item(KIMNAME), KIMMAXSCR, kimtab.Rows.Count)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' Turns a rank or total into display text. With CheckBox1 checked it returns a letter A to E;
     ''' otherwise it returns the rank number.
     ''' </summary>
