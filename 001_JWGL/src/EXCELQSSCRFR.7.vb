@@ -49,7 +49,7 @@ Partial Public Class EXCELQSSCRFR
             MsgBox("请选择统计成绩科目")
             Exit Sub
         End If
-        DataGridView1.DataSource = DBNull.Value
+        DataGridView1.DataSource = Nothing
         ProgressBar1.Visible = True
         ProgressBar1.Value = 10
         Dim My_dataset As DataTable = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), "全级", CHECKKIMDATA)
@@ -60,7 +60,7 @@ Partial Public Class EXCELQSSCRFR
         ' The row count is taken before My_dataset is replaced below.
         Dim KKIMRD As Integer = My_dataset.Rows.Count
         ProgressBar1.Value = 50
-        DataGridView1.DataSource = DBNull.Value
+        DataGridView1.DataSource = Nothing
         ProgressBar1.Value = 70
         My_dataset = my_conndata_qs(My_dataset, CHECKKIMDATA, Trim(NEJBOX.Text), Trim(OBJPB.Text), False)
         DataGridView1.DataSource = allmy_conndata_qs2(My_dataset, CHECKKIMDATA, KKIMRD, Trim(OBJPB.Text))

@@ -48,7 +48,7 @@ Partial Public Class EXCELQSSCRFR
             ' built and bound.
             Dim my_dataset As DataTable = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), "全级", CHECKDT)
             connecttodata1(my_dataset, CHECKDT)
-            DataGridView1.DataSource = DBNull.Value
+            DataGridView1.DataSource = Nothing
             my_dataset = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), Trim(OBJPB.Text), CHECKDT)
             DataGridView1.DataSource = connecttodata(my_dataset, CHECKDT)
             Label9.Text = NEJBOX.Text + OBJPB.Text + "成绩统计表"
@@ -308,7 +308,7 @@ Partial Public Class EXCELQSSCRFR
         Else
             ProgressBar1.Visible = True
             ProgressBar1.Value = 50
-            DataGridView1.DataSource = DBNull.Value
+            DataGridView1.DataSource = Nothing
             DataGridView1.DataSource = allsdt1(publdatatab, CHECKDT)
             Label9.Text = NEJBOX.Text + "一分三率统计表"
             ' Keep this text in step with the composite formula in allsdt1.
