@@ -587,6 +587,17 @@ Partial Public Class EXCELQSSCRFR
 
     End Sub
 
+    Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox1.CheckedChanged
+        ' The subject letters are made from the subject places that CheckBox3 turns on; the
+        ' hidden CheckBox2 (letters by score) needs the letters.
+        If CheckBox1.Checked = True Then CheckBox3.Checked = True
+        If CheckBox1.Checked = False Then CheckBox2.Checked = False
+    End Sub
+
+    Private Sub CheckBox2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox2.CheckedChanged
+        If CheckBox2.Checked = True Then CheckBox1.Checked = True
+    End Sub
+
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         ' CheckBox5 picks MYP2 over MYP for every print action on this form.
         If CheckBox5.Checked Then MYP2.PrintPreviewFont() Else MYP.PrintPreviewFont()

@@ -411,4 +411,25 @@ Partial Public Class EXCELQSSCRFR
         End If
     End Sub
 
+    Private Sub MF4_TextChanged(sender As Object, e As EventArgs) Handles MF4.TextChanged
+        If Val(MF4.Text) > 1 Or Val(MF4.Text) < 0 Then
+            MsgBox("格式不对，应为大于0小于1")
+            MF4.Text = 0.3
+        End If
+    End Sub
+
+    Private Sub DJFB5_TextChanged(sender As Object, e As EventArgs) Handles DJFB5.TextChanged
+        ' As with pF4, the five grade shares are summed only when the last one changes.
+        Dim zo_32 As Integer = Val(DJFB1.Text) + Val(DJFB2.Text) + Val(DJFB3.Text) + Val(DJFB4.Text) + Val(DJFB5.Text)
+        If zo_32 <> 100 Then MsgBox("等级参数不等于100")
+    End Sub
+
+    Private Sub YSPFB_TextChanged(sender As Object, e As EventArgs) Handles YSPFB.TextChanged
+        ' A percentage, as in the pF boxes; the default is 20.
+        If Val(YSPFB.Text) > 100 Or Val(YSPFB.Text) < 1 Then
+            MsgBox("格式不对，应为大于1小于100")
+            YSPFB.Text = 20
+        End If
+    End Sub
+
 End Class
