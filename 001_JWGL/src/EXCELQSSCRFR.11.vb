@@ -85,12 +85,12 @@ Partial Public Class EXCELQSSCRFR
                 saveFiledialog.Dispose()
                 Exit Sub
             End If
-            Dim str As String = saveFiledialog.FileName '获取文件路径
+            Dim strfile As String = saveFiledialog.FileName '获取文件路径
             saveFiledialog.Dispose()
             Me.Refresh()
             ProgressBar1.Visible = True
             ProgressBar1.Value = 10
-            Dim namestr As String = System.IO.Path.GetExtension(str).ToLower '获取文件扩展名
+            Dim namestr As String = System.IO.Path.GetExtension(strfile).ToLower '获取文件扩展名
             Dim workbook As IWorkbook = Nothing '创建工作簿
             ' Any extension not containing xlsx, including none, gets the 97-2003 format.
             If namestr.Contains("xlsx") Then
@@ -436,7 +436,7 @@ Partial Public Class EXCELQSSCRFR
             Dim ms As MemoryStream = New MemoryStream() '创建内存流
             workbook.Write(ms)
             workbook = Nothing
-            Dim fs As FileStream = New FileStream(str, FileMode.Create, FileAccess.Write) '创建文件流
+            Dim fs As FileStream = New FileStream(strfile, FileMode.Create, FileAccess.Write) '创建文件流
             ' ToArray copies the whole buffer whatever the position and still works after the
             ' stream is closed. FileMode.Create overwrites an existing file.
             Dim data As Byte() = ms.ToArray()
@@ -448,7 +448,7 @@ Partial Public Class EXCELQSSCRFR
 
             ProgressBar1.Value = 100
             ProgressBar1.Visible = False
-            If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then newopenexcel(str)
+            If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then newopenexcel(strfile)
 
         Catch ex As Exception
             ProgressBar1.Value = 100

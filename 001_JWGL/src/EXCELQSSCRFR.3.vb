@@ -190,7 +190,7 @@ Partial Public Class EXCELQSSCRFR
                 Dim i_r As Integer
                 For i_r = 0 To adoxjt.Rows.Count - 1
                     If Val(adoxjt.Rows(i_r).Item(kmmz(j)).ToString) >= 0 Then
-                        bzc = bzc + (Val(adoxjt.Rows(i_r).Item(kmmz(j)).ToString) - ZFsum / adoxjt.Rows.Count) ^ 2
+                        bzc = bzc + (Val(adoxjt.Rows(i_r).Item(kmmz(j)).ToString) - ZFsum / skr) ^ 2
                     End If
                 Next
             Next
