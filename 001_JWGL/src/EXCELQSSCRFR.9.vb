@@ -48,7 +48,7 @@ Partial Public Class EXCELQSSCRFR
             ' built and bound.
             Dim my_dataset As DataTable = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), "全级", CHECKDT)
             connecttodata1(my_dataset, CHECKDT)
-            DataGridView1.DataSource = DBNull.Value
+            DataGridView1.DataSource = Nothing
             my_dataset = allpbjdatatab(publdatatab, Trim(NEJBOX.Text), Trim(OBJPB.Text), CHECKDT)
             DataGridView1.DataSource = connecttodata(my_dataset, CHECKDT)
             Label9.Text = NEJBOX.Text + OBJPB.Text + "成绩统计表"
@@ -308,7 +308,7 @@ Partial Public Class EXCELQSSCRFR
         Else
             ProgressBar1.Visible = True
             ProgressBar1.Value = 50
-            DataGridView1.DataSource = DBNull.Value
+            DataGridView1.DataSource = Nothing
             DataGridView1.DataSource = allsdt1(publdatatab, CHECKDT)
             Label9.Text = NEJBOX.Text + "一分三率统计表"
             ' Keep this text in step with the composite formula in allsdt1.
@@ -408,6 +408,27 @@ Partial Public Class EXCELQSSCRFR
         If Val(MF3.Text) > 1 Or Val(MF3.Text) < 0 Then
             MsgBox("格式不对，应为大于0小于1")
             MF3.Text = 0.6
+        End If
+    End Sub
+
+    Private Sub MF4_TextChanged(sender As Object, e As EventArgs) Handles MF4.TextChanged
+        If Val(MF4.Text) > 1 Or Val(MF4.Text) < 0 Then
+            MsgBox("格式不对，应为大于0小于1")
+            MF4.Text = 0.3
+        End If
+    End Sub
+
+    Private Sub DJFB5_TextChanged(sender As Object, e As EventArgs) Handles DJFB5.TextChanged
+        ' As with pF4, the five grade shares are summed only when the last one changes.
+        Dim zo_32 As Integer = Val(DJFB1.Text) + Val(DJFB2.Text) + Val(DJFB3.Text) + Val(DJFB4.Text) + Val(DJFB5.Text)
+        If zo_32 <> 100 Then MsgBox("等级参数不等于100")
+    End Sub
+
+    Private Sub YSPFB_TextChanged(sender As Object, e As EventArgs) Handles YSPFB.TextChanged
+        ' A percentage, as in the pF boxes; the default is 20.
+        If Val(YSPFB.Text) > 100 Or Val(YSPFB.Text) < 1 Then
+            MsgBox("格式不对，应为大于1小于100")
+            YSPFB.Text = 20
         End If
     End Sub
 
