@@ -602,4 +602,20 @@ Partial Public Class DataSet1
         
     End Class
     
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    Partial Public Class JSDANGANRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tableJSDANGAN As JSDANGANDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableJSDANGAN = CType(Me.Table,JSDANGANDataTable)
+        End Sub
+    End Class
+    
 End Class
