@@ -7,8 +7,8 @@ Public Class ReportTests
 
     Public Sub New()
         For Each sql As String In {"INSERT INTO NEJ (年级) VALUES ('初一')", "INSERT INTO PBJ (班数) VALUES (2)",
-                                   "INSERT INTO KM (科目, 满分) VALUES ('语文', 100)", "INSERT INTO KM (科目, 满分) VALUES ('数学', 100)", "INSERT INTO KM (科目, 满分) VALUES ('英语', 100)",
-                                   "INSERT INTO KSRX (考试类型) VALUES ('期中')"}
+                                   "INSERT INTO KM (科目, 满分) VALUES ('语文', 100)", "INSERT INTO KM (科目, 满分) VALUES ('数学', 100)",
+                                   "INSERT INTO KM (科目, 满分) VALUES ('英语', 100)", "INSERT INTO KSRX (考试类型) VALUES ('期中')"}
             INSERTTABLE(sql, conn)
         Next
     End Sub
@@ -105,7 +105,7 @@ Public Class ReportTests
         form.XYDCOMM.Text = "2024-2025"
         form.Button1.PerformClick()
         form.CheckBox2.Checked = False
-        form.N2.Maximum = 3 : form.N2.Value = 3 : form.N1.Value = 2
+        form.N2.Value = 3 : form.N1.Value = 2
         Dim viewer As ReportViewer = Print(form, form.Button2)
         Assert.Equal("JWGL.全校课总表.rdlc    SCHOOLNAME: XX市XX学校2024-2025第一学期 课程总表 | 初一(2),初一(3)", Got(viewer, "班别"))
         Assert.Equal("语,语", Got(viewer, "星期11").Split("|"c)(1).Trim())
