@@ -1,0 +1,153 @@
+Imports System.Data.SqlServerCe
+Public Class TEZHKM
+    Private Sub TEZHKM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Button1.Enabled = True
+        Me.Button2.Enabled = True
+        Me.DataGridView1.Rows.Clear()
+        my_sql = "SELECT * FROM TEZHKMTAB "
+        adonej = READTABLE(my_sql, SQLDATACONNSTRING)
+        If adonej.Rows.Count = 0 Then
+            MsgBox("请输入特种课名称")
+            Call tybt()
+            Exit Sub
+        End If
+        Dim i, i1, j1 As Integer
+        For i1 = 1 To 6
+            Dim dcol As DataGridViewComboBoxColumn = Me.DataGridView1.Columns(i1)
+            dcol.Items.Clear()
+            dcol.Items.Add("")
+            For i = 0 To adonej.Rows.Count - 1
+                dcol.Items.Add(Trim(adonej.Rows(i)("特种课")))
+            Next
+        Next
+        For j1 = 1 To 9
+            Me.DataGridView1.Rows.Add("第" & j1 & "节", "", "", "", "", "", "")
+        Next
+        '----------------年级--------------
+        my_sql = "SELECT * FROM NEJ "
+        Me.NEJBOX.Items.Clear()
+        adonej = READTABLE(my_sql, SQLDATACONNSTRING)
+        If adonej.Rows.Count = 0 Then
+            MsgBox("请输入年级数据")
+            Call tybt()
+            Exit Sub
+        End If
+        For i = 0 To adonej.Rows.Count - 1
+            Me.NEJBOX.Items.Add(Trim(adonej.Rows(i)("年级")))
+        Next
+        If IsDBNull(adonej.Rows(0)("年级")) = False Then
+            Me.NEJBOX.Text = Trim(adonej.Rows(0)("年级"))
+        End If
+        '----------------班级--------------
+        my_sql = "SELECT * FROM PBJ "
+        Me.OBJPB.Items.Clear()
+        adonej = READTABLE(my_sql, SQLDATACONNSTRING)
+        If adonej.Rows.Count = 0 Then
+            MsgBox("请输入班级数据")
+            Call tybt()
+            Exit Sub
+        End If
+        Dim bsum As Integer = adonej.Rows(0)("班数")
+        For j1 = 1 To bsum
+            OBJPB.Items.Add("(" & j1 & ")")
+        Next j1
+        OBJPB.SelectedIndex = 0
+        '----------------学年度--------------
+        Dim thisY As Date = Now()
+        Dim YY As Integer = thisY.Year
+        Dim Mon As Integer = thisY.Month
+        Me.XYDCOMM.Items.Clear()
+        Dim j2 As Integer = 0
+        If Mon >= 2 And Mon <= 7 Then
+            For j2 = 2020 To YY
+                Me.XYDCOMM.Items.Add(Trim(Str(j2 - 1)) & "-" & Trim(Str(j2)))
+            Next j2
+        Else
+            For j2 = 2020 To YY
+                Me.XYDCOMM.Items.Add(Trim(Str(j2)) & "-" & Trim(Str(j2 + 1)))
+            Next j2
+        End If
+        Me.XYDCOMM.SelectedIndex = Me.XYDCOMM.Items.Count - 1
+        Call LOADDATA()
+    End Sub
+    Sub tybt()
+        Me.Button1.Enabled = False
+        Me.Button2.Enabled = False
+    End Sub
+    '本班本学期的特种课程安排表(KECHBI2)的查询和保存都按学年度、学期、班别
+    Function KBCOMMAND(ByVal my_sql1 As String, ByVal sqlconn As SqlCeConnection) As SqlCeCommand
+        Dim sqlcommand As New SqlCeCommand(my_sql1, sqlconn)
+        Dim param1 As New SqlCeParameter("@学年度", SqlDbType.NVarChar, 0, "学年度")
+        param1.Value = Trim(XYDCOMM.Text)
+        sqlcommand.Parameters.Add(param1)
+        Dim param2 As New SqlCeParameter("@学期", SqlDbType.NVarChar, 0, "学期")
+        param2.Value = Trim(xqcass.Text)
+        sqlcommand.Parameters.Add(param2)
+        Dim param3 As New SqlCeParameter("@班别", SqlDbType.NVarChar, 0, "班别")
+        param3.Value = Trim(NEJBOX.Text) & Trim(OBJPB.Text)
+        sqlcommand.Parameters.Add(param3)
+        Return sqlcommand
+    End Function
+    Sub LOADDATA()
+        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
+        Dim sdapter1 As New SqlCeDataAdapter
+        sdapter1.SelectCommand = KBCOMMAND("SELECT * FROM KECHBI2 where 学年度=@学年度 AND 学期=@学期 AND 班别=@班别", sqlconn)
+        Dim adokb As New DataTable
+        Try
+            sqlconn.Open()
+            sdapter1.Fill(adokb)
+            sqlconn.Close()
+        Catch ex As Exception
+            sqlconn.Close()
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
+        For i1 As Integer = 1 To 6
+            For j1 As Integer = 1 To 9
+                Dim str1 As String = "星期" & i1 & j1
+                Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = ""
+                If adokb.Rows.Count <> 0 Then
+                    If IsDBNull(adokb.Rows(0)(str1)) = False Then
+                        Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = Trim(adokb.Rows(0)(str1))
+                    End If
+                End If
+            Next
+        Next
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Call LOADDATA()
+    End Sub
+    '保存：本班已有安排就更新，没有就新增；空白的节次存为''
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.DataGridView1.EndEdit()
+        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
+        Dim sqlcommand As SqlCeCommand = KBCOMMAND("", sqlconn)
+        Dim o1 As String = ""
+        Dim o2 As String = ""
+        Dim o3 As String = ""
+        For i1 As Integer = 1 To 6
+            For j1 As Integer = 1 To 9
+                Dim str1 As String = "星期" & i1 & j1
+                o1 = o1 & "," & str1 & "=@" & str1
+                o2 = o2 & "," & str1
+                o3 = o3 & ",@" & str1
+                Dim param1 As New SqlCeParameter("@" & str1, SqlDbType.NVarChar, 0, str1)
+                param1.Value = Trim(Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value & "")
+                sqlcommand.Parameters.Add(param1)
+            Next
+        Next
+        Try
+            sqlconn.Open()
+            sqlcommand.CommandText = "UPDATE KECHBI2 SET " & Mid(o1, 2) & " where 学年度=@学年度 AND 学期=@学期 AND 班别=@班别"
+            If sqlcommand.ExecuteNonQuery() = 0 Then
+                sqlcommand.CommandText = "INSERT INTO KECHBI2 (学年度,学期,班别" & o2 & ") VALUES (@学年度,@学期,@班别" & o3 & ")"
+                sqlcommand.ExecuteNonQuery()
+            End If
+            sqlconn.Close()
+            MsgBox(Trim(NEJBOX.Text) & Trim(OBJPB.Text) & "特种课程安排保存成功", , "成功")
+        Catch ex As Exception
+            sqlconn.Close()
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+End Class
