@@ -178,6 +178,8 @@ Public Class MY_PAKE
             MsgBox("无教师任课安排")
             Exit Sub
         End If
+        JSNAME.Rows.Clear()
+        BJNAME.Rows.Clear()
         Dim OP1 As String = ""
         Dim Dt As System.Data.DataRow
         For i = 0 To adonej.Rows.Count - 1
