@@ -836,6 +836,9 @@ Public Class MY_PAKE
                 JSdatacear(jsdgss, Trim(NEJBOX.Text))
             End If
             my_sql = "SELECT * FROM JCBW2  where 学年度='" & xydstr & "' AND 学期='" & xqstr & "' AND  姓名='" & jsdgss & "'"
+            If CheckBox3.Checked = True Then
+                my_sql = my_sql & " AND 班别 LIKE '" & Trim(NEJBOX.Text) & "%'"
+            End If
             Dim adonejcbw2 As DataTable = READTABLE(my_sql, SQLDATACONNSTRING)
             ProgressBar1.Value = 30 + Int((k1 + 1) * (60 / JSNAME.Rows.Count))
             For i As Integer = 0 To adonejcbw2.Rows.Count - 1
