@@ -658,7 +658,7 @@ Partial Friend Class MY_BYXSXJ
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        MY_Boolean_NAME = "MY_XSXJ_IMAGE"
+        MY_Boolean_NAME = "MY_BYXSXJ_IMAGE"
         ' Show is modeless, so this form stays usable while TCPIMAGE is open.
         TCPIMAGE.Show()
     End Sub

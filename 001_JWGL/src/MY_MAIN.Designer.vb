@@ -61,6 +61,7 @@ Partial Class MY_MAIN
         Me.科目录入ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.考试类型录入ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.特种课名称ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.科组名称录入ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.增删用户ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.用户修改密码ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.系统初始化操作ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -317,7 +318,7 @@ Partial Class MY_MAIN
         '
         '参数录入ToolStripMenuItem
         '
-        Me.参数录入ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.年级ToolStripMenuItem, Me.班级录入ToolStripMenuItem, Me.科目录入ToolStripMenuItem, Me.考试类型录入ToolStripMenuItem, Me.特种课名称ToolStripMenuItem, Me.增删用户ToolStripMenuItem, Me.用户修改密码ToolStripMenuItem, Me.系统初始化操作ToolStripMenuItem, Me.教师业务考核权重参数ToolStripMenuItem})
+        Me.参数录入ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.年级ToolStripMenuItem, Me.班级录入ToolStripMenuItem, Me.科目录入ToolStripMenuItem, Me.考试类型录入ToolStripMenuItem, Me.特种课名称ToolStripMenuItem, Me.科组名称录入ToolStripMenuItem, Me.增删用户ToolStripMenuItem, Me.用户修改密码ToolStripMenuItem, Me.系统初始化操作ToolStripMenuItem, Me.教师业务考核权重参数ToolStripMenuItem})
         Me.参数录入ToolStripMenuItem.Name = "参数录入ToolStripMenuItem"
         Me.参数录入ToolStripMenuItem.Size = New System.Drawing.Size(81, 24)
         Me.参数录入ToolStripMenuItem.Text = "参数录入"
@@ -356,6 +357,12 @@ Partial Class MY_MAIN
         Me.特种课名称ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T), System.Windows.Forms.Keys)
         Me.特种课名称ToolStripMenuItem.Size = New System.Drawing.Size(278, 24)
         Me.特种课名称ToolStripMenuItem.Text = "特种课名称录入"
+        '
+        '科组名称录入ToolStripMenuItem
+        '
+        Me.科组名称录入ToolStripMenuItem.Name = "科组名称录入ToolStripMenuItem"
+        Me.科组名称录入ToolStripMenuItem.Size = New System.Drawing.Size(278, 24)
+        Me.科组名称录入ToolStripMenuItem.Text = "科组名称录入"
         '
         '增删用户ToolStripMenuItem
         '
@@ -690,6 +697,7 @@ Partial Class MY_MAIN
     Friend WithEvents 科目录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 考试类型录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 特种课名称ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 科组名称录入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 增删用户ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 用户修改密码ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 学生数据ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

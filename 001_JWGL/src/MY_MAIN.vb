@@ -51,7 +51,7 @@ Partial Class MY_MAIN
         MY_KSRX.ShowDialog()
     End Sub
 
-    Private Sub 科组名称录入ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 科组名称录入ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 科组名称录入ToolStripMenuItem.Click
         MY_KZ.ShowDialog()
     End Sub
 

@@ -103,6 +103,7 @@ Public Class TCPIMAGE
         adroidtcpdata.Rows.Clear()  '收到数据后清空
         If MY_Boolean_NAME = "MY_XSXJ_IMAGE" Then MY_XSXJ.xsimage.Image = imagegonew(objimage2, MY_XSXJ.xsimage.Width)
         If MY_Boolean_NAME = "MY_JSDATA_IMAGE" Then MY_JSDATA.xsimage.Image = imagegonew(objimage2, MY_JSDATA.xsimage.Width)
+        If MY_Boolean_NAME = "MY_BYXSXJ_IMAGE" Then MY_BYXSXJ.xsimage.Image = imagegonew(objimage2, MY_BYXSXJ.xsimage.Width)
         objimage2.Dispose()
         Me.Close()
 

@@ -66,9 +66,7 @@ Friend Class frmLogin
             End Try
         End If
         Dim mysixjyssize As Integer = TYPESDFSIZE()
-        ' The first three characters give a root such as "C:\", which is the same form as
-        ' DriveInfo.Name. A path with no drive letter matches no drive and leaves fsize at 0.
-        Dim zzdrive As String = Mid(System.Windows.Forms.Application.StartupPath, 1, 3)
+        Dim zzdrive As String = PROGRAMDRIVE()
         Dim fsize As Integer = 0
 
         Dim di As DriveInfo() = DriveInfo.GetDrives '获取可用逻辑驱动器
@@ -397,9 +395,15 @@ Friend Class frmLogin
 
 
 #End Region
+    ' The drive that holds the program, in the form of DriveInfo.Name: the longest drive name its
+    ' path starts with, such as "C:\" on Windows or a mount point such as "/" on Linux.
+    Private Function PROGRAMDRIVE() As String
+        Return (From dr In DriveInfo.GetDrives Where System.Windows.Forms.Application.StartupPath.StartsWith(dr.Name) Order By dr.Name.Length Descending Select dr.Name).FirstOrDefault
+    End Function
+
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim mysixjyssize As Integer = TYPESDFSIZE()
-        Dim zzdrive As String = Mid(System.Windows.Forms.Application.StartupPath, 1, 3)
+        Dim zzdrive As String = PROGRAMDRIVE()
         Dim fsize As Integer = 0
         Dim di As DriveInfo() = DriveInfo.GetDrives '获取可用逻辑驱动器
         For Each dr As DriveInfo In di
@@ -435,7 +439,7 @@ Friend Class frmLogin
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim mysixjyssize As Integer = TYPESDFSIZE()
-        Dim zzdrive As String = Mid(System.Windows.Forms.Application.StartupPath, 1, 3)
+        Dim zzdrive As String = PROGRAMDRIVE()
         Dim fsize As Integer = 0
         Dim di As DriveInfo() = DriveInfo.GetDrives '获取可用逻辑驱动器
         For Each dr As DriveInfo In di

@@ -61,30 +61,9 @@ Public Class ExcelQsscrfrTests
         Return file
     End Function
 
-    ' Runs body; the Open/Save file dialog it opens is given file through the dialog's own file
-    ' name box and Open/Save button.
-    Private Shared Sub Choosing(ByVal file As String, ByVal body As Action)
-        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Using ticker As New Timer With {.Interval = 50}
-            AddHandler ticker.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms
-                        If f.GetType().Name = "DialogForm" AndAlso f.Visible Then
-                            Dim owner As Object = f.GetType().GetField("owner", flags).GetValue(f)
-                            CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(owner), ComboBox).Text = file
-                            CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(owner), Button).PerformClick()
-                            Exit For
-                        End If
-                    Next
-                End Sub
-            ticker.Start()
-            body()
-        End Using
-    End Sub
-
     Private Sub Open()
         Dim file As String = MakeWorkbook(5)
-        Dialogs.Answering(Sub() Choosing(file, Sub() form.Button5.PerformClick()))
+        Dialogs.Choosing(file, Sub() form.Button5.PerformClick())
     End Sub
 
     Private Sub Tick(ByVal ParamArray subjects() As String)
@@ -114,7 +93,7 @@ Public Class ExcelQsscrfrTests
     <Fact>
     Public Sub AWorkbookWithoutASubjectColumnIsRefused()
         Dim file As String = MakeWorkbook(4)
-        Dialogs.Answering(Sub() Choosing(file, Sub() form.Button5.PerformClick()))
+        Dialogs.Choosing(file, Sub() form.Button5.PerformClick())
         Assert.Equal("Excel中第一行没有 英语  列,请增加此列", Dialogs.Shown(0))
         Assert.StartsWith("Excel文件中无", Dialogs.Shown(1))
         Assert.Null(form.DataGridView1.DataSource)
@@ -140,7 +119,7 @@ Public Class ExcelQsscrfrTests
 
         Dim book As String = Path.Combine(folder, "单项导出.xls")
         File.Delete(book)
-        Dialogs.Answering(Sub() Choosing(book, Sub() form.Button3.PerformClick()), DialogResult.Cancel)
+        Dialogs.Choosing(book, Sub() form.Button3.PerformClick(), DialogResult.Cancel)
         Assert.Equal({"成功导出！是否用EXCEL打开"}, Dialogs.Shown)
         Using stream As New FileStream(book, FileMode.Open, FileAccess.Read)
             Dim sheet As ISheet = New HSSFWorkbook(stream).GetSheetAt(0)
@@ -207,14 +186,14 @@ Public Class ExcelQsscrfrTests
         Tick("语文", "数学")
         Dim all As String = Path.Combine(folder, "全科.xls")
         File.Delete(all)
-        Dialogs.Answering(Sub() Choosing(all, Sub() form.Button4.PerformClick()), DialogResult.Cancel)
+        Dialogs.Choosing(all, Sub() form.Button4.PerformClick(), DialogResult.Cancel)
         Assert.Equal({"成功导出！是否用EXCEL打开"}, Dialogs.Shown)
         Assert.Equal({"一分三率统计表", "(1)成绩", "(2)成绩", "全级成绩", "(1)分析", "(2)分析", "全级分析", "语文", "数学", "英语"}, SheetNames(all))
 
         form.CheckBox4.Checked = False
         Dim ticked As String = Path.Combine(folder, "选科.xls")
         File.Delete(ticked)
-        Dialogs.Answering(Sub() Choosing(ticked, Sub() form.Button4.PerformClick()), DialogResult.Cancel)
+        Dialogs.Choosing(ticked, Sub() form.Button4.PerformClick(), DialogResult.Cancel)
         Assert.Equal({"成功导出！是否用EXCEL打开"}, Dialogs.Shown)
         Assert.Equal({"一分三率统计表", "(1)成绩", "(2)成绩", "全级成绩", "(1)分析", "(2)分析", "全级分析", "语文", "数学"}, SheetNames(ticked))
 

@@ -134,29 +134,6 @@ Public Class QsscrfrTests
         Assert.Equal({"76.67", "2", "0"}, {"平均分", "合格", "优秀"}.Select(Function(c) Trim(row("初三(2)", "语文")(c).ToString)).ToArray)
     End Sub
 
-    ' Answers the program's SaveFileDialog through its own file name box and Save button.
-    Private Sub Saving(ByVal fileName As String, ByVal body As Action)
-        Dim ticker As New Timer With {.Interval = 50}
-        AddHandler ticker.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms
-                    If f.GetType().Name = "DialogForm" AndAlso f.Visible Then
-                        Dim dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-                        Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-                        CType(field("fileNameComboBox"), ComboBox).Text = fileName
-                        CType(field("openSaveButton"), Button).PerformClick()
-                        Exit For
-                    End If
-                Next
-            End Sub
-        ticker.Start()
-        Try
-            Dialogs.Answering(body, DialogResult.Cancel)
-        Finally
-            ticker.Dispose()
-        End Try
-    End Sub
-
     Private Shared Function Sheets(ByVal file As String) As IWorkbook
         Using stream As New FileStream(file, FileMode.Open, FileAccess.Read)
             Return WorkbookFactory.Create(stream)
@@ -170,7 +147,7 @@ Public Class QsscrfrTests
         File.Delete(xls) : File.Delete(xlsx)
         Tick("数学")
         form.CheckBox4.Checked = False
-        Saving(xls, Sub() form.Button4.PerformClick())
+        Dialogs.Choosing(xls, Sub() form.Button4.PerformClick(), DialogResult.Cancel)
         Assert.Equal({"成功导出！是否用EXCEL打开"}, Dialogs.Shown)
         Dim book As IWorkbook = Sheets(xls)
         Assert.Equal({"一分三率统计表", "(1)成绩", "(2)成绩", "全级成绩", "(1)分析", "(2)分析", "全级分析", "数学"},
@@ -180,7 +157,7 @@ Public Class QsscrfrTests
         ' 全科: 语文 and 数学 are the main subjects, 英语 the rest; every subject gets its sheet.
         Tick("语文", "数学")
         form.CheckBox4.Checked = True
-        Saving(xlsx, Sub() form.Button4.PerformClick())
+        Dialogs.Choosing(xlsx, Sub() form.Button4.PerformClick(), DialogResult.Cancel)
         Assert.Equal({"成功导出！是否用EXCEL打开"}, Dialogs.Shown)
         book = Sheets(xlsx)
         Assert.Equal({"一分三率统计表", "(1)成绩", "(2)成绩", "全级成绩", "(1)分析", "(2)分析", "全级分析", "语文", "数学", "英语"},
