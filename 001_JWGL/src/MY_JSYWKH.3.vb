@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports System.Data.SqlServerCe
 Imports System.Windows.Forms
 Partial Public Class MY_JSYWKH
     Inherits System.Windows.Forms.Form
@@ -534,5 +535,91 @@ LOOPXQ:
     ''' </summary>
     Private Sub XYDCOMM_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles XYDCOMM.SelectedIndexChanged
         If LOADBOOT Then tree11()
+    End Sub
+
+    ''' <summary>
+    ''' A command on JSYWKH whose @学年度, @学期 and @姓名 are the chosen year and term and the
+    ''' selected teacher.
+    ''' </summary>
+    Private Function KHCOMMAND(ByVal SQLSTR As String) As SqlCeCommand
+        Dim KHCMD As New SqlCeCommand(SQLSTR, New SqlCeConnection(SQLDATACONNSTRING))
+        KHCMD.Parameters.Add(New SqlCeParameter("@学年度", SqlDbType.NVarChar, 9, "学年度")).Value = Trim(XYDCOMM.Text)
+        KHCMD.Parameters.Add(New SqlCeParameter("@学期", SqlDbType.NVarChar, 8, "学期")).Value = Trim(xqcass.Text)
+        KHCMD.Parameters.Add(New SqlCeParameter("@姓名", SqlDbType.NVarChar, 20, "姓名")).Value = objNodename
+        Return KHCMD
+    End Function
+
+    Private Function KHTABLE(ByVal SQLSTR As String) As DataTable
+        Dim KHTAB As New DataTable
+        Dim sdapter As New SqlCeDataAdapter
+        sdapter.SelectCommand = KHCOMMAND(SQLSTR)
+        sdapter.Fill(KHTAB)
+        Return KHTAB
+    End Function
+
+    Private Sub MY_DELE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MY_DELE.Click
+        If MsgBox("是否删除" & objNodename & Trim(XYDCOMM.Text) & Trim(xqcass.Text) & "业务量化考核数据", MsgBoxStyle.YesNo, "删除") = MsgBoxResult.Yes Then
+            Dim KHCMD As SqlCeCommand = KHCOMMAND("DELETE FROM JSYWKH WHERE 姓名=@姓名 AND 学年度=@学年度 AND 学期=@学期")
+            KHCMD.Connection.Open()
+            If KHCMD.ExecuteNonQuery() > 0 Then
+                MsgBox("成功删除")
+            Else
+                MsgBox("不能删除")
+            End If
+            KHCMD.Connection.Close()
+            ' The tree is reloaded with the teacher selected again, now without his record.
+            Call tree11()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Drops the edit: the teacher's stored row is shown again, as selecting him shows it.
+    ''' </summary>
+    Private Sub MY_CLA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MY_CLA.Click
+        TreeView1_AfterSelect(TreeView1, New TreeViewEventArgs(TreeView1.SelectedNode))
+    End Sub
+
+    ''' <summary>
+    ''' MY_JSYWKHQZ's 保存 puts the weights into QUZH, which the rating combos score with.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        MY_JSYWKHQZ.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' The selected teacher's row, or with CheckBox1 every row of the year and term.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If CheckBox1.Checked = True Then
+            PRINTDATATAB = KHTABLE("SELECT * FROM JSYWKH WHERE 学年度=@学年度 AND 学期=@学期 ORDER BY 学期总分 DESC")
+        Else
+            PRINTDATATAB = KHTABLE("SELECT * FROM JSYWKH WHERE 姓名=@姓名 AND 学年度=@学年度 AND 学期=@学期")
+        End If
+        If PRINTDATATAB.Rows.Count = 0 Then
+            MsgBox("无业务量化考核数据")
+            Exit Sub
+        End If
+        MY_PRINT_ROPOTR_NAME = "教师量化考核信息报表"
+        MY_REPORT.ShowDialog()
+        PRINTDATATAB = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' MYP prints a grid's rows; the form shows none, so the year and term's list is put into one
+    ''' made here. The year's totals are on the second term's rows.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim KHGRID As New DataGridView
+        KHGRID.AllowUserToAddRows = False
+        KHGRID.BindingContext = Me.BindingContext
+        KHGRID.DataSource = KHTABLE("SELECT 姓名,德计分,能计分,勤计分,绩计分,学期总分,学期排名,学期等级" & If(Trim(xqcass.Text) = "第二学期", ",全年总分,全年排名,全年等级", "") & " FROM JSYWKH WHERE 学年度=@学年度 AND 学期=@学期 ORDER BY 学期总分 DESC")
+        If KHGRID.Rows.Count = 0 Then
+            MsgBox("无业务量化考核数据")
+            Exit Sub
+        End If
+        MYP.Rowzoom = 100
+        MYP.Title = schoolname & Trim(XYDCOMM.Text) & Trim(xqcass.Text) & "教师业务考核表"
+        MYP.MyDataGridView = KHGRID
+        MYP.PrintPreview()
     End Sub
 End Class

@@ -5,7 +5,7 @@ Partial Public Class MY_JSYWKH
     ''' QUZH holds 31 weightings in fixed positions. 0-2 are the D items, 3-10 the N items, 11-16
     ''' the Q items, 17-20 C, 21-24 the four grade multipliers, 25-26 X and 27-30 J.
     ''' </summary>
-    Private Sub MY_JSYWKH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MY_JSYWKH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim QUZHDATA As String = Application.StartupPath + "\JWGLQUZH.998"
         If IO.File.Exists(QUZHDATA) = True Then
             ' The file's lines replace the whole array, so they must follow the index order above.
