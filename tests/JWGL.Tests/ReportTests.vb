@@ -6,39 +6,13 @@ Public Class ReportTests
     Private ReadOnly conn As String = TestDatabase.Fresh()
 
     Public Sub New()
+        schoolname = "XX市XX学校" ' the program's default; RegistrationTests registers another name
         For Each sql As String In {"INSERT INTO NEJ (年级) VALUES ('初一')", "INSERT INTO PBJ (班数) VALUES (2)",
                                    "INSERT INTO KM (科目, 满分) VALUES ('语文', 100)", "INSERT INTO KM (科目, 满分) VALUES ('数学', 100)",
                                    "INSERT INTO KM (科目, 满分) VALUES ('英语', 100)", "INSERT INTO KSRX (考试类型) VALUES ('期中')"}
             INSERTTABLE(sql, conn)
         Next
     End Sub
-
-    ' Clicks the form's print button and closes the report window it opens (ShowDialog is modal);
-    ' gives that window's viewer, or Nothing when none opened.
-    Private Shared Function Print(ByVal form As Form, ByVal button As Button) As ReportViewer
-        Dim viewer As ReportViewer = Nothing
-        Dim closer As New Timer With {.Interval = 50}
-        AddHandler closer.Tick, Sub()
-                                    For Each shown As MY_REPORT In Application.OpenForms.OfType(Of MY_REPORT)().Where(Function(f) f.Visible).ToList()
-                                        viewer = shown.ReportViewer2
-                                        shown.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        Try
-            Dialogs.Answering(Sub() button.PerformClick())
-        Finally
-            closer.Dispose()
-            form.Dispose()
-        End Try
-        Return viewer
-    End Function
-
-    ' The viewer's parameter line and the values of one field in its rows.
-    Private Shared Function Got(ByVal viewer As ReportViewer, ByVal field As String) As String
-        Dim rows As DataTable = viewer.Controls.OfType(Of DataGridView)().Single().DataSource
-        Return viewer.Controls.OfType(Of Label)().Single().Text & " | " & String.Join(",", rows.Rows.Cast(Of DataRow)().Select(Function(r) r(field)))
-    End Function
 
     <Theory>
     <InlineData(True, "JWGL.学生卡.rdlc    SCHOOLNAME:  | XX市XX学校,XX市XX学校")>
