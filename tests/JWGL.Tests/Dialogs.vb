@@ -6,7 +6,7 @@ Imports System.Reflection
 ' forms) and keeps the messages' texts, so a test can run a job through its own buttons.
 Public Module Dialogs
     Public ReadOnly Shown As New List(Of String)
-    Private ReadOnly answers As New Queue(Of DialogResult)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
     Private chosen As String
     Private WithEvents ticker As Timer
 

@@ -3,18 +3,14 @@ Imports System.Net
 Imports System.Net.Sockets
 
 ' The data server (002_part, issue 11) listening on 127.0.0.1 at a free port, and the client's Module1
-' in remote mode pointed at it. The server's handlers open Application.StartupPath\DATA\教务管理.SDF,
-' which in tests is the test host's folder: a fresh database is put there for each test and removed after.
+' in remote mode pointed at it; the server's handlers open the database at Application.StartupPath.
 Public Class ServerTests
     Implements IDisposable
 
-    Private ReadOnly serverfile As String = Path.Combine(Application.StartupPath, "DATA", "教务管理.SDF")
     Private ReadOnly server As New 教务管理服务器.Form1
 
     Public Sub New()
-        TestDatabase.Fresh()
-        Directory.CreateDirectory(Path.GetDirectoryName(serverfile))
-        File.Copy(Path.Combine(TestDatabase.Folder, "DATA", "教务管理.SDF"), serverfile, True)
+        TestDatabase.FreshAtStartupPath()
         server.TCPSERVERip4 = IPAddress.Loopback
         server.TCPSERVERip6 = IPAddress.IPv6Loopback
         server.TCPSERVERIPT = FreePort()
@@ -27,7 +23,7 @@ Public Class ServerTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Module1.TCPSERVERorSQLSERVER = False
         server.Close()
-        File.Delete(serverfile)
+        File.Delete(TestDatabase.AtStartupPath)
     End Sub
 
     ' A port P with P + 1 free as well (reads on P, writes on P + 1).

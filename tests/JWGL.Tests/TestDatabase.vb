@@ -19,4 +19,14 @@ Public Module TestDatabase
         End Using
         Return Module1.SQLDATACONNSTRING
     End Function
+
+    ' In tests the program's folder (Application.StartupPath) is the test host's: for the code that
+    ' opens DATA\教务管理.SDF there, the fresh database is copied to it (and deleted after the test).
+    Public ReadOnly AtStartupPath As String = Path.Combine(Application.StartupPath, "DATA", "教务管理.SDF")
+
+    Public Sub FreshAtStartupPath()
+        Fresh()
+        Directory.CreateDirectory(Path.GetDirectoryName(AtStartupPath))
+        File.Copy(Path.Combine(Folder, "DATA", "教务管理.SDF"), AtStartupPath, True)
+    End Sub
 End Module
