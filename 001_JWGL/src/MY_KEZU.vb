@@ -46,8 +46,8 @@ Public Class MY_KEZU
         Me.Button2.Enabled = False
     End Sub
     '全校本学期一张科组活动安排表(KECHBI1)，查询和保存都按学年度、学期
-    Function KBCOMMAND(ByVal my_sql1 As String, ByVal sqlconn As SqlCeConnection) As SqlCeCommand
-        Dim sqlcommand As New SqlCeCommand(my_sql1, sqlconn)
+    Function KBCOMMAND() As SqlCeCommand
+        Dim sqlcommand As New SqlCeCommand("", New SqlCeConnection(SQLDATACONNSTRING))
         Dim param1 As New SqlCeParameter("@学年度", SqlDbType.NVarChar, 0, "学年度")
         param1.Value = Trim(XYDCOMM.Text)
         sqlcommand.Parameters.Add(param1)
@@ -57,65 +57,15 @@ Public Class MY_KEZU
         Return sqlcommand
     End Function
     Sub LOADDATA()
-        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
-        Dim sdapter1 As New SqlCeDataAdapter
-        sdapter1.SelectCommand = KBCOMMAND("SELECT * FROM KECHBI1 where 学年度=@学年度 AND 学期=@学期", sqlconn)
-        Dim adokb As New DataTable
-        Try
-            sqlconn.Open()
-            sdapter1.Fill(adokb)
-            sqlconn.Close()
-        Catch ex As Exception
-            sqlconn.Close()
-            MsgBox(ex.Message)
-            Exit Sub
-        End Try
-        For i1 As Integer = 1 To 6
-            For j1 As Integer = 1 To 9
-                Dim str1 As String = "星期" & i1 & j1
-                Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = ""
-                If adokb.Rows.Count <> 0 Then
-                    If IsDBNull(adokb.Rows(0)(str1)) = False Then
-                        Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = Trim(adokb.Rows(0)(str1))
-                    End If
-                End If
-            Next
-        Next
+        KBGRIDLOAD(Me.DataGridView1, "KECHBI1", "学年度,学期", KBCOMMAND())
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call LOADDATA()
     End Sub
     '保存：本学期已有安排就更新，没有就新增；空白的节次存为''
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.DataGridView1.EndEdit()
-        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
-        Dim sqlcommand As SqlCeCommand = KBCOMMAND("", sqlconn)
-        Dim o1 As String = ""
-        Dim o2 As String = ""
-        Dim o3 As String = ""
-        For i1 As Integer = 1 To 6
-            For j1 As Integer = 1 To 9
-                Dim str1 As String = "星期" & i1 & j1
-                o1 = o1 & "," & str1 & "=@" & str1
-                o2 = o2 & "," & str1
-                o3 = o3 & ",@" & str1
-                Dim param1 As New SqlCeParameter("@" & str1, SqlDbType.NVarChar, 0, str1)
-                param1.Value = Trim(Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value & "")
-                sqlcommand.Parameters.Add(param1)
-            Next
-        Next
-        Try
-            sqlconn.Open()
-            sqlcommand.CommandText = "UPDATE KECHBI1 SET " & Mid(o1, 2) & " where 学年度=@学年度 AND 学期=@学期"
-            If sqlcommand.ExecuteNonQuery() = 0 Then
-                sqlcommand.CommandText = "INSERT INTO KECHBI1 (学年度,学期" & o2 & ") VALUES (@学年度,@学期" & o3 & ")"
-                sqlcommand.ExecuteNonQuery()
-            End If
-            sqlconn.Close()
+        If KBGRIDSAVE(Me.DataGridView1, "KECHBI1", "学年度,学期", KBCOMMAND()) Then
             MsgBox(Trim(XYDCOMM.Text) & Trim(xqcass.Text) & "科组活动安排保存成功", , "成功")
-        Catch ex As Exception
-            sqlconn.Close()
-            MsgBox(ex.Message)
-        End Try
+        End If
     End Sub
 End Class

@@ -1387,4 +1387,70 @@ Module Module1
         End Try
     End Function
 
+    ' A row of KECHBI1 or KECHBI2 (cells 星期{day}{period}, days 1-6, periods 1-9) shown in a grid of
+    ' period rows and day columns (TEZHKM, MY_KEZU); keycommand holds the row's keys, named in keys.
+    Private Function KBWHERE(ByVal keys As String) As String
+        Return String.Join(" AND ", keys.Split(","c).Select(Function(k) k & "=@" & k))
+    End Function
+
+    Public Sub KBGRIDLOAD(ByVal grid As DataGridView, ByVal table As String, ByVal keys As String, ByVal keycommand As SqlCeCommand)
+        Dim sdapter1 As New SqlCeDataAdapter
+        keycommand.CommandText = "SELECT * FROM " & table & " where " & KBWHERE(keys)
+        sdapter1.SelectCommand = keycommand
+        Dim adokb As New DataTable
+        Try
+            keycommand.Connection.Open()
+            sdapter1.Fill(adokb)
+            keycommand.Connection.Close()
+        Catch ex As Exception
+            keycommand.Connection.Close()
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
+        For i1 As Integer = 1 To 6
+            For j1 As Integer = 1 To 9
+                Dim str1 As String = "星期" & i1 & j1
+                grid.Rows(j1 - 1).Cells(i1).Value = ""
+                If adokb.Rows.Count <> 0 Then
+                    If IsDBNull(adokb.Rows(0)(str1)) = False Then
+                        grid.Rows(j1 - 1).Cells(i1).Value = Trim(adokb.Rows(0)(str1))
+                    End If
+                End If
+            Next
+        Next
+    End Sub
+
+    ' Updates the row, or inserts it when there is none; an empty cell is stored as ''.
+    Public Function KBGRIDSAVE(ByVal grid As DataGridView, ByVal table As String, ByVal keys As String, ByVal keycommand As SqlCeCommand) As Boolean
+        grid.EndEdit()
+        Dim o1 As String = ""
+        Dim o2 As String = ""
+        Dim o3 As String = ""
+        For i1 As Integer = 1 To 6
+            For j1 As Integer = 1 To 9
+                Dim str1 As String = "星期" & i1 & j1
+                o1 = o1 & "," & str1 & "=@" & str1
+                o2 = o2 & "," & str1
+                o3 = o3 & ",@" & str1
+                Dim param1 As New SqlCeParameter("@" & str1, SqlDbType.NVarChar, 0, str1)
+                param1.Value = Trim(grid.Rows(j1 - 1).Cells(i1).Value & "")
+                keycommand.Parameters.Add(param1)
+            Next
+        Next
+        Try
+            keycommand.Connection.Open()
+            keycommand.CommandText = "UPDATE " & table & " SET " & Mid(o1, 2) & " where " & KBWHERE(keys)
+            If keycommand.ExecuteNonQuery() = 0 Then
+                keycommand.CommandText = "INSERT INTO " & table & " (" & keys & o2 & ") VALUES (@" & Replace(keys, ",", ",@") & o3 & ")"
+                keycommand.ExecuteNonQuery()
+            End If
+            keycommand.Connection.Close()
+            Return True
+        Catch ex As Exception
+            keycommand.Connection.Close()
+            MsgBox(ex.Message)
+            Return False
+        End Try
+    End Function
+
 End Module

@@ -75,8 +75,8 @@ Public Class TEZHKM
         Me.Button2.Enabled = False
     End Sub
     '本班本学期的特种课程安排表(KECHBI2)的查询和保存都按学年度、学期、班别
-    Function KBCOMMAND(ByVal my_sql1 As String, ByVal sqlconn As SqlCeConnection) As SqlCeCommand
-        Dim sqlcommand As New SqlCeCommand(my_sql1, sqlconn)
+    Function KBCOMMAND() As SqlCeCommand
+        Dim sqlcommand As New SqlCeCommand("", New SqlCeConnection(SQLDATACONNSTRING))
         Dim param1 As New SqlCeParameter("@学年度", SqlDbType.NVarChar, 0, "学年度")
         param1.Value = Trim(XYDCOMM.Text)
         sqlcommand.Parameters.Add(param1)
@@ -89,65 +89,15 @@ Public Class TEZHKM
         Return sqlcommand
     End Function
     Sub LOADDATA()
-        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
-        Dim sdapter1 As New SqlCeDataAdapter
-        sdapter1.SelectCommand = KBCOMMAND("SELECT * FROM KECHBI2 where 学年度=@学年度 AND 学期=@学期 AND 班别=@班别", sqlconn)
-        Dim adokb As New DataTable
-        Try
-            sqlconn.Open()
-            sdapter1.Fill(adokb)
-            sqlconn.Close()
-        Catch ex As Exception
-            sqlconn.Close()
-            MsgBox(ex.Message)
-            Exit Sub
-        End Try
-        For i1 As Integer = 1 To 6
-            For j1 As Integer = 1 To 9
-                Dim str1 As String = "星期" & i1 & j1
-                Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = ""
-                If adokb.Rows.Count <> 0 Then
-                    If IsDBNull(adokb.Rows(0)(str1)) = False Then
-                        Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = Trim(adokb.Rows(0)(str1))
-                    End If
-                End If
-            Next
-        Next
+        KBGRIDLOAD(Me.DataGridView1, "KECHBI2", "学年度,学期,班别", KBCOMMAND())
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call LOADDATA()
     End Sub
     '保存：本班已有安排就更新，没有就新增；空白的节次存为''
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.DataGridView1.EndEdit()
-        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
-        Dim sqlcommand As SqlCeCommand = KBCOMMAND("", sqlconn)
-        Dim o1 As String = ""
-        Dim o2 As String = ""
-        Dim o3 As String = ""
-        For i1 As Integer = 1 To 6
-            For j1 As Integer = 1 To 9
-                Dim str1 As String = "星期" & i1 & j1
-                o1 = o1 & "," & str1 & "=@" & str1
-                o2 = o2 & "," & str1
-                o3 = o3 & ",@" & str1
-                Dim param1 As New SqlCeParameter("@" & str1, SqlDbType.NVarChar, 0, str1)
-                param1.Value = Trim(Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value & "")
-                sqlcommand.Parameters.Add(param1)
-            Next
-        Next
-        Try
-            sqlconn.Open()
-            sqlcommand.CommandText = "UPDATE KECHBI2 SET " & Mid(o1, 2) & " where 学年度=@学年度 AND 学期=@学期 AND 班别=@班别"
-            If sqlcommand.ExecuteNonQuery() = 0 Then
-                sqlcommand.CommandText = "INSERT INTO KECHBI2 (学年度,学期,班别" & o2 & ") VALUES (@学年度,@学期,@班别" & o3 & ")"
-                sqlcommand.ExecuteNonQuery()
-            End If
-            sqlconn.Close()
+        If KBGRIDSAVE(Me.DataGridView1, "KECHBI2", "学年度,学期,班别", KBCOMMAND()) Then
             MsgBox(Trim(NEJBOX.Text) & Trim(OBJPB.Text) & "特种课程安排保存成功", , "成功")
-        Catch ex As Exception
-            sqlconn.Close()
-            MsgBox(ex.Message)
-        End Try
+        End If
     End Sub
 End Class
