@@ -10,15 +10,17 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Label1.Text = ""
-        TCPLISTEN(TCPSERVERip4, TCPSERVERIPT, AddressOf TCPREAD, "读数据")
-        TCPLISTEN(TCPSERVERip4, TCPSERVERIPT + 1, AddressOf TCPWRITE, "写数据")
+        Dim TCPREAD As Action(Of Socket) = Sub(s) Call New ClientHandler With {.acceptSocket = s}.MAIN()
+        Dim TCPWRITE As Action(Of Socket) = Sub(s) Call New ClientHandler2 With {.acceptSocket2 = s}.MAIN2()
+        TCPLISTEN(TCPSERVERip4, TCPSERVERIPT, TCPREAD, "读数据")
+        TCPLISTEN(TCPSERVERip4, TCPSERVERIPT + 1, TCPWRITE, "写数据")
         If Socket.OSSupportsIPv6 Then
-            TCPLISTEN(TCPSERVERip6, TCPSERVERIPT, AddressOf TCPREAD, "读数据")
-            TCPLISTEN(TCPSERVERip6, TCPSERVERIPT + 1, AddressOf TCPWRITE, "写数据")
+            TCPLISTEN(TCPSERVERip6, TCPSERVERIPT, TCPREAD, "读数据")
+            TCPLISTEN(TCPSERVERip6, TCPSERVERIPT + 1, TCPWRITE, "写数据")
         End If
     End Sub
 
-    Sub TCPLISTEN(ByVal objip As IPAddress, ByVal objport As Integer, ByVal objaccept As ParameterizedThreadStart, ByVal objname As String)
+    Sub TCPLISTEN(ByVal objip As IPAddress, ByVal objport As Integer, ByVal objhandler As Action(Of Socket), ByVal objname As String)
         Dim myTcpListener As New TcpListener(objip, objport)
         If objip.AddressFamily = AddressFamily.InterNetworkV6 Then
             myTcpListener.Server.SetSocketOption(SocketOptionLevel.IPv6, SocketOptionName.IPv6Only, True)
@@ -30,34 +32,18 @@ Public Class Form1
             Exit Sub
         End Try
         myTcpListeners.Add(myTcpListener)
-        Dim newthread As New Thread(objaccept)
+        Dim newthread As New Thread(Sub() TCPACCEPT(myTcpListener, objhandler))
         newthread.IsBackground = True
-        newthread.Start(myTcpListener)
+        newthread.Start()
         Me.Label1.Text = Me.Label1.Text & objname & " 监听 " & myTcpListener.LocalEndpoint.ToString & vbCrLf
     End Sub
 
-    '读数据:每个连接一个 ClientHandler
-    Sub TCPREAD(ByVal objlistener As Object)
+    '每个连接在自己的线程上交给 objhandler:读数据 ClientHandler.MAIN,写数据 ClientHandler2.MAIN2
+    Sub TCPACCEPT(ByVal objlistener As TcpListener, ByVal objhandler As Action(Of Socket))
         Try
             Do While True
-                Dim newclient As New ClientHandler
-                newclient.acceptSocket = CType(objlistener, TcpListener).AcceptSocket()
-                Dim newthread As New Thread(AddressOf newclient.MAIN)
-                newthread.IsBackground = True
-                newthread.Start()
-            Loop
-        Catch ex As Exception
-            '监听已停止
-        End Try
-    End Sub
-
-    '写数据:每个连接一个 ClientHandler2
-    Sub TCPWRITE(ByVal objlistener As Object)
-        Try
-            Do While True
-                Dim newclient As New ClientHandler2
-                newclient.acceptSocket2 = CType(objlistener, TcpListener).AcceptSocket()
-                Dim newthread As New Thread(AddressOf newclient.MAIN2)
+                Dim acceptSocket As Socket = objlistener.AcceptSocket()
+                Dim newthread As New Thread(Sub() objhandler(acceptSocket))
                 newthread.IsBackground = True
                 newthread.Start()
             Loop
