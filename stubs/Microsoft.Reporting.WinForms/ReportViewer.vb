@@ -2,14 +2,10 @@
 ' had here: only the members the program calls. It reads the .rdlc report embedded in the program,
 ' checks the data source and the parameters against the report's DataSet and ReportParameters, and
 ' shows the parameter values and the data source's rows under the report's fields in a plain grid.
-Imports System.Collections.Generic
 Imports System.Collections.ObjectModel
 Imports System.Collections.Specialized
-Imports System.Drawing
-Imports System.Linq
 Imports System.Reflection
 Imports System.Runtime.CompilerServices
-Imports System.Xml.Linq
 
 Namespace Microsoft.Reporting.WinForms
 

@@ -1,6 +1,5 @@
 ' Stand-in for SQL Server Compact (System.Data.SqlServerCe), which can't be had here: only the members
 ' the program calls, handing the work on to SQLite through Mono.Data.Sqlite.
-Imports System.Collections.Generic
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 

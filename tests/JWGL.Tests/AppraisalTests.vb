@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Linq
 
 ' Issue 7: teacher appraisal (MY_JSYWKH) and its weights (MY_JSYWKHQZ), through the forms' own
 ' buttons on a fresh database. The weights file is the program's own, in Application.StartupPath.

@@ -1,4 +1,3 @@
-Imports System.Linq
 
 ' Issue 6: the class timetable (NEJPBJKB: view, 调课, print) and the teacher timetable (JSTYPEJKB:
 ' view, print).

@@ -1,5 +1,3 @@
-Imports System.Collections.Generic
-Imports System.Linq
 Imports System.Reflection
 
 ' Answers the message boxes and file dialogs that the program's code opens (under Mono they are modal

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Linq
 Imports System.Reflection
 Imports NPOI.SS.UserModel
 

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Linq
 Imports System.Reflection
 Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.UserModel

@@ -1,6 +1,4 @@
-Imports System.Collections.Generic
 Imports System.IO
-Imports System.Linq
 Imports System.Net.Sockets
 Imports System.Reflection
 

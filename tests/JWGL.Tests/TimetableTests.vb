@@ -1,4 +1,3 @@
-Imports System.Linq
 
 ' Issue 5: special-course slots (TEZHKM), subject-group slots (MY_KEZU) and the timetable run
 ' (MY_PAKE) on a small school entered through the program's own forms.
