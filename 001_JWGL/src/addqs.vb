@@ -162,10 +162,10 @@ Public Class addqs
         my_sql = "SELECT " & scn & "  FROM XSQS WHERE 班别='" & SqlStr(mynej) & "' AND 学年度='" & SqlStr(myxyear) & "' AND 学期='" & SqlStr(myxueqi) & "' AND 考试类型='" & SqlStr(myskstype) & "'"
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then
+            qsGridView.AllowUserToAddRows = False
             qsGridView.DataSource = adonej
             ' The name is the row key used when saving, so it is not editable.
             qsGridView.Columns(0).ReadOnly = True
-            qsGridView.AllowUserToAddRows = False
             qsGridView.AllowUserToDeleteRows = False
             qsGridView.AllowUserToResizeColumns = True
             Button4.Enabled = True

@@ -99,9 +99,9 @@ Public Class addqs_dk
         my_sql = "SELECT " & objkm & "  FROM XSQS WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 学年度='" & Replace(objxnd, "'", "''") & "' AND 学期='" & Replace(objxqcass, "'", "''") & "' AND 考试类型='" & Replace(objkscass, "'", "''") & "'"
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then
+            qsGridView.AllowUserToAddRows = False
             qsGridView.DataSource = adonej
             qsGridView.Columns(0).ReadOnly = True
-            qsGridView.AllowUserToAddRows = False
             qsGridView.AllowUserToDeleteRows = False
             qsGridView.AllowUserToResizeColumns = True
             Button4.Enabled = True
