@@ -10,6 +10,7 @@ Friend Class MY_BYXSXJLIST
 
 
         PRINTDATATAB = Nothing
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         Dim myxql, mybj As String
         myxql = Trim(CoBKIM.Text)

@@ -589,6 +589,15 @@ Friend Class MY_JSDANGAN
         PBJZR.Text = ""
         KEJZZ.Text = ""
         YDKH.Text = ""
+        ' Mono keeps the selection when Text is emptied, so picking the same item again would
+        ' change nothing; it is dropped here as on .NET, without running the change handlers.
+        Dim loadboot As Boolean = CONTLOADBOOT
+        CONTLOADBOOT = False
+        XYDCOMM.SelectedIndex = -1
+        xqcass.SelectedIndex = -1
+        KEZU.SelectedIndex = -1
+        YDKH.SelectedIndex = -1
+        CONTLOADBOOT = loadboot
         PYZUF.Text = ""
         PYZUF1.Text = ""
         PYZUF2.Text = ""

@@ -5,6 +5,7 @@ Partial Friend Class MY_JSDATA
     Private Sub tree11()
         Call trimtext()
         PRINTDATATAB = Nothing
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         my_sql = "SELECT * FROM JSDATA" & " ORDER BY ID ASC"
         Dim objtreenode As TreeNode
@@ -234,7 +235,9 @@ End Sub
 Public Sub trimtext()
     JSname.Text = ""
     XSSB.Text = ""
+    XSSB.SelectedIndex = -1
     JSXL.Text = ""
+    JSXL.SelectedIndex = -1
     xssy.Text = ""
     ZHZH.Text = ""
     DIHUMA.Text = ""
@@ -242,9 +245,11 @@ Public Sub trimtext()
     DXYX.Text = ""
     GOZUSHJI.Text = ""
     KEZU.Text = ""
+    KEZU.SelectedIndex = -1
     ZHAGHAO.Text = ""
     MIMA.Text = ""
     ZHCH.Text = ""
+    ZHCH.SelectedIndex = -1
     SHFEZH.Text = ""
     xsimage.Image = Nothing
 End Sub

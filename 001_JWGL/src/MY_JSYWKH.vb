@@ -80,6 +80,7 @@ Partial Public Class MY_JSYWKH
         xydstr = Trim(XYDCOMM.Text)
         xqstr = Trim(xqcass.Text)
         PRINTDATATAB = Nothing
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         my_sql = "SELECT * FROM JSDATA ORDER BY ID ASC"
         Dim TreeView_node1 As TreeNode

@@ -2,6 +2,7 @@ Friend Class MY_KM
     Inherits System.Windows.Forms.Form
     Dim OLDCOLUMNNAME As String = ""
     Private Sub tree11()
+        Me.TreeView1.SelectedNode = Nothing
         Me.TreeView1.Nodes.Clear()
         my_sql = "SELECT * FROM KM ORDER BY ID ASC"
         Dim tdtabletree As DataTable

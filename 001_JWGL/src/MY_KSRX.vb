@@ -5,6 +5,7 @@ Friend Class MY_KSRX
         Dim xxjiek As Integer
         Dim Idstrvce As String
         Dim adocc As DataTable
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         my_sql = "SELECT * FROM KSRX ORDER BY ID ASC "
 

@@ -9,6 +9,7 @@ Partial Friend Class MY_KZ
         Dim keyx1 As String
         Dim lovx As Integer
         Dim adonej As DataTable
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         my_sql = "SELECT * FROM KZNAME ORDER BY ID ASC"
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)

@@ -4,6 +4,7 @@ Partial Friend Class MY_NEJ
 	Inherits System.Windows.Forms.Form
 	Private Sub tree11()
 		
+		TreeView1.SelectedNode = Nothing
 		TreeView1.Nodes.Clear()
 		
 		my_sql = "SELECT * FROM NEJ ORDER BY ID ASC"

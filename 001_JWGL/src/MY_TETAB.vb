@@ -19,6 +19,7 @@ Friend Class MY_TETAB
     ''' </summary>
     Private Sub tree11()
 
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
 
         Dim gk_name As String

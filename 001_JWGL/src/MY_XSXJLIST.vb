@@ -8,6 +8,7 @@ Partial Friend Class MY_XSXJLIST
         trimtext()
         PRINTDATATAB = Nothing
 
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
 
         ' The class key is the grade text followed by the class text, e.g. grade "A" and class

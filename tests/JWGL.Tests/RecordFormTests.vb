@@ -27,6 +27,52 @@ Public Class RecordFormTests
         End Using
     End Sub
 
+    ' Saving an edit rebuilds the tree; the edited record stays chosen (Mono's Nodes.Clear raised
+    ' AfterSelect for the removed nodes, which chose the next one).
+    <Theory>
+    <InlineData(GetType(MY_NEJ), "INSERT INTO NEJ (年级)VALUES ('{0}')")>
+    <InlineData(GetType(MY_KSRX), "INSERT INTO KSRX (考试类型)VALUES ('{0}')")>
+    <InlineData(GetType(MY_KZ), "INSERT INTO KZNAME (科组)VALUES ('{0}')")>
+    <InlineData(GetType(MY_TETAB), "INSERT INTO TEZHKMTAB (特种课)VALUES ('{0}')")>
+    Public Sub SavedEditStaysChosen(ByVal formType As Type, ByVal insert As String)
+        For Each name As String In {"初一", "初二", "初三"}
+            INSERTTABLE(String.Format(insert, name), conn)
+        Next
+        Using form As Form = Activator.CreateInstance(formType)
+            Dim f As Object = form
+            form.Show()
+            f.TreeView1.SelectedNode = f.TreeView1.Nodes(1)
+            f.MY_EDIT.PerformClick()
+            f.Text2.Text = "初四"
+            Dialogs.Answering(Sub() f.MY_SAVE.PerformClick())
+            Assert.Equal({"初四", "初四"}, {f.Text2.Text, f.TreeView1.SelectedNode.Text})
+            Dialogs.Answering(Sub() f.MY_DELE.PerformClick(), DialogResult.No)
+            Assert.Contains("初四", Dialogs.Shown(0))
+        End Using
+    End Sub
+
+    ' 增加 after a teacher is shown, then picking the items that teacher had: they are saved (Mono
+    ' kept the old selection when the lists were emptied, so the pick changed nothing).
+    <Fact>
+    Public Sub AddedTeacherKeepsTheItemsPickedAgain()
+        For Each km As String In {"语文", "数学", "英语"}
+            INSERTTABLE("INSERT INTO KM (科目)VALUES ('" & km & "')", conn)
+        Next
+        INSERTTABLE("INSERT INTO JSDATA (姓名,性别,学历,职称,科组)VALUES ('王老师','男','本科','高级教师','数学')", conn)
+        Using f As New MY_JSDATA
+            f.Show()
+            f.MY_ADD.PerformClick()
+            f.JSname.Text = "李老师"
+            f.XSSB.SelectedIndex = f.XSSB.FindStringExact("男")
+            f.JSXL.SelectedIndex = f.JSXL.FindStringExact("本科")
+            f.ZHCH.SelectedIndex = f.ZHCH.FindStringExact("高级教师")
+            f.KEZU.SelectedIndex = f.KEZU.FindStringExact("数学")
+            Dialogs.Answering(Sub() f.MY_SAVE.PerformClick())
+        End Using
+        Dim added As DataRow = READTABLE("SELECT * FROM JSDATA WHERE 姓名='李老师'", conn).Rows(0)
+        Assert.Equal({"男", "本科", "高级教师", "数学"}, {added("性别"), added("学历"), added("职称"), added("科组")})
+    End Sub
+
     ' A record picked in one term, then 确定 on another term: 更新 asks for a row instead of
     ' changing the record that is no longer listed (and patching the first listed row).
     <Theory>

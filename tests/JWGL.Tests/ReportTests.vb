@@ -12,6 +12,10 @@ Public Class ReportTests
                                    "INSERT INTO KM (科目, 满分) VALUES ('英语', 100)", "INSERT INTO KSRX (考试类型) VALUES ('期中')"}
             INSERTTABLE(sql, conn)
         Next
+        ' Each subject's XSQS column, as MY_KM adds it (MY_JSDANGAN reads the subject's scores).
+        For Each km As String In {"语文", "数学", "英语"}
+            ALTERTABLEBOOT("ALTER TABLE XSQS ADD " & km & " float null ", conn)
+        Next
     End Sub
 
     <Theory>
