@@ -161,7 +161,7 @@ Public Class previewgrid
                 If Not DGV.Columns(k).Visible Then Continue For
                 Dim mysize As SizeF
                 mysize = e.Graphics.MeasureString(.HeaderText, PrintFont, ColumnsWidth(k))
-                g.DrawString(.HeaderText, PrintFont, Brushes.Black, New RectangleF(StartPos + wInc, StartHeigth + hInc, ColumnsWidth(k) - wInc, RowHeigth - hInc))
+                g.DrawString(.HeaderText, PrintFont, Brushes.Black, New RectangleF(StartPos + wInc, StartHeigth + hInc, ColumnsWidth(k) - wInc, RowHeigth - hInc), New StringFormat(StringFormatFlags.NoClip))
                 g.DrawLine(Pens.Black, StartPos, StartHeigth, StartPos + ColumnsWidth(k), StartHeigth)
                 g.DrawLine(Pens.Black, StartPos, StartHeigth, StartPos, StartHeigth + RowHeigth)
                 StartPos += ColumnsWidth(k)
@@ -186,7 +186,7 @@ Public Class previewgrid
                 Try
                     If Not IsDBNull(DGV.Rows(hi).Cells(i).Value) Then
 
-                        g.DrawString(DGV.Rows(hi).Cells(i).Value, PrintFont, Brushes.Black, New RectangleF(StartPos - nWidth + 2, StartHeigth + 3, nWidth + 2, Me.RowHeigth))
+                        g.DrawString(DGV.Rows(hi).Cells(i).Value, PrintFont, Brushes.Black, New RectangleF(StartPos - nWidth + 2, StartHeigth + 3, nWidth + 2, Me.RowHeigth), New StringFormat(StringFormatFlags.NoClip))
                     End If
 
                 Catch ex As Exception
@@ -254,8 +254,12 @@ Public Class previewgrid
     End Sub
 
     Public Sub PrintPreview()
+        ' Mono's preview leaves its own controller on the document (.NET puts the old one back),
+        ' after which Print only redraws the preview.
+        Dim controller As PrintController = PrintDocument1.PrintController
         PrintPreviewDialog1.Document = PrintDocument1
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = controller
     End Sub
     Public Sub PrintName()
         printnameobj.ShowDialog()
@@ -421,7 +425,7 @@ Public Class previewgrid2
                     If Not DGV.Columns(k).Visible Then Continue For
                     Dim mysize As SizeF
                     mysize = e.Graphics.MeasureString(.HeaderText, PrintFont, ColumnsWidth(k))
-                    g.DrawString(.HeaderText, PrintFont, Brushes.Black, New RectangleF(StartPos + wInc, StartHeigth + hInc, ColumnsWidth(k) - wInc, RowHeigth - hInc))
+                    g.DrawString(.HeaderText, PrintFont, Brushes.Black, New RectangleF(StartPos + wInc, StartHeigth + hInc, ColumnsWidth(k) - wInc, RowHeigth - hInc), New StringFormat(StringFormatFlags.NoClip))
                     g.DrawLine(Pens.Black, StartPos, StartHeigth, StartPos + ColumnsWidth(k), StartHeigth)
                     g.DrawLine(Pens.Black, StartPos, StartHeigth, StartPos, StartHeigth + RowHeigth)
                     StartPos += ColumnsWidth(k)
@@ -443,7 +447,7 @@ Public Class previewgrid2
                 Try
                     If Not IsDBNull(DGV.Rows(hi).Cells(i).Value) Then
 
-                        g.DrawString(DGV.Rows(hi).Cells(i).Value, PrintFont, Brushes.Black, New RectangleF(StartPos - nWidth + 2, StartHeigth + 3, nWidth + 2, Me.RowHeigth))
+                        g.DrawString(DGV.Rows(hi).Cells(i).Value, PrintFont, Brushes.Black, New RectangleF(StartPos - nWidth + 2, StartHeigth + 3, nWidth + 2, Me.RowHeigth), New StringFormat(StringFormatFlags.NoClip))
                     End If
 
                 Catch ex As Exception
@@ -501,8 +505,12 @@ Public Class previewgrid2
     End Sub
 
     Public Sub PrintPreview()
+        ' Mono's preview leaves its own controller on the document (.NET puts the old one back),
+        ' after which Print only redraws the preview.
+        Dim controller As PrintController = PrintDocument1.PrintController
         PrintPreviewDialog1.Document = PrintDocument1
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = controller
     End Sub
     Public Sub PrintName()
         printnameobj.ShowDialog()
