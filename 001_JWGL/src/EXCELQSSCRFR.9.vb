@@ -92,11 +92,12 @@ Partial Public Class EXCELQSSCRFR
 
             Dim curkim As String = Trim(KIMDATA.Rows(stc)("科目"))
 
-            ' Thresholds are full mark times a fraction. For example, a full mark of 150 with MFB3
-            ' = 0.6 gives a pass line of 90, and MFB1 = 0.85 gives an excellence line of 127.5.
-            Dim HGFXX As Single = KIMDATA.Rows(stc)("满分") * MFB3
-            Dim YXFXX As Single = KIMDATA.Rows(stc)("满分") * MFB1
-            Dim XTFXX As Single = KIMDATA.Rows(stc)("满分") * MFB4
+            ' Thresholds are full mark times a fraction, rounded to whole numbers as in 单科统计. For
+            ' example, a full mark of 150 with MFB3 = 0.6 gives a pass line of 90, and MFB1 = 0.85
+            ' gives an excellence line of 128.
+            Dim HGFXX As Integer = KIMDATA.Rows(stc)("满分") * MFB3
+            Dim YXFXX As Integer = KIMDATA.Rows(stc)("满分") * MFB1
+            Dim XTFXX As Integer = KIMDATA.Rows(stc)("满分") * MFB4
 
             '一、求年级的的平均分，合格，优秀，学困数
             For n As Integer = 0 To OBJPB.Items.Count - 1

@@ -81,7 +81,8 @@ Public Class MY_AUTOFB
             ' The row copy below skips the same columns, so kjj stays aligned with NEWTAB1's
             ' columns.
             If IsDBNull(NEWTAB.Columns(i).ColumnName) Or NEWTAB.Columns(i).ColumnName = "F" & Trim(Str(i + 1)) Then Continue For
-            NEWTAB1.Columns.Add(Trim(NEWTAB.Columns(i).ColumnName), GetType(String))
+            ' 总分 is kept as a number, so that sorting by it (分班 by score) ranks 298 above 95.
+            NEWTAB1.Columns.Add(Trim(NEWTAB.Columns(i).ColumnName), If(Trim(NEWTAB.Columns(i).ColumnName) = "总分", GetType(Double), GetType(String)))
         Next
 
         Dim HEADNAME1 As String = ""
@@ -139,6 +140,11 @@ Public Class MY_AUTOFB
                     For k = 0 To NEWTAB.Columns.Count - 1
 
                         If IsDBNull(NEWTAB.Columns(k).ColumnName) Or NEWTAB.Columns(k).ColumnName = "F" & Trim(Str(k + 1)) Then Continue For
+                        ' A blank or non-numeric 总分 is left empty (it sorts last).
+                        If NEWTAB1.Columns(kjj).DataType Is GetType(Double) AndAlso Not IsNumeric(NEWTAB.Rows(i).Item(k)) Then
+                            kjj = kjj + 1
+                            Continue For
+                        End If
 
                         If Not IsDBNull(NEWTAB.Rows(i).Item(k)) Then
                             newrow1.Item(kjj) = CStr(NEWTAB.Rows(i).Item(k))

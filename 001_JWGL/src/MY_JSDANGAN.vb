@@ -27,6 +27,7 @@ Friend Class MY_JSDANGAN
         Label24.Text = "教师业务档案"
         Call trimtext()
         PRINTDATATAB = Nothing
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         my_sql = "SELECT * FROM JSDANGAN WHERE 姓名='" & SqlStr(Trim(JSRKNAME.Text)) & "' ORDER BY ID ASC"
         Dim treenode As TreeNode
@@ -308,7 +309,7 @@ Friend Class MY_JSDANGAN
 
         If adonej.Rows.Count <> 0 Then
             Dim i As Integer = 0
-            For i = 1 To adonej.Rows.Count - 1
+            For i = 0 To adonej.Rows.Count - 1
                 KEZU.Items.Add(adonej.Rows(i)("科目"))
             Next
             KEZU.SelectedIndex = 0
@@ -562,7 +563,10 @@ Friend Class MY_JSDANGAN
         PRINTDATATAB = Nothing
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then
+            ' typedata's year, term and subject changes run LISTDATA and LISTDATA2, which reuse adonej.
+            Dim record As DataTable = adonej
             Call typedata(adonej)
+            adonej = record
             ID_STR_loca = "tree_id" & Trim(Str(adonej.Rows(0)("id")))
             nodexsname = adonej.Rows(0)("姓名") & " " & adonej.Rows(0)("学年度") & adonej.Rows(0)("学期")
             MY_EDIT.Enabled = True

@@ -49,7 +49,7 @@ Partial Friend Class MY_JSDATA
         End If
         Dim jj As Integer = 0
         If adonej.Rows.Count <> 0 Then
-            For jj = 1 To adonej.Rows.Count - 1
+            For jj = 0 To adonej.Rows.Count - 1
                 Call KEZU.Items.Add(adonej.Rows(jj).Item("科目"))
             Next
             KEZU.SelectedIndex = 0

@@ -82,6 +82,7 @@ Partial Class MY_MAIN
             科目录入ToolStripMenuItem.Enabled = False
             考试类型录入ToolStripMenuItem.Enabled = False
             特种课名称ToolStripMenuItem.Enabled = False
+            科组名称录入ToolStripMenuItem.Enabled = False
             增删用户ToolStripMenuItem.Enabled = False
             成绩录入ToolStripMenuItem.Enabled = False
             升级毕业ToolStripMenuItem.Enabled = False

@@ -29,7 +29,7 @@ Partial Public Class QSSCRFR
         bj = Trim(NEJBOX.Text)
         Dim tmptab = allpbjdatatab(ALLmy_dataset, Trim(NEJBOX.Text), "全级", KIMDATA)
         Dim i, j As Integer
-        Dim XK0, HGF0, XKF0 As Single
+        Dim XK0, HGF0, XKF0 As Integer
         For i = 0 To KIMDATA.Rows.Count - 1 '科目
             Dim kim1 As String = Trim(KIMDATA.Rows(i)("科目"))
             ' Thresholds are ratios of each subject's full mark. With a full mark of 120 and the

@@ -10,7 +10,7 @@ Public Class TCPIMAGE
         GC.Collect()
     End Sub
 
-    Dim android_jxtcpPpot As Integer = 49020
+    Shared android_jxtcpPpot As Integer = 49020
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim localIP As String = ""
         Dim dns As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName)

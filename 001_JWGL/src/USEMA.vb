@@ -15,9 +15,13 @@ Partial Class USEMA
         '软键盘不会自动隐藏,没找到解决方法,只好结束它的进程
         Dim osk() = Process.GetProcesses
         For Each p In osk
-            If p.ProcessName = "osk" Then
-                p.Kill()
-            End If
+            Try
+                If p.ProcessName = "osk" Then
+                    p.Kill()
+                End If
+            Catch ex As InvalidOperationException
+                ' The process ended after GetProcesses: it is passed over.
+            End Try
         Next
         my_sql = "SELECT * FROM USEM WHERE NAME='" & Trim(Combo1.Text).Replace("'", "''") & "' AND PASSE='" & Trim(Text2.Text).Replace("'", "''") & "'"
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)

@@ -17,7 +17,11 @@ Friend Class frmLogin
         Dim runCount As Integer = 0
         procList = System.Diagnostics.Process.GetProcesses()
         For Each proc In procList
-            If Trim(proc.ProcessName) = "教学平台教师SDF版" Then runCount = runCount + 1
+            Try
+                If Trim(proc.ProcessName) = "教学平台教师SDF版" Then runCount = runCount + 1
+            Catch ex As InvalidOperationException
+                ' The process ended after GetProcesses: it is passed over.
+            End Try
         Next
         ' The running process counts itself when its name matches. A count of 2 therefore means
         ' another copy is already open.

@@ -149,6 +149,9 @@ Public Class ExcelQsscrfrTests
         Assert.Equal("75", english("平均分"))
         Assert.Equal("80", Grid().Select("班级='初一(1)' AND 科目='语文'")(0)("平均分"))
         Assert.Equal("67", Grid().Select("班级='初一全级' AND 科目='英语'")(0)("平均分"))
+        ' Scores on the lines: 王三's 60 in 语文 passes, 钱五's 30 in 英语 is not below the 学困 line.
+        Assert.Equal("3", Trim(Grid().Select("班级='初一(1)' AND 科目='语文'")(0)("合格").ToString))
+        Assert.Equal("0", Trim(Grid().Select("班级='初一(2)' AND 科目='英语'")(0)("学困").ToString))
     End Sub
 
     <Fact>

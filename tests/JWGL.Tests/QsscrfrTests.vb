@@ -131,6 +131,8 @@ Public Class QsscrfrTests
         Assert.Equal({"5", "71", "80%", "1", "20%", "100"}, {"实考", "平均分", "合格率", "优秀", "优秀率", "四项综合分"}.Select(Function(c) Trim(row("初三全级", "数学")(c).ToString)).ToArray)
         ' 语文 is out of 120: pass 72, excellent 102.
         Assert.Equal({"76.67", "2", "0"}, {"平均分", "合格", "优秀"}.Select(Function(c) Trim(row("初三(2)", "语文")(c).ToString)).ToArray)
+        ' 李三's 30 in 数学 is on the 学困 line (30 of 100), so not below it, as in 单科统计.
+        Assert.Equal("0", Trim(row("初三(2)", "数学")("学困").ToString))
     End Sub
 
     Private Shared Function Sheets(ByVal file As String) As IWorkbook

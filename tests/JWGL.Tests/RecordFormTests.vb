@@ -52,13 +52,14 @@ Public Class RecordFormTests
     End Sub
 
     ' 增加 after a teacher is shown, then picking the items that teacher had: they are saved (Mono
-    ' kept the old selection when the lists were emptied, so the pick changed nothing).
+    ' kept the old selection when the lists were emptied, so the pick changed nothing); 语文, the
+    ' first subject of KM, is in the list.
     <Fact>
     Public Sub AddedTeacherKeepsTheItemsPickedAgain()
         For Each km As String In {"语文", "数学", "英语"}
             INSERTTABLE("INSERT INTO KM (科目)VALUES ('" & km & "')", conn)
         Next
-        INSERTTABLE("INSERT INTO JSDATA (姓名,性别,学历,职称,科组)VALUES ('王老师','男','本科','高级教师','数学')", conn)
+        INSERTTABLE("INSERT INTO JSDATA (姓名,性别,学历,职称,科组)VALUES ('王老师','男','本科','高级教师','语文')", conn)
         Using f As New MY_JSDATA
             f.Show()
             f.MY_ADD.PerformClick()
@@ -66,11 +67,11 @@ Public Class RecordFormTests
             f.XSSB.SelectedIndex = f.XSSB.FindStringExact("男")
             f.JSXL.SelectedIndex = f.JSXL.FindStringExact("本科")
             f.ZHCH.SelectedIndex = f.ZHCH.FindStringExact("高级教师")
-            f.KEZU.SelectedIndex = f.KEZU.FindStringExact("数学")
+            f.KEZU.SelectedIndex = f.KEZU.FindStringExact("语文")
             Dialogs.Answering(Sub() f.MY_SAVE.PerformClick())
         End Using
         Dim added As DataRow = READTABLE("SELECT * FROM JSDATA WHERE 姓名='李老师'", conn).Rows(0)
-        Assert.Equal({"男", "本科", "高级教师", "数学"}, {added("性别"), added("学历"), added("职称"), added("科组")})
+        Assert.Equal({"男", "本科", "高级教师", "语文"}, {added("性别"), added("学历"), added("职称"), added("科组")})
     End Sub
 
     ' A record picked in one term, then 确定 on another term: 更新 asks for a row instead of

@@ -76,7 +76,7 @@ Public Class StartTests
     Public Sub AnOrdinaryUserFindsTheAdministrationItemsDisabled()
         Assert.True(INSERTTABLE("INSERT INTO USEM (PASSE,NAME,USECHECK)VALUES ('1','张老师',0)", conn))
         Dim main As MY_MAIN = LogIn("张老师", "1")
-        Assert.False(main.年级ToolStripMenuItem.Enabled Or main.增删用户ToolStripMenuItem.Enabled Or main.TOOB1.Enabled Or main.系统注册ToolStripMenuItem.Enabled)
+        Assert.False(main.年级ToolStripMenuItem.Enabled Or main.科组名称录入ToolStripMenuItem.Enabled Or main.增删用户ToolStripMenuItem.Enabled Or main.TOOB1.Enabled Or main.系统注册ToolStripMenuItem.Enabled)
         Assert.True(main.用户修改密码ToolStripMenuItem.Enabled And main.成绩分析ToolStripMenuItem.Enabled)
     End Sub
 
