@@ -561,6 +561,9 @@ Public Class MY_PAKE
         Dim xydstr As String = Trim(XYDCOMM.Text)
         Dim xqstr As String = Trim(xqcass.Text)
         Dim jbj = LOCAJSKM(JSNAME, KSPOI)
+        ' A teacher free at KSPOI has no lesson to move away: the lesson fits there as in the first
+        ' passes, outside its subject group's activity and within the teacher's lessons a day.
+        If jbj = "" Then Return 星期_P(I_X, I_Y) <> KMNAME And chjskecoun(JSNAME, I_X) < MAX_DATE
         Dim jkm As String = Mid(jbj, 3, jbj.Length - 2)
         Dim jbjkm As String = Mid(jbj, 1, 2)
         Dim jsname1 As String = JSNAME
@@ -824,6 +827,13 @@ Public Class MY_PAKE
                 End If
                 TZKM_GO_BIKM(PBJ)
             End If
+        Next
+        ' Each class's special periods now stand in its own KECHBI row; 星期_T holds only the last
+        ' class's and must not block them in the other classes.
+        For ii = 1 To 6
+            For ij = 1 To 9
+                星期_T(ii, ij) = ""
+            Next
         Next
         For k1 As Integer = 0 To JSNAME.Rows.Count - 1
             Dim jsdgss As String = Trim(JSNAME.Rows(k1)("姓名"))

@@ -85,6 +85,8 @@ Public Class TimetableTests
         Assert.Equal(4, READTABLE("SELECT * FROM KECHBI", conn).Rows.Count)
         Assert.Equal(5, READTABLE("SELECT * FROM KECHBI3", conn).Rows.Count)
         Assert.Equal("班会", Cells("KECHBI", "班别", "初一(1)")(1))
+        ' 初一(1)'s 班会 keeps only 初一(1) free of lessons on Monday period 2.
+        Assert.True({"初一(2)", "初二(1)", "初二(2)"}.Any(Function(k) Cells("KECHBI", "班别", k)(1) <> ""))
         For Each klass As String In {"初一(1)", "初一(2)", "初二(1)", "初二(2)"}
             Dim c As String() = Cells("KECHBI", "班别", klass)
             Assert.False(c(0).StartsWith("语文"), klass)
@@ -112,6 +114,33 @@ Public Class TimetableTests
                                     report = String.Join(",", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("班别").Value & r.Cells("科目").Value & r.Cells("少排节数").Value))
                                 End Sub))
         Assert.Equal("初二(2)体育" & left("少排节数"), report)
+    End Sub
+
+    ' 张三 has 25 语文 lessons in five classes, four a day at most, and the 语文 group meets on Monday
+    ' period 1: the lessons left over are not put into the group's period, and no error is shown.
+    <Fact>
+    Public Sub LeftOverLessonsStayOutOfTheGroupsPeriod()
+        For Each sql As String In {"INSERT INTO NEJ (年级) VALUES ('初一')", "INSERT INTO PBJ (班数) VALUES (5)",
+                                   "INSERT INTO KM (科目) VALUES ('语文')", "INSERT INTO JSDATA (姓名) VALUES ('张三')"}
+            INSERTTABLE(sql, conn)
+        Next
+        Dim j As New JSREKE
+        j.Show()
+        j.NEJBOX.Text = "初一" : j.JSNAME.Text = "张三" : j.KMBOX.Text = "语文" : j.SKCOUN.Text = "5" : j.CheckBox1.Checked = True
+        For Each row As DataGridViewRow In j.DataGridView2.Rows
+            row.Cells("选择").Value = True
+        Next
+        Dialogs.Answering(Sub() j.Button1.PerformClick(), DialogResult.Yes)
+        j.Close()
+        Dim k As New MY_KEZU
+        k.Show()
+        k.DataGridView1.Rows(0).Cells(1).Value = "语文"
+        Dialogs.Answering(Sub() k.Button2.PerformClick())
+        k.Close()
+        Assert.Null(Run(New MY_PAKE, ""))
+        Assert.Equal({"是否排 全校 课，排课时将会删除原有的课表", "排课完成"}, Dialogs.Shown)
+        Assert.Equal(20, READTABLE("SELECT * FROM JCBW2", conn).Rows.Cast(Of DataRow)().Sum(Function(r) CInt(r("已排节数"))))
+        Assert.Equal("", Cells("KECHBI3", "姓名", "张三")(0))
     End Sub
 
     <Fact>
