@@ -413,7 +413,9 @@ Namespace System.Data.SqlServerCe
         End Property
     End Class
 
-    ' Compact and Repair write the file anew (VACUUM); Verify runs SQLite's integrity check.
+    ' Compact and Repair write the file anew (VACUUM); Verify runs SQLite's integrity check. Where a
+    ' damaged page makes VACUUM fail, Repair rebuilds the file from its schema and the rows that can
+    ' still be read.
     Public Class SqlCeEngine
         Private ReadOnly _connectionString As String
 
@@ -443,7 +445,92 @@ Namespace System.Data.SqlServerCe
         End Function
 
         Public Sub Repair(ByVal destConnectionString As String, ByVal options As RepairOption)
-            Run("VACUUM")
+            Try
+                Run("VACUUM")
+            Catch ex As SqliteException
+                Rebuild(SqlCeConnection.FileOf(_connectionString))
+            End Try
+        End Sub
+
+        ' The tables are made anew in a new file and given every row that can be read, by a whole copy
+        ' or, where that fails, row by row up to the table's last ID (its sqlite_sequence entry); then
+        ' the indexes, and the new file takes the old one's place.
+        Private Shared Sub Rebuild(ByVal file As String)
+            Dim rebuilt As String = file & ".repair"
+            IO.File.Delete(rebuilt)
+            Dim schema As New DataTable
+            Using source As New SqliteConnection("Data Source=" & file & ";FailIfMissing=True")
+                source.Open()
+                Using adapter As New SqliteDataAdapter("SELECT type, name, sql FROM sqlite_master WHERE sql IS NOT NULL AND name NOT LIKE 'sqlite_%'", source)
+                    adapter.Fill(schema)
+                End Using
+                Using target As New SqliteConnection("Data Source=" & rebuilt)
+                    target.Open()
+                    For Each table As DataRow In schema.Select("type = 'table'")
+                        Call New SqliteCommand(CStr(table("sql")), target).ExecuteNonQuery()
+                    Next
+                End Using
+                Dim attach As New SqliteCommand("ATTACH DATABASE @file AS rebuilt", source)
+                attach.Parameters.Add(New SqliteParameter("@file", rebuilt))
+                attach.ExecuteNonQuery()
+                For Each table As DataRow In schema.Select("type = 'table'")
+                    Dim name As String = "[" & CStr(table("name")).Replace("]", "]]") & "]"
+                    Try
+                        Call New SqliteCommand("INSERT INTO rebuilt." & name & " SELECT * FROM main." & name, source).ExecuteNonQuery()
+                    Catch ex As SqliteException
+                        ' A scan gives the rows before the damaged cell (each as its own INSERT, with its values
+                        ' quoted by SQLite), a look-up by ID those it can still reach after it; rows that a scan
+                        ' makes of damaged bytes have IDs past the table's last one, and are left out.
+                        Dim last As Long = Long.MaxValue
+                        Try
+                            Dim command As New SqliteCommand("SELECT seq FROM main.sqlite_sequence WHERE name = @name", source)
+                            command.Parameters.Add(New SqliteParameter("@name", table("name")))
+                            last = Convert.ToInt64(command.ExecuteScalar())
+                        Catch damaged As SqliteException
+                        End Try
+                        Dim columns As New List(Of String)
+                        Using reader As SqliteDataReader = New SqliteCommand("PRAGMA main.table_info(" & name & ")", source).ExecuteReader()
+                            While reader.Read()
+                                columns.Add("quote([" & reader.GetString(1).Replace("]", "]]") & "])")
+                            End While
+                        End Using
+                        Dim scanned As Long = 0
+                        Try
+                            Using reader As SqliteDataReader = New SqliteCommand("SELECT rowid, 'INSERT OR IGNORE INTO rebuilt." & name.Replace("'", "''") & " VALUES (' || " & String.Join(" || ',' || ", columns) & " || ')' FROM main." & name, source).ExecuteReader()
+                                While reader.Read()
+                                    If reader.GetInt64(0) <= last Then
+                                        scanned = Math.Max(scanned, reader.GetInt64(0))
+                                        Call New SqliteCommand(reader.GetString(1), source).ExecuteNonQuery()
+                                    End If
+                                End While
+                            End Using
+                        Catch damaged As SqliteException
+                        End Try
+                        Dim copy As New SqliteCommand("INSERT OR IGNORE INTO rebuilt." & name & " SELECT * FROM main." & name & " WHERE rowid = @id", source)
+                        Dim id As SqliteParameter = copy.Parameters.Add("@id", DbType.Int64)
+                        For row As Long = 1 To If(last = Long.MaxValue, scanned, last)
+                            id.Value = row
+                            Try
+                                copy.ExecuteNonQuery()
+                            Catch damaged As SqliteException
+                            End Try
+                        Next
+                    End Try
+                Next
+                Try
+                    Call New SqliteCommand("DELETE FROM rebuilt.sqlite_sequence; INSERT INTO rebuilt.sqlite_sequence SELECT * FROM main.sqlite_sequence", source).ExecuteNonQuery()
+                Catch ex As SqliteException
+                End Try
+                Call New SqliteCommand("DETACH DATABASE rebuilt", source).ExecuteNonQuery()
+            End Using
+            Using target As New SqliteConnection("Data Source=" & rebuilt)
+                target.Open()
+                For Each other As DataRow In schema.Select("type <> 'table'")
+                    Call New SqliteCommand(CStr(other("sql")), target).ExecuteNonQuery()
+                Next
+            End Using
+            IO.File.Copy(rebuilt, file, True)
+            IO.File.Delete(rebuilt)
         End Sub
     End Class
 

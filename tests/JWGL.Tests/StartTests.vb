@@ -134,6 +134,32 @@ Public Class StartTests
         upkeep.Dispose()
     End Sub
 
+    ' The second cell pointer of NEJ's page is damaged: 修复 finds it, rebuilds the file from the rows
+    ' that can still be read, the file passes the check again and the program logs in on it.
+    <Fact>
+    Public Sub RepairRebuildsADamagedFileFromTheRowsItCanRead()
+        TestDatabase.FreshAtStartupPath()
+        Dim liveconn As String = "Data Source=" & Application.StartupPath & "\DATA\教务管理.SDF"
+        For Each grade As String In {"初一", "初二", "初三"}
+            INSERTTABLE("INSERT INTO NEJ (年级)VALUES ('" & grade & "')", liveconn)
+        Next
+        Dim root As Integer = CInt(READTABLE("SELECT rootpage FROM sqlite_master WHERE name='NEJ'", liveconn).Rows(0)(0))
+        Dim bytes() As Byte = File.ReadAllBytes(TestDatabase.AtStartupPath)
+        Dim pageSize As Integer = bytes(16) * 256 + bytes(17)
+        bytes((root - 1) * pageSize + 10) = &HFF : bytes((root - 1) * pageSize + 11) = &HFF
+        File.WriteAllBytes(TestDatabase.AtStartupPath, bytes)
+        Dim upkeep As New frmLogin
+        upkeep.Show()
+        Dialogs.Answering(Sub() upkeep.Button5.PerformClick(), DialogResult.OK)
+        Assert.Equal({"教务管理损坏，是否修复？", "教务管理修复完成！"}, Dialogs.Shown)
+        Dialogs.Answering(Sub() upkeep.Button5.PerformClick())
+        Assert.Equal({"教务管理无损坏，不用修复"}, Dialogs.Shown)
+        upkeep.Dispose()
+        Assert.Contains("初一", READTABLE("SELECT * FROM NEJ", liveconn).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("年级"))))
+        Module1.SQLDATACONNSTRING = liveconn
+        Assert.NotNull(LogIn("admin", "admin"))
+    End Sub
+
     ' Sends image as the phone app does (protocol in shared/NOTES.md) to the port TCPIMAGE shows.
     Private Shared Sub Upload(ByVal image() As Byte)
         Dim port As Integer = CInt(Global.JWGL.My.MyProject.Forms.TCPIMAGE.Label4.Text.Split(":"c).Last())
