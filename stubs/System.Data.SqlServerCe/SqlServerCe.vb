@@ -413,9 +413,8 @@ Namespace System.Data.SqlServerCe
         End Property
     End Class
 
-    ' Compact and Repair write the file anew (VACUUM); Verify runs SQLite's integrity check. Where a
-    ' damaged page makes VACUUM fail, Repair rebuilds the file from its schema and the rows that can
-    ' still be read.
+    ' Compact writes the file anew (VACUUM); Repair rebuilds it from its schema and the rows that can
+    ' still be read; Verify runs SQLite's integrity check.
     Public Class SqlCeEngine
         Private ReadOnly _connectionString As String
 
@@ -445,16 +444,12 @@ Namespace System.Data.SqlServerCe
         End Function
 
         Public Sub Repair(ByVal destConnectionString As String, ByVal options As RepairOption)
-            Try
-                Run("VACUUM")
-            Catch ex As SqliteException
-                Rebuild(SqlCeConnection.FileOf(_connectionString))
-            End Try
+            Rebuild(SqlCeConnection.FileOf(_connectionString))
         End Sub
 
-        ' The tables are made anew in a new file and given every row that can be read, by a whole copy
-        ' or, where that fails, row by row up to the table's last ID (its sqlite_sequence entry); then
-        ' the indexes, and the new file takes the old one's place.
+        ' The tables are made anew in a new file and given every row that can be read: a sound table
+        ' (SQLite's check of that table) by a whole copy, a damaged one row by row up to its last ID
+        ' (its sqlite_sequence entry); then the indexes, and the new file takes the old one's place.
         Private Shared Sub Rebuild(ByVal file As String)
             Dim rebuilt As String = file & ".repair"
             IO.File.Delete(rebuilt)
@@ -475,12 +470,17 @@ Namespace System.Data.SqlServerCe
                 attach.ExecuteNonQuery()
                 For Each table As DataRow In schema.Select("type = 'table'")
                     Dim name As String = "[" & CStr(table("name")).Replace("]", "]]") & "]"
+                    Dim sound As Boolean = False
                     Try
-                        Call New SqliteCommand("INSERT INTO rebuilt." & name & " SELECT * FROM main." & name, source).ExecuteNonQuery()
+                        sound = "ok".Equals(New SqliteCommand("PRAGMA main.integrity_check('" & CStr(table("name")).Replace("'", "''") & "')", source).ExecuteScalar())
                     Catch ex As SqliteException
+                    End Try
+                    If sound Then
+                        Call New SqliteCommand("INSERT INTO rebuilt." & name & " SELECT * FROM main." & name, source).ExecuteNonQuery()
+                    Else
                         ' A scan gives the rows before the damaged cell (each as its own INSERT, with its values
                         ' quoted by SQLite), a look-up by ID those it can still reach after it; rows that a scan
-                        ' makes of damaged bytes have IDs past the table's last one, and are left out.
+                        ' makes of damaged bytes have IDs outside 1 to the table's last one, and are left out.
                         Dim last As Long = Long.MaxValue
                         Try
                             Dim command As New SqliteCommand("SELECT seq FROM main.sqlite_sequence WHERE name = @name", source)
@@ -498,7 +498,7 @@ Namespace System.Data.SqlServerCe
                         Try
                             Using reader As SqliteDataReader = New SqliteCommand("SELECT rowid, 'INSERT OR IGNORE INTO rebuilt." & name.Replace("'", "''") & " VALUES (' || " & String.Join(" || ',' || ", columns) & " || ')' FROM main." & name, source).ExecuteReader()
                                 While reader.Read()
-                                    If reader.GetInt64(0) <= last Then
+                                    If reader.GetInt64(0) >= 1 AndAlso reader.GetInt64(0) <= last Then
                                         scanned = Math.Max(scanned, reader.GetInt64(0))
                                         Call New SqliteCommand(reader.GetString(1), source).ExecuteNonQuery()
                                     End If
@@ -515,7 +515,7 @@ Namespace System.Data.SqlServerCe
                             Catch damaged As SqliteException
                             End Try
                         Next
-                    End Try
+                    End If
                 Next
                 Try
                     Call New SqliteCommand("DELETE FROM rebuilt.sqlite_sequence; INSERT INTO rebuilt.sqlite_sequence SELECT * FROM main.sqlite_sequence", source).ExecuteNonQuery()

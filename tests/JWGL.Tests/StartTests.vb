@@ -134,8 +134,9 @@ Public Class StartTests
         upkeep.Dispose()
     End Sub
 
-    ' The second cell pointer of NEJ's page is damaged: 修复 finds it, rebuilds the file from the rows
-    ' that can still be read, the file passes the check again and the program logs in on it.
+    ' The second cell pointer of NEJ's page points into the page header: 修复 finds it, rebuilds the
+    ' file from the rows that can still be read (not the one it makes of the header), the file passes
+    ' the check again and the program logs in on it.
     <Fact>
     Public Sub RepairRebuildsADamagedFileFromTheRowsItCanRead()
         TestDatabase.FreshAtStartupPath()
@@ -146,7 +147,7 @@ Public Class StartTests
         Dim root As Integer = CInt(READTABLE("SELECT rootpage FROM sqlite_master WHERE name='NEJ'", liveconn).Rows(0)(0))
         Dim bytes() As Byte = File.ReadAllBytes(TestDatabase.AtStartupPath)
         Dim pageSize As Integer = bytes(16) * 256 + bytes(17)
-        bytes((root - 1) * pageSize + 10) = &HFF : bytes((root - 1) * pageSize + 11) = &HFF
+        bytes((root - 1) * pageSize + 10) = 0 : bytes((root - 1) * pageSize + 11) = 0
         File.WriteAllBytes(TestDatabase.AtStartupPath, bytes)
         Dim upkeep As New frmLogin
         upkeep.Show()
@@ -155,7 +156,7 @@ Public Class StartTests
         Dialogs.Answering(Sub() upkeep.Button5.PerformClick())
         Assert.Equal({"教务管理无损坏，不用修复"}, Dialogs.Shown)
         upkeep.Dispose()
-        Assert.Contains("初一", READTABLE("SELECT * FROM NEJ", liveconn).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("年级"))))
+        Assert.Equal({"初一", "初三"}, READTABLE("SELECT * FROM NEJ", liveconn).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("年级"))))
         Module1.SQLDATACONNSTRING = liveconn
         Assert.NotNull(LogIn("admin", "admin"))
     End Sub
