@@ -447,9 +447,9 @@ Namespace System.Data.SqlServerCe
             Rebuild(SqlCeConnection.FileOf(_connectionString))
         End Sub
 
-        ' The tables are made anew in a new file and given every row that can be read: a sound table
-        ' (SQLite's check of that table) by a whole copy, a damaged one row by row up to its last ID
-        ' (its sqlite_sequence entry); then the indexes, and the new file takes the old one's place.
+        ' The schema is made anew in a new file and its tables given every row that can be read: a sound
+        ' table (SQLite's check of that table) by a whole copy, a damaged one row by row up to its last
+        ' ID (its sqlite_sequence entry); then the new file takes the old one's place.
         Private Shared Sub Rebuild(ByVal file As String)
             Dim rebuilt As String = file & ".repair"
             IO.File.Delete(rebuilt)
@@ -461,8 +461,8 @@ Namespace System.Data.SqlServerCe
                 End Using
                 Using target As New SqliteConnection("Data Source=" & rebuilt)
                     target.Open()
-                    For Each table As DataRow In schema.Select("type = 'table'")
-                        Call New SqliteCommand(CStr(table("sql")), target).ExecuteNonQuery()
+                    For Each item As DataRow In schema.Select("type = 'table'").Concat(schema.Select("type <> 'table'"))
+                        Call New SqliteCommand(CStr(item("sql")), target).ExecuteNonQuery()
                     Next
                 End Using
                 Dim attach As New SqliteCommand("ATTACH DATABASE @file AS rebuilt", source)
@@ -522,12 +522,6 @@ Namespace System.Data.SqlServerCe
                 Catch ex As SqliteException
                 End Try
                 Call New SqliteCommand("DETACH DATABASE rebuilt", source).ExecuteNonQuery()
-            End Using
-            Using target As New SqliteConnection("Data Source=" & rebuilt)
-                target.Open()
-                For Each other As DataRow In schema.Select("type <> 'table'")
-                    Call New SqliteCommand(CStr(other("sql")), target).ExecuteNonQuery()
-                Next
             End Using
             IO.File.Copy(rebuilt, file, True)
             IO.File.Delete(rebuilt)

@@ -12,6 +12,10 @@ Public Class TimetableTests
         t.DataGridView1.Rows(1).Cells(1).Value = "班会"
         Dialogs.Answering(Sub() t.Button2.PerformClick())
         t.Close()
+        ChineseGroupMeetsOnMondayFirst()
+    End Sub
+
+    Private Sub ChineseGroupMeetsOnMondayFirst()
         Dim k As New MY_KEZU
         k.Show()
         k.DataGridView1.Rows(0).Cells(1).Value = "语文"
@@ -132,11 +136,7 @@ Public Class TimetableTests
         Next
         Dialogs.Answering(Sub() j.Button1.PerformClick(), DialogResult.Yes)
         j.Close()
-        Dim k As New MY_KEZU
-        k.Show()
-        k.DataGridView1.Rows(0).Cells(1).Value = "语文"
-        Dialogs.Answering(Sub() k.Button2.PerformClick())
-        k.Close()
+        ChineseGroupMeetsOnMondayFirst()
         Assert.Null(Run(New MY_PAKE, ""))
         Assert.Equal({"是否排 全校 课，排课时将会删除原有的课表", "排课完成"}, Dialogs.Shown)
         Assert.Equal(20, READTABLE("SELECT * FROM JCBW2", conn).Rows.Cast(Of DataRow)().Sum(Function(r) CInt(r("已排节数"))))
