@@ -813,27 +813,10 @@ Public Class MY_PAKE
                 XSdatacear(PBJ)
             End If
             If Check1.Checked = True Then
-                my_sql = "SELECT * FROM KECHBI2 where 学年度='" & xydstr & "' AND 学期='" & xqstr & "' AND 班别='" & PBJ & "'"
-                adonej = READTABLE(my_sql, SQLDATACONNSTRING)
-                If adonej.Rows.Count <> 0 Then
-                    For ii = 1 To 6
-                        For ij = 1 To 9
-                            Dim ds1 As String = "星期" & Trim(Str(ii)) & Trim(Str(ij))
-                            If IsDBNull((adonej.Rows(0)(ds1))) = False Then
-                                星期_T(ii, ij) = Trim(adonej.Rows(0)(ds1))
-                            End If
-                        Next
-                    Next
-                End If
+                ' The class's special periods go into its own KECHBI row, where placing a lesson sees
+                ' them; 星期_T (blank here) would apply one class's to every class.
                 TZKM_GO_BIKM(PBJ)
             End If
-        Next
-        ' Each class's special periods now stand in its own KECHBI row; 星期_T holds only the last
-        ' class's and must not block them in the other classes.
-        For ii = 1 To 6
-            For ij = 1 To 9
-                星期_T(ii, ij) = ""
-            Next
         Next
         For k1 As Integer = 0 To JSNAME.Rows.Count - 1
             Dim jsdgss As String = Trim(JSNAME.Rows(k1)("姓名"))
