@@ -44,45 +44,12 @@ Public Class JSTYPEJKB
         Me.Button2.Enabled = False
     End Sub
     '教师本学期的课表(KECHBI3)按学年度、学期、姓名查询
-    Function KBROW() As DataTable
-        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
-        Dim sqlcommand As New SqlCeCommand("SELECT * FROM KECHBI3 where 学年度=@学年度 AND 学期=@学期 AND 姓名=@姓名", sqlconn)
-        Dim param1 As New SqlCeParameter("@学年度", SqlDbType.NVarChar, 0, "学年度")
-        param1.Value = Trim(XYDCOMM.Text)
-        sqlcommand.Parameters.Add(param1)
-        Dim param2 As New SqlCeParameter("@学期", SqlDbType.NVarChar, 0, "学期")
-        param2.Value = Trim(xqcass.Text)
-        sqlcommand.Parameters.Add(param2)
-        Dim param3 As New SqlCeParameter("@姓名", SqlDbType.NVarChar, 0, "姓名")
-        param3.Value = Trim(JSNAME.Text)
-        sqlcommand.Parameters.Add(param3)
-        Dim sdapter1 As New SqlCeDataAdapter
-        sdapter1.SelectCommand = sqlcommand
-        Dim adokb As New DataTable
-        Try
-            sqlconn.Open()
-            sdapter1.Fill(adokb)
-            sqlconn.Close()
-        Catch ex As Exception
-            sqlconn.Close()
-            MsgBox(ex.Message)
-        End Try
-        Return adokb
+    Function KBCOMMAND() As SqlCeCommand
+        Return KBKEYS("学年度", Trim(XYDCOMM.Text), "学期", Trim(xqcass.Text), "姓名", Trim(JSNAME.Text))
     End Function
     Sub LOADDATA()
-        Dim adokb As DataTable = KBROW()
-        For i1 As Integer = 1 To 7
-            For j1 As Integer = 1 To 9
-                Dim str1 As String = "星期" & i1 & j1
-                Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = ""
-                If adokb.Rows.Count <> 0 Then
-                    If IsDBNull(adokb.Rows(0)(str1)) = False Then
-                        Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = Trim(adokb.Rows(0)(str1))
-                    End If
-                End If
-            Next
-        Next
-        Me.Button2.Enabled = adokb.Rows.Count <> 0 '打印
+        Dim adokb As DataTable = KBGRIDLOAD(Me.DataGridView1, "KECHBI3", "学年度,学期,姓名", KBCOMMAND())
+        Me.Button2.Enabled = adokb IsNot Nothing AndAlso adokb.Rows.Count <> 0 '打印
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call LOADDATA()
@@ -90,8 +57,8 @@ Public Class JSTYPEJKB
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         xydstr = Trim(XYDCOMM.Text)
         xqstr = Trim(xqcass.Text)
-        PRINTDATATAB = KBROW()
-        If PRINTDATATAB.Rows.Count = 0 Then
+        PRINTDATATAB = KBREAD("KECHBI3", "学年度,学期,姓名", KBCOMMAND())
+        If PRINTDATATAB Is Nothing OrElse PRINTDATATAB.Rows.Count = 0 Then
             MsgBox("请选择课程表")
             Exit Sub
         End If

@@ -47,14 +47,7 @@ Public Class MY_KEZU
     End Sub
     '全校本学期一张科组活动安排表(KECHBI1)，查询和保存都按学年度、学期
     Function KBCOMMAND() As SqlCeCommand
-        Dim sqlcommand As New SqlCeCommand("", New SqlCeConnection(SQLDATACONNSTRING))
-        Dim param1 As New SqlCeParameter("@学年度", SqlDbType.NVarChar, 0, "学年度")
-        param1.Value = Trim(XYDCOMM.Text)
-        sqlcommand.Parameters.Add(param1)
-        Dim param2 As New SqlCeParameter("@学期", SqlDbType.NVarChar, 0, "学期")
-        param2.Value = Trim(xqcass.Text)
-        sqlcommand.Parameters.Add(param2)
-        Return sqlcommand
+        Return KBKEYS("学年度", Trim(XYDCOMM.Text), "学期", Trim(xqcass.Text))
     End Function
     Sub LOADDATA()
         KBGRIDLOAD(Me.DataGridView1, "KECHBI1", "学年度,学期", KBCOMMAND())

@@ -1387,13 +1387,26 @@ Module Module1
         End Try
     End Function
 
-    ' A row of KECHBI1 or KECHBI2 (cells 星期{day}{period}, days 1-6, periods 1-9) shown in a grid of
-    ' period rows and day columns (TEZHKM, MY_KEZU); keycommand holds the row's keys, named in keys.
+    ' A timetable row of KECHBI, KECHBI1, KECHBI2 or KECHBI3 (cells 星期{day}{period}) shown in a grid
+    ' of period rows and day columns (TEZHKM, MY_KEZU, NEJPBJKB, JSTYPEJKB); keycommand (KBKEYS) holds
+    ' the row's keys, named in keys.
     Private Function KBWHERE(ByVal keys As String) As String
         Return String.Join(" AND ", keys.Split(","c).Select(Function(k) k & "=@" & k))
     End Function
 
-    Public Sub KBGRIDLOAD(ByVal grid As DataGridView, ByVal table As String, ByVal keys As String, ByVal keycommand As SqlCeCommand)
+    ' A command on the program's database with a parameter @key for each key and value given.
+    Public Function KBKEYS(ByVal ParamArray keysAndValues() As String) As SqlCeCommand
+        Dim sqlcommand As New SqlCeCommand("", New SqlCeConnection(SQLDATACONNSTRING))
+        For k As Integer = 0 To keysAndValues.Length - 1 Step 2
+            Dim param As New SqlCeParameter("@" & keysAndValues(k), SqlDbType.NVarChar, 0, keysAndValues(k))
+            param.Value = keysAndValues(k + 1)
+            sqlcommand.Parameters.Add(param)
+        Next
+        Return sqlcommand
+    End Function
+
+    ' The row (none or one) of table with keycommand's keys; Nothing, after the message, when it can't be read.
+    Public Function KBREAD(ByVal table As String, ByVal keys As String, ByVal keycommand As SqlCeCommand) As DataTable
         Dim sdapter1 As New SqlCeDataAdapter
         keycommand.CommandText = "SELECT * FROM " & table & " where " & KBWHERE(keys)
         sdapter1.SelectCommand = keycommand
@@ -1405,9 +1418,17 @@ Module Module1
         Catch ex As Exception
             keycommand.Connection.Close()
             MsgBox(ex.Message)
-            Exit Sub
+            Return Nothing
         End Try
-        For i1 As Integer = 1 To 6
+        Return adokb
+    End Function
+
+    ' Shows the row in the grid's day columns (blank where it has no row) and gives it; a row that
+    ' can't be read leaves the grid as it was.
+    Public Function KBGRIDLOAD(ByVal grid As DataGridView, ByVal table As String, ByVal keys As String, ByVal keycommand As SqlCeCommand) As DataTable
+        Dim adokb As DataTable = KBREAD(table, keys, keycommand)
+        If adokb Is Nothing Then Return Nothing
+        For i1 As Integer = 1 To grid.ColumnCount - 1
             For j1 As Integer = 1 To 9
                 Dim str1 As String = "星期" & i1 & j1
                 grid.Rows(j1 - 1).Cells(i1).Value = ""
@@ -1418,7 +1439,8 @@ Module Module1
                 End If
             Next
         Next
-    End Sub
+        Return adokb
+    End Function
 
     ' Updates the row, or inserts it when there is none; an empty cell is stored as ''.
     Public Function KBGRIDSAVE(ByVal grid As DataGridView, ByVal table As String, ByVal keys As String, ByVal keycommand As SqlCeCommand) As Boolean

@@ -59,46 +59,13 @@ Public Class NEJPBJKB
         Me.Button3.Enabled = False
     End Sub
     '本班本学期的课表(KECHBI)按学年度、学期、班别查询
-    Function KBROW() As DataTable
-        Dim sqlconn As New SqlCeConnection(SQLDATACONNSTRING)
-        Dim sqlcommand As New SqlCeCommand("SELECT * FROM KECHBI where 学年度=@学年度 AND 学期=@学期 AND 班别=@班别", sqlconn)
-        Dim param1 As New SqlCeParameter("@学年度", SqlDbType.NVarChar, 0, "学年度")
-        param1.Value = Trim(XYDCOMM.Text)
-        sqlcommand.Parameters.Add(param1)
-        Dim param2 As New SqlCeParameter("@学期", SqlDbType.NVarChar, 0, "学期")
-        param2.Value = Trim(xqcass.Text)
-        sqlcommand.Parameters.Add(param2)
-        Dim param3 As New SqlCeParameter("@班别", SqlDbType.NVarChar, 0, "班别")
-        param3.Value = Trim(NEJBOX.Text) & Trim(OBJPB.Text)
-        sqlcommand.Parameters.Add(param3)
-        Dim sdapter1 As New SqlCeDataAdapter
-        sdapter1.SelectCommand = sqlcommand
-        Dim adokb As New DataTable
-        Try
-            sqlconn.Open()
-            sdapter1.Fill(adokb)
-            sqlconn.Close()
-        Catch ex As Exception
-            sqlconn.Close()
-            MsgBox(ex.Message)
-        End Try
-        Return adokb
+    Function KBCOMMAND() As SqlCeCommand
+        Return KBKEYS("学年度", Trim(XYDCOMM.Text), "学期", Trim(xqcass.Text), "班别", Trim(NEJBOX.Text) & Trim(OBJPB.Text))
     End Function
     Sub LOADDATA()
-        Dim adokb As DataTable = KBROW()
-        For i1 As Integer = 1 To 7
-            For j1 As Integer = 1 To 9
-                Dim str1 As String = "星期" & i1 & j1
-                Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = ""
-                If adokb.Rows.Count <> 0 Then
-                    If IsDBNull(adokb.Rows(0)(str1)) = False Then
-                        Me.DataGridView1.Rows(j1 - 1).Cells(i1).Value = Trim(adokb.Rows(0)(str1))
-                    End If
-                End If
-            Next
-        Next
-        Me.Button2.Enabled = adokb.Rows.Count <> 0 '调课
-        Me.Button3.Enabled = adokb.Rows.Count <> 0 '打印
+        Dim adokb As DataTable = KBGRIDLOAD(Me.DataGridView1, "KECHBI", "学年度,学期,班别", KBCOMMAND())
+        Me.Button2.Enabled = adokb IsNot Nothing AndAlso adokb.Rows.Count <> 0 '调课
+        Me.Button3.Enabled = adokb IsNot Nothing AndAlso adokb.Rows.Count <> 0 '打印
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call LOADDATA()
@@ -152,8 +119,8 @@ Public Class NEJPBJKB
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         xydstr = Trim(XYDCOMM.Text)
         xqstr = Trim(xqcass.Text)
-        PRINTDATATAB = KBROW()
-        If PRINTDATATAB.Rows.Count = 0 Then
+        PRINTDATATAB = KBREAD("KECHBI", "学年度,学期,班别", KBCOMMAND())
+        If PRINTDATATAB Is Nothing OrElse PRINTDATATAB.Rows.Count = 0 Then
             MsgBox("请选择课程表")
             Exit Sub
         End If

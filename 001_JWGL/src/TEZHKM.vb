@@ -76,17 +76,7 @@ Public Class TEZHKM
     End Sub
     '本班本学期的特种课程安排表(KECHBI2)的查询和保存都按学年度、学期、班别
     Function KBCOMMAND() As SqlCeCommand
-        Dim sqlcommand As New SqlCeCommand("", New SqlCeConnection(SQLDATACONNSTRING))
-        Dim param1 As New SqlCeParameter("@学年度", SqlDbType.NVarChar, 0, "学年度")
-        param1.Value = Trim(XYDCOMM.Text)
-        sqlcommand.Parameters.Add(param1)
-        Dim param2 As New SqlCeParameter("@学期", SqlDbType.NVarChar, 0, "学期")
-        param2.Value = Trim(xqcass.Text)
-        sqlcommand.Parameters.Add(param2)
-        Dim param3 As New SqlCeParameter("@班别", SqlDbType.NVarChar, 0, "班别")
-        param3.Value = Trim(NEJBOX.Text) & Trim(OBJPB.Text)
-        sqlcommand.Parameters.Add(param3)
-        Return sqlcommand
+        Return KBKEYS("学年度", Trim(XYDCOMM.Text), "学期", Trim(xqcass.Text), "班别", Trim(NEJBOX.Text) & Trim(OBJPB.Text))
     End Function
     Sub LOADDATA()
         KBGRIDLOAD(Me.DataGridView1, "KECHBI2", "学年度,学期,班别", KBCOMMAND())
