@@ -9,11 +9,11 @@ Public Class ALLKBLIST
         nowyear = nowdatetime.Year
         nowmonth = nowdatetime.Month
         XYDCOMM.Items.Clear()
-        ' From February to July the current school year began the previous calendar year. For
+        ' From January to July the current school year began the previous calendar year. For
         ' example, in March 2024 the last entry is "2023-2024", while in September 2024 it is
         ' "2024-2025". The list always starts from the year that 2020 yields and ends at the
         ' current one.
-        If (nowmonth >= 2 And nowmonth <= 7) Then
+        If (nowmonth >= 1 And nowmonth <= 7) Then
             For RT = 2020 To nowyear
                 ' Str puts a leading space before a positive number, so Trim is needed to get
                 ' "2019-2020" rather than " 2019- 2020".
@@ -63,9 +63,13 @@ Public Class ALLKBLIST
             End If
         Next
 
-        ' This query has no grade filter, so the compact print always covers every class of the
-        ' term, whatever CheckBox1 says.
-        my_sql = "SELECT * FROM KECHBI where 学年度='" & Replace(xydstr, "'", "''") & "' AND 学期='" & Replace(xqstr, "'", "''") & "'  ORDER BY 班别 ASC "
+        ' The grade filter follows CheckBox1, as in the loaders, so the class range matches the
+        ' grid that sized the range pickers.
+        If CheckBox1.Checked = True Then
+            my_sql = "SELECT * FROM KECHBI where 学年度='" & Replace(xydstr, "'", "''") & "' AND 学期='" & Replace(xqstr, "'", "''") & "' AND 班别 LIKE '" & Replace(Trim(NEJBOX.Text), "'", "''") & "%'  ORDER BY 班别 ASC "
+        Else
+            my_sql = "SELECT * FROM KECHBI where 学年度='" & Replace(xydstr, "'", "''") & "' AND 学期='" & Replace(xqstr, "'", "''") & "'  ORDER BY 班别 ASC "
+        End If
         Dim ADOTHIST2 As DataTable = Nothing
         ADOTHIST2 = READTABLE(my_sql, SQLDATACONNSTRING)
         Dim theNEWROW As DataRow
@@ -396,6 +400,8 @@ Public Class ALLKBLIST
 
         MyP.PageSetup() '作好需要打印的斐页表格
         MyP.Rowzoom = 150
+        xydstr = Trim(XYDCOMM.Text)
+        xqstr = Trim(xqcass.Text)
         MyP.Title = schoolname & xydstr & xqstr & "课程总表"
         MyP.MyDataGridView = DataGridView1
         MyP.PrintPreview()
@@ -404,6 +410,8 @@ Public Class ALLKBLIST
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         Try
+            xydstr = Trim(XYDCOMM.Text)
+            xqstr = Trim(xqcass.Text)
             Dim ADOTHIST10 As DataTable = DataGridView1.DataSource
             newdatatabgotoexcel2(ADOTHIST10, schoolname & xydstr & xqstr & "课程总表", "")
         Catch ex As Exception
