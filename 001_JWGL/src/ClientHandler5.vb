@@ -55,6 +55,8 @@ Public Class ClientHandler5
                             iNeedRecv -= iCurrRecvLen
                             Exit Do
                         End If
+                        iNeedRecv = 0
+                        Exit Do
                     Loop
                 Loop
                 If iRevSum = iPacketLen Then
@@ -193,21 +195,21 @@ Public Class ClientHandler5
         Return targets
     End Function
     Public Function SetBytes(ByVal instance As Byte(), ByVal offset As Integer, ByVal value As Long) As Byte()
-        instance(offset) = CByte(value)
+        instance(offset) = CByte(value And &HFF)
         offset += 1
-        instance(offset) = CByte(value >> 8)
+        instance(offset) = CByte((value >> 8) And &HFF)
         offset += 1
-        instance(offset) = CByte(value >> 16)
+        instance(offset) = CByte((value >> 16) And &HFF)
         offset += 1
-        instance(offset) = CByte(value >> 24)
+        instance(offset) = CByte((value >> 24) And &HFF)
         offset += 1
-        instance(offset) = CByte(value >> 32)
+        instance(offset) = CByte((value >> 32) And &HFF)
         offset += 1
-        instance(offset) = CByte(value >> 40)
+        instance(offset) = CByte((value >> 40) And &HFF)
         offset += 1
-        instance(offset) = CByte(value >> 48)
+        instance(offset) = CByte((value >> 48) And &HFF)
         offset += 1
-        instance(offset) = CByte(value >> 56)
+        instance(offset) = CByte((value >> 56) And &HFF)
         Return instance
     End Function
 
