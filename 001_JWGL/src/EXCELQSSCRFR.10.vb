@@ -306,7 +306,7 @@ Partial Public Class EXCELQSSCRFR
             '---------------------------------------------------------------
             Dim ik As Integer
             For ik = 0 To allchecktksdt.Rows.Count - 1
-                ProgressBar1.Value = 70 + 25 * obb / (OBJPB.Items.Count + 1)
+                ProgressBar1.Value = 70 + 25 * ik / (allchecktksdt.Rows.Count + 1)
                 Dim kmname As String = Trim(allchecktksdt.Rows(ik).Item("科目"))
                 Dim kmfz As String = Trim(allchecktksdt.Rows(ik).Item("满分"))
                 '----------------------------------------------------------------------------
