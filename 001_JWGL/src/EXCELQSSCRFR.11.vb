@@ -361,7 +361,7 @@ Partial Public Class EXCELQSSCRFR
             Next
 
             For projvii As Integer = 0 To datatable.Rows.Count - 1
-                ProgressBar1.Value = 70 + 25 * qsi / (OBJPB.Items.Count + 1)
+                ProgressBar1.Value = 70 + 25 * projvii / (datatable.Rows.Count + 1)
 
                 Dim kemustr As String = Trim(datatable.Rows(projvii)("科目"))
                 Dim kemumust As String = Trim(datatable.Rows(projvii)("满分"))
