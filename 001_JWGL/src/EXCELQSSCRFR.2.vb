@@ -49,6 +49,7 @@ Partial Public Class EXCELQSSCRFR
         Catch ex As Exception
             MsgBox(ex.Message)
             objDataConn.Close()
+            Exit Function
         End Try
         redexcelname = objTableDt.Rows(0)("TABLE_NAME")
     End Function
