@@ -173,16 +173,16 @@ Partial Public Class EXCELQSSCRFR
             workbook = Nothing
 
             ' FileMode.Create truncates an existing file of the same name.
-            Dim fl As New FileStream(sfd.FileName, FileMode.Create, FileAccess.Write)
-            Dim data As Byte() = ms.ToArray()
-            fl.Write(data, 0, data.Length)
-            fl.Flush()
-            ms.Close()
-            ms.Dispose()
-            If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = vbOK Then
-                newopenexcel(sfd.FileName)
-            End If
-            fl.Close()
+            Using fl As New FileStream(sfd.FileName, FileMode.Create, FileAccess.Write)
+                Dim data As Byte() = ms.ToArray()
+                fl.Write(data, 0, data.Length)
+                fl.Flush()
+                ms.Close()
+                ms.Dispose()
+                If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = vbOK Then
+                    newopenexcel(sfd.FileName)
+                End If
+            End Using
             sfd.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -240,10 +240,10 @@ Partial Public Class EXCELQSSCRFR
         Dim XYD As Integer
         XYD = DT.Month
         XYDCOMM.Items.Clear()
-        ' February to July count as the second half of a school year. In March 2024 the last entry
+        ' January to July count as the second half of a school year. In March 2024 the last entry
         ' is "2023-2024", and in September 2024 it is "2024-2025". The list always starts from
         ' 2020.
-        If XYD >= 2 And XYD <= 7 Then
+        If XYD >= 1 And XYD <= 7 Then
             For I = 2020 To XNN
                 XYDCOMM.Items.Add(Trim(Str(I - 1)) & "-" & Trim(Str(I)))
             Next
