@@ -62,7 +62,7 @@ Partial Public Class EXCELQSSCRFR
 
         Dim CURRRR, xu As Integer
         CURRRR = 1 : xu = 0
-        Dim Xximpr As Double
+        Dim Xximpr As Double = -1
         For i = 0 To myview.Count - 1
             ' Ties share a rank and the next distinct total skips past them. Totals 90, 90, 85 get
             ' ranks 1, 1, 3. CURRRR counts how many rows share the current total.
@@ -83,7 +83,7 @@ Partial Public Class EXCELQSSCRFR
             ' 班别 equals NEJNAME + PBJNAME exactly.
             myview.RowFilter = " 班别= '" + NEJNAME + PBJNAME + "'"
             ''--排序 add
-            CURRRR = 1 : xu = 0
+            CURRRR = 1 : xu = 0 : Xximpr = -1
             For i = 0 To myview.Count - 1
                 If myview.Item(i).Item("总分") >= 0 Then
                     If Xximpr = Convert.ToDouble(myview.Item(i).Item("总分")) Then
@@ -228,7 +228,7 @@ Partial Public Class EXCELQSSCRFR
         End With
         Dim CURRRR, xu As Integer
         CURRRR = 1 : xu = 0
-        Dim Xximpr As Double
+        Dim Xximpr As Double = -1
         For i = 0 To myview.Count - 1
             If myview.Item(i).Item("主科总分") >= 0 Then
                 If Xximpr = Convert.ToDouble(myview.Item(i).Item("主科总分")) Then
@@ -244,7 +244,7 @@ Partial Public Class EXCELQSSCRFR
         If PBJNAME <> "全级" Then
             myview.RowFilter = " 班别= '" + NEJNAME + PBJNAME + "'"
             ''--排序 add
-            CURRRR = 1 : xu = 0
+            CURRRR = 1 : xu = 0 : Xximpr = -1
             For i = 0 To myview.Count - 1
                 If myview.Item(i).Item("主科总分") >= 0 Then
                     If Xximpr = Convert.ToDouble(myview.Item(i).Item("主科总分")) Then
