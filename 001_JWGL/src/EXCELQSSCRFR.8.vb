@@ -199,16 +199,19 @@ Partial Public Class EXCELQSSCRFR
         R7("项目") = "最低分"
         For i = 0 To KIMDATA.Rows.Count - 1
             star = 0 : average = 0
+            Dim FOUNDMIN As Boolean = False
             For iii = 0 To my_dataset.Rows.Count - 1
                 If IsDBNull(my_dataset.Rows(iii).Item(MYSUBNAMES(i))) Then
                 ElseIf Trim(my_dataset.Rows(iii).Item(MYSUBNAMES(i))) = "" Or Trim(my_dataset.Rows(iii).Item(MYSUBNAMES(i))) = "缺考" Or Trim(my_dataset.Rows(iii).Item(MYSUBNAMES(i))) = "缺" Then
                 ElseIf my_dataset.Rows(iii).Item(MYSUBNAMES(i)) >= 0 Then
                     star = Val(my_dataset.Rows(iii).Item(MYSUBNAMES(i)).ToString)
+                    If Not FOUNDMIN Then
+                        average = star
+                        FOUNDMIN = True
+                    End If
                 End If
-                ' The first student row seeds the minimum. Each later row only lowers it.
-                If iii = 0 Then
-                    average = star
-                ElseIf star <= average Then
+                ' The first present score seeds the minimum. Each later row only lowers it.
+                If FOUNDMIN And star <= average Then
                     average = star
                 End If
             Next
