@@ -283,11 +283,10 @@ Public Class EXCELSCRFR2
     ''' Builds the comparison table. Totals and overall ranks are computed for DataGridView2's file
     ''' (the one opened by Button2) and for DataGridView1's file (opened by Button1), matched by
     ''' name, and shown in DataGridView3. COPYDATA keeps the unfiltered result for export and class
-    ''' filtering. On Error Resume Next means a failing line is skipped and processing carries on
-    ''' with the next one.
+    ''' filtering. Any error stops the comparison, clears the result and shows the error message.
     ''' </summary>
     Private Sub COMPQSDATA()
-        On Error Resume Next
+        On Error GoTo COMPERR
         Dim QSBB As DataView
         Dim NQSBB As DataView
         Dim sqlorder As String = ""
@@ -387,7 +386,7 @@ Public Class EXCELSCRFR2
 
 
         souflag = 0
-        Qsmyrank = 0
+        Qsmyrank = -1
         ' Competition ranking over the view sorted by 总分 descending. Ties share a rank and the
         ' next rank skips ahead. Example: totals 300, 280, 280, 250 give ranks 1, 2, 2, 4.
         For souflag = 0 To QSBB.Count - 1
@@ -407,7 +406,7 @@ Public Class EXCELSCRFR2
         Next
         'nsou*********
         souflag = 0
-        Qsmyrank = 0
+        Qsmyrank = -1
         For flag = 0 To nsoudata.Rows.Count - 1
             ProgressBar1.Value = 30 + (30 / nsoudata.Rows.Count) * flag
             soutotal = 0
@@ -461,7 +460,7 @@ Public Class EXCELSCRFR2
         mypmname = 0
 
         souflag = 0
-        Qsmyrank = 0
+        Qsmyrank = -1
         For souflag = 0 To NQSBB.Count - 1
 
 
@@ -579,14 +578,17 @@ Public Class EXCELSCRFR2
                         ' in DataGridView1's data. The bracketed change is kimdp2 - kimdp1.
                         kimdp1 = kimtoint(kimmydata(zz), nowpmname, DataGridView2.DataSource)
                         kimdp2 = kimtoint(kimmydata(zz), nowpmname, DataGridView1.DataSource)
+                        ' A student without a rank in either exam (absent, or not found) gets no change.
+                        Dim kimchg As String = ""
+                        If Val(kimdp1) > 0 And Val(kimdp2) > 0 Then kimchg = Trim(Str(Val(kimdp2) - Val(kimdp1)))
                         ' Without ranks a cell reads "85/78/(4)". With ranks it reads
                         ' "85(3)/78(7)/(4)": the DataGridView2 score and rank, then the
                         ' DataGridView1 score and rank, then the rank change.
                         If CheckBox2.Checked = False Then
-                            myqsrew.Rows(flag).Item(kimmydata(zz)) = lastscr1 & "/" & nscr1 & "/" & "(" & Trim(Str(Val(kimdp2) - Val(kimdp1))) & ")"
+                            myqsrew.Rows(flag).Item(kimmydata(zz)) = lastscr1 & "/" & nscr1 & "/" & "(" & kimchg & ")"
 
                         Else
-                            myqsrew.Rows(flag).Item(kimmydata(zz)) = lastscr1 & "(" & Trim(kimdp1) & ")" & "/" & nscr1 & "(" & Trim(kimdp2) & ")" & "/" & "(" & Trim(Str(Val(kimdp2) - Val(kimdp1))) & ")"
+                            myqsrew.Rows(flag).Item(kimmydata(zz)) = lastscr1 & "(" & Trim(kimdp1) & ")" & "/" & nscr1 & "(" & Trim(kimdp2) & ")" & "/" & "(" & kimchg & ")"
 
                         End If
                     Next
@@ -620,6 +622,12 @@ Public Class EXCELSCRFR2
         ' ToTable copies the sorted view. Later class filtering only changes what DataGridView3
         ' shows, so Button4 still exports every class.
         COPYDATA = mysouerq.ToTable
+        Exit Sub
+COMPERR:
+        ProgressBar1.Visible = False
+        DataGridView3.DataSource = Nothing
+        COPYDATA = Nothing
+        MsgBox(Err.Description)
     End Sub
     ''' <summary>
     ''' Projects a score sheet onto 姓名, 班别, the chosen subjects as Single, and empty 总分, 均分 and 级名
@@ -728,8 +736,8 @@ Public Class EXCELSCRFR2
 
     ''' <summary>
     ''' Returns, as text, the student's rank in a single subject within MYSOU. Ranking is
-    ''' competition style over scores &gt;= 0, sorted descending. A name that is not found returns
-    ''' "0".
+    ''' competition style over scores &gt;= 0, sorted descending. A name that is not found or has no
+    ''' score returns "0".
     ''' </summary>
     Private Function kimtoint(mykim As String, nameobj As String, MYSOU As DataTable) As String
         On Error Resume Next
@@ -771,7 +779,7 @@ Public Class EXCELSCRFR2
         End With
         Dim myqsm As Integer = 1
         Dim paiming As Integer = 0
-        Dim xj As Single = 0.0
+        Dim xj As Single = -1
         For i = 0 To aaaa.Count - 1
 
             If IsDBNull(aaaa(i)(mykim)) Then
@@ -789,9 +797,8 @@ Public Class EXCELSCRFR2
                         paiming = paiming + myqsm
                         myqsm = 1
                     End If
+                    aaaa(i)("级名") = paiming
                 End If
-
-                aaaa(i)("级名") = paiming
                 If aaaa(i)(mykim) >= 0 Then
                     xj = CDbl(aaaa(i)(mykim))
                 End If
@@ -799,7 +806,7 @@ Public Class EXCELSCRFR2
         Next
         Dim myky As Integer = 0
         For i = 0 To aaaa.Count - 1
-            If aaaa(i)("姓名") = nameobj Then
+            If aaaa(i)("姓名").Equals(nameobj) Then
 
                 myky = aaaa(i)("级名")
 
