@@ -92,7 +92,7 @@ Public Class JSREKE
         Me.XYDCOMM.Items.Clear()
         Dim j2 As Integer = 0
 
-        If Mon >= 2 And Mon <= 7 Then
+        If Mon >= 1 And Mon <= 7 Then
             For j2 = 2020 To YY
                 Me.XYDCOMM.Items.Add(Trim(Str(j2 - 1)) & "-" & Trim(Str(j2)))
             Next j2
@@ -116,10 +116,11 @@ Public Class JSREKE
         Dim XND As String = Trim(XYDCOMM.Text)
         Dim XQ As String = Trim(xqcass.Text)
         Me.DataGridView1.DataSource = Nothing
+        CHMYDESTRID = 0
         If RadioButton1.Checked = True Then
             my_sql = "SELECT ID,学年度,学期,班别,姓名,科目,节数,类型 FROM JCBW2 where 学年度='" & XND & "' AND 学期='" & XQ & "' AND 班别='" & mynej & "'"
         Else
-            my_sql = "SELECT ID,学年度,学期,班别,姓名,科目,节数,类型 FROM JCBW2 where 学年度='" & XND & "' AND 学期='" & XQ & "' AND 姓名='" & Trim(Me.JSNAME.Text) & "'"
+            my_sql = "SELECT ID,学年度,学期,班别,姓名,科目,节数,类型 FROM JCBW2 where 学年度='" & XND & "' AND 学期='" & XQ & "' AND 姓名='" & Replace(Trim(Me.JSNAME.Text), "'", "''") & "'"
         End If
 
         Dim ZSJS As Integer = 0
@@ -166,7 +167,7 @@ Public Class JSREKE
                     Dim ln = adonej.Rows(i)("少排节数")
                     Dim dx = adonej.Rows(i)("已排节数")
                     my_sql = "INSERT INTO JCBW2 (学年度,学期,班别,姓名,科目,类型,节数,少排节数,已排节数)VALUES ('" & XND & "','第二学期','" & mynej & "','" _
-                    & JSSHNAME & "','" & SHKMNAME & "'," & SHKMCASS & "," & SHKMINT & "," & ln & "," & dx & ")"
+                    & Replace(JSSHNAME, "'", "''") & "','" & Replace(SHKMNAME, "'", "''") & "'," & SHKMCASS & "," & SHKMINT & "," & ln & "," & dx & ")"
                     Call INSERTTABLE(my_sql, SQLDATACONNSTRING)
                 Next
                 Call LOADDATA()
@@ -207,7 +208,12 @@ Public Class JSREKE
         If q = vbNo Then
             Exit Sub
         End If
-        Dim SNUM As Integer = Trim(SKCOUN.Text)
+        Dim SNUM As Integer = 0
+        If Integer.TryParse(Trim(SKCOUN.Text), SNUM) = False Then
+            MsgBox("请录入排课节数")
+            Exit Sub
+        End If
+        Dim ADDERR As Boolean = False
         Dim SCASS As Integer = 0
         If CheckBox1.Checked = True Then
             SCASS = 1
@@ -219,19 +225,26 @@ Public Class JSREKE
                 If IsDBNull(DataGridView2.Rows(i).Cells("班级").Value) = False Then
                     BJNAME = Trim(DataGridView2.Rows(i).Cells("班级").Value)
                     mynej = Trim(NEJBOX.Text) & BJNAME
-                    my_sql = "SELECT 姓名 FROM JCBW2 where 班别='" & mynej & "' AND 科目='" & KMN & "' AND 学年度='" & XND & "' AND 学期='" & XQ & "'"
+                    my_sql = "SELECT 姓名 FROM JCBW2 where 班别='" & mynej & "' AND 科目='" & Replace(KMN, "'", "''") & "' AND 学年度='" & XND & "' AND 学期='" & XQ & "'"
                     adonej = READTABLE(my_sql, SQLDATACONNSTRING)
                     If adonej.Rows.Count = 0 Then
                         my_sql = "INSERT INTO JCBW2 (学年度,学期,班别,姓名,科目,类型,节数,少排节数)VALUES ('" & XND & "','" & XQ & "','" & mynej & "','" _
-                         & JSN & "','" & KMN & "'," & SCASS & "," & SNUM & "," & SNUM & ")"
-                        If INSERTTABLE(my_sql, SQLDATACONNSTRING) = True Then
+                         & Replace(JSN, "'", "''") & "','" & Replace(KMN, "'", "''") & "'," & SCASS & "," & SNUM & "," & SNUM & ")"
+                        If INSERTTABLE(my_sql, SQLDATACONNSTRING) = False Then
+                            ADDERR = True
                         End If
+                    Else
+                        ADDERR = True
                     End If
                 End If
             End If
         Next i
-        Call UPJSCOUN(JSN)
-        MsgBox("新增任课信息成功")
+        Call UPJSCOUN(Replace(JSN, "'", "''"))
+        If ADDERR = True Then
+            MsgBox("部分任课信息新增失败")
+        Else
+            MsgBox("新增任课信息成功")
+        End If
         Call LOADDATA()
         For i = 0 To DataGridView2.Rows.Count - 1
             DataGridView2.Rows(i).Cells("选择").Value = False
@@ -288,7 +301,11 @@ Public Class JSREKE
         If r = vbNo Then
             Exit Sub
         End If
-        Dim CNUM As Integer = Trim(SKCOUN.Text)
+        Dim CNUM As Integer = 0
+        If Integer.TryParse(Trim(SKCOUN.Text), CNUM) = False Then
+            MsgBox("请录入排课节数")
+            Exit Sub
+        End If
         Dim CCASS As Integer = 0
         If CheckBox1.Checked = True Then
             CCASS = 1
