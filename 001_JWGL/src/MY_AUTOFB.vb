@@ -91,7 +91,7 @@ Public Class MY_AUTOFB
             STRARR(jj) = Trim(NEWTAB.Columns(jj).ColumnName)
         Next
         Dim isname1 As Boolean = False
-        For i As Integer = 0 To NEWTAB1.Columns.Count - 1
+        For i As Integer = 0 To NEWTAB.Columns.Count - 1
             If STRARR(i) = "班别" Then
                 isname1 = True
                 Exit For
@@ -113,7 +113,7 @@ Public Class MY_AUTOFB
         For x1 As Integer = 0 To headname.Length - 1
 
             isname = False
-            For jj As Integer = 0 To NEWTAB1.Columns.Count - 1
+            For jj As Integer = 0 To NEWTAB.Columns.Count - 1
                 If Trim(STRARR(jj)) = Trim(headname(x1)) Then
                     isname = True
                     Exit For
@@ -227,6 +227,7 @@ Public Class MY_AUTOFB
         Dim dv1 As New DataView(loaddatatab)
 
         DataGridView1.DataSource = loaddatatab
+        DataGridView1.Columns("标记").Visible = False
     End Sub
 
     ''' <summary>
@@ -310,47 +311,17 @@ Public Class MY_AUTOFB
     End Sub
 
     Public Sub FB1(xsname() As String)
-        ' Class size comes from Double division stored as Integer, so it rounds. For 50 students
-        ' in 6 classes, 8.33 becomes 8: classes 1 to 5 get 8 each and class 6 takes the remaining
-        ' 10.
-        Dim sum As Integer = (xsname.Length / CInt(TextBox1.Text)) '分班后每班总数
-        Dim a As Integer = 1
-        Dim shu As Integer = 0
-
+        ' The shuffled students are dealt to the classes in turn, so class sizes differ by at most
+        ' one. For 50 students in 6 classes, classes 1 and 2 get 9 students and the others 8.
         Dim NEWXSNAME() As String = FOOP(xsname)
 
         For i As Integer = 0 To xsname.Length - 1
-
-            ' The last class takes everything from (a - 1) * sum to the end, absorbing the
-            ' rounding remainder.
-            If a = CInt(TextBox1.Text) Then
-                If i >= (a - 1) * sum And i < xsname.Length Then
-                    For j As Integer = 0 To loaddatatab.Rows.Count - 1
-                        If Trim(loaddatatab.Rows(j).Item("标记")) = Trim(NEWXSNAME(i)) Then
-                            loaddatatab.Rows(j).Item("班别") = Trim(ComboBox1.Text) & "(" & Trim(Str(a)) & ")"
-                            shu = shu + 1
-                        End If
-                    Next
+            Dim a As Integer = (i Mod CInt(TextBox1.Text)) + 1 '分班后的班号
+            For j As Integer = 0 To loaddatatab.Rows.Count - 1
+                If Trim(loaddatatab.Rows(j).Item("标记")) = Trim(NEWXSNAME(i)) Then
+                    loaddatatab.Rows(j).Item("班别") = Trim(ComboBox1.Text) & "(" & Trim(Str(a)) & ")"
                 End If
-            Else
-                If i >= (a - 1) * sum And i < sum * a Then
-
-                    For j As Integer = 0 To loaddatatab.Rows.Count - 1
-                        If Trim(loaddatatab.Rows(j).Item("标记")) = Trim(NEWXSNAME(i)) Then
-                            loaddatatab.Rows(j).Item("班别") = Trim(ComboBox1.Text) & "(" & Trim(Str(a)) & ")"
-                            shu = shu + 1
-                        End If
-                    Next
-
-                End If
-                If shu = sum Then
-                    shu = 0
-                    a = a + 1
-                End If
-
-
-            End If
-
+            Next
         Next
     End Sub
 
