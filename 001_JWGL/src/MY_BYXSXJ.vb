@@ -23,6 +23,7 @@ Partial Friend Class MY_BYXSXJ
 
         Call trimtext()
         PRINTDATATAB = Nothing
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         ' Class key is grade text plus class text, e.g. "初三" and "(1)" give "初三(1)", the form 班别
         ' holds and the Excel import expects.
@@ -30,8 +31,10 @@ Partial Friend Class MY_BYXSXJ
         If Trim(TextBox1.Text) = "" Then
             Exit Sub
         End If
-        ' The year box must hold a whole number, because it is converted implicitly here.
-        newyear = Trim(TextBox1.Text)
+        ' A year box that does not hold a whole number leaves the list empty.
+        If Not Integer.TryParse(Trim(TextBox1.Text), newyear) Then
+            Exit Sub
+        End If
         ' 类别=1 is the second XSLB item, 毕业生, so only graduated students are listed.
         my_sql = "SELECT * FROM XSXJ WHERE 班别='" & SqlText(mynej) & "' AND 类别=1 AND 毕业时间=" & newyear & "  ORDER BY ID ASC"
         Dim mytab As DataTable = READTABLE(my_sql, SQLDATACONNSTRING)
@@ -125,9 +128,8 @@ Partial Friend Class MY_BYXSXJ
         MY_ADD.Enabled = False
         MY_DELE.Enabled = False
         MY_CLEA.Enabled = True
-        Call ADDTYBT(True)
-        ' Runs after ADDTYBT, so the fields are emptied even though the destination box is now
-        ' enabled.
+        Call ADDTYBT1(True)
+        ' Runs after ADDTYBT1, so the unlocked fields start empty.
         Call trimtext()
     End Sub
 
@@ -216,6 +218,7 @@ Partial Friend Class MY_BYXSXJ
                     .Item("父母") = Trim(xsyz.Text)
                     .Item("电话") = Trim(XSTC.Text)
                     .Item("类别") = 1
+                    .Item("毕业时间") = myyear
                     If Not IsDBNull(xsimage.Image) Then
                         .Item("相片") = imagegobyte(xsimage.Image)
                     End If
@@ -262,15 +265,14 @@ Partial Friend Class MY_BYXSXJ
     End Sub
 
     ''' <summary>
-    ''' Looks the student up by class, name, graduated status and year, not by node key. With two
-    ''' equal names the first row returned is shown.
+    ''' Looks the graduate up by the ID in the node key, so each of two equal names shows its own
+    ''' record.
     ''' </summary>
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Dim e_node As System.Windows.Forms.TreeNode
         e_node = e.Node
-        Dim nineyear As Integer = Trim(TextBox1.Text)
         PRINTDATATAB = Nothing
-        my_sql = "SELECT * FROM XSXJ WHERE 班别='" & SqlText(mynej) & "' AND 姓名='" & SqlText(Trim(e_node.Text)) & "' AND 类别=1 AND 毕业时间=" & nineyear
+        my_sql = "SELECT * FROM XSXJ WHERE ID=" & Val(Mid(e_node.Name, 8)) & " AND 类别=1"
         On Error Resume Next
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then
@@ -479,8 +481,9 @@ Partial Friend Class MY_BYXSXJ
         CommonDialog1Open.Filter = "JPG文件|*.JPG|BMP文件|*.BMP|PNG文件|*.PNG|Icon文件|*.ICO"
         If CommonDialog1Open.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If CommonDialog1Open.FileName <> "" Then
-                ' The file stays open while this image is in use.
-                xsimage.Image = Image.FromFile(CommonDialog1Open.FileName, False)
+                Using tmp As Image = Image.FromFile(CommonDialog1Open.FileName, False)
+                    xsimage.Image = New Bitmap(tmp)
+                End Using
             End If
         End If
         CommonDialog1Open.Dispose()
@@ -577,7 +580,7 @@ Partial Friend Class MY_BYXSXJ
             Next y
             Dim exitbl As Boolean = False
             Dim yys As Integer
-            For yys = 0 To ROWYEAR.Columns.Count - 1
+            For yys = 0 To mytable.Columns.Count - 1
                 If BBST(yys) = "班别" Then
                     exitbl = True
                     Exit For
@@ -595,7 +598,7 @@ Partial Friend Class MY_BYXSXJ
             Dim datatime, yuys, ULLO As Integer
             For yuys = 0 To TYNEJ.Length - 1
                 exitbl = False
-                For datatime = 0 To ROWYEAR.Columns.Count - 1
+                For datatime = 0 To mytable.Columns.Count - 1
                     If Trim(BBST(datatime)) = Trim(TYNEJ(yuys)) Then
                         exitbl = True
                         Exit For
@@ -642,7 +645,11 @@ Partial Friend Class MY_BYXSXJ
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         mynej = Trim(CoBKIM.Text) & Trim(objpbj.Text)
-        Dim gmyear As Integer = Trim(TextBox1.Text)
+        Dim gmyear As Integer
+        If Not Integer.TryParse(Trim(TextBox1.Text), gmyear) Then
+            MsgBox("请输入正确的毕业年份")
+            Exit Sub
+        End If
         my_sql = "SELECT 班别,姓名,性别,出生,父母,电话,住址,毕业时间,毕业去向 FROM XSXJ WHERE 班别='" & SqlText(mynej) & "' AND 类别=1 AND 毕业时间=" & gmyear
         Dim mytab As DataTable = READTABLE(my_sql, SQLDATACONNSTRING)
         If mytab.Rows.Count = 0 Then
@@ -675,7 +682,11 @@ Partial Friend Class MY_BYXSXJ
         ' last selection or cancel.
         If CheckBox1.Checked Then
             mynej = Trim(CoBKIM.Text) & Trim(objpbj.Text)
-            Dim gmyear As Integer = Trim(TextBox1.Text)
+            Dim gmyear As Integer
+            If Not Integer.TryParse(Trim(TextBox1.Text), gmyear) Then
+                MsgBox("请输入正确的毕业年份")
+                Exit Sub
+            End If
             my_sql = "SELECT * FROM XSXJ WHERE 班别='" & SqlText(mynej) & "' AND 类别=1 AND 毕业时间=" & gmyear
             PRINTDATATAB = READTABLE(my_sql, SQLDATACONNSTRING)
         End If
