@@ -27,7 +27,10 @@ Friend Class MY_BYXSXJLIST
         Dim taddchilde As TreeNode
         Dim myID_STR_name As String
         Dim i As Integer
-        Dim mybnf As Integer = CInt(Trim(TextBox1.Text))
+        Dim mybnf As Integer
+        If Not Integer.TryParse(Trim(TextBox1.Text), mybnf) Then
+            Exit Sub
+        End If
         ' Single quotes are doubled to keep the class text inside its SQL literal. The year is
         ' inserted as an integer.
         my_sql = "SELECT * FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 类别=1 AND 毕业时间=" & mybnf & "  ORDER BY ID ASC"
@@ -118,16 +121,21 @@ Friend Class MY_BYXSXJLIST
         ID_STR = 0
         Dim odjnode As TreeNode
         odjnode = e.Node
-        Dim mybnf As Integer = CInt(Trim(TextBox1.Text))
 
         PRINTDATATAB = Nothing
-        ' The student is matched by name within class and year. On duplicate names, only the first
-        ' row is shown.
-        my_sql = "SELECT * FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 姓名='" & Replace(Trim(odjnode.Text), "'", "''") & "' AND 类别=1 AND 毕业时间=" & mybnf
+        ' The student is found by the ID in the node key, so each of two equal names shows its own
+        ' row.
+        my_sql = "SELECT * FROM XSXJ WHERE ID=" & Val(Mid(odjnode.Name, 8)) & " AND 类别=1"
 
         ' From here on, a failing query or grid step is skipped and the remaining steps still run.
         On Error Resume Next
+        adonej = Nothing
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
+        If (adonej Is Nothing) Then
+            Call trimtext()
+            Call ADDTYBT(False)
+            Exit Sub
+        End If
         If (adonej.Rows.Count <> 0) Then
             typedata(adonej)
             ' Remembered so that tree11 can reselect this student after a rebuild.
