@@ -73,9 +73,9 @@ Public Class MY_BZR
         Dim mtimeY As Integer = nowtime.Year
         Dim mtimeM As Integer = nowtime.Month
         XYDCOMM.Items.Clear()
-        ' From February to July the current year is treated as the end of the school year. In
+        ' From January to July the current year is treated as the end of the school year. In
         ' March 2024 the last item is "2023-2024"; in October 2024 it is "2024-2025".
-        If mtimeM >= 2 And mtimeM <= 7 Then
+        If mtimeM >= 1 And mtimeM <= 7 Then
             For tmj = 2020 To mtimeY
                 XYDCOMM.Items.Add(Trim(Str(tmj - 1)) & "-" & Trim(Str(tmj)))
             Next
@@ -169,9 +169,9 @@ Public Class MY_BZR
         ' Girls are derived as total minus boys. For example, 40 students with 22 boys gives 18
         ' girls.
         Dim MY_GIRL As Integer = MY_ALL - MY_BOY
-        ' An entry is refused whenever the boy count or the total is zero. A class with only girls
-        ' is refused too.
-        If MY_BOY = 0 Or MY_ALL = 0 Then
+        ' An entry is refused whenever the total is zero. A class with only girls
+        ' is accepted.
+        If MY_ALL = 0 Then
             MsgBox("所选择班级人数为0，下次再新增加!")
             Exit Sub
         End If
