@@ -37,10 +37,10 @@ Public Class MY_JSHUJI
         YY = thisdatetime.Year
         MM = thisdatetime.Month
         XYDCOMM.Items.Clear()
-        ' Months 2 to 7 belong to the school year that began the previous calendar year. For
+        ' Months 1 to 7 belong to the school year that began the previous calendar year. For
         ' example, March 2024 ends the list with "2023-2024", while September 2024 ends it with
         ' "2024-2025". The list always starts from 2020.
-        If MM >= 2 And MM <= 7 Then
+        If MM >= 1 And MM <= 7 Then
             For j As Integer = 2020 To YY
                 XYDCOMM.Items.Add(Trim(Str(j - 1)) + "-" + Trim(Str(j)))
             Next
@@ -81,6 +81,7 @@ Public Class MY_JSHUJI
         my_sql = "SELECT ID,学年度,学期,姓名,奖名,等级,时间 " _
             & " FROM HUJITAB where 学年度='" & SQLSTR(xymyy) & "' AND 学期='" & SQLSTR(xqcas) _
             & "' AND 类别='" & my_leibie & "'"
+        CHMYDESTRID = 0
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then
             DataGridView1.DataSource = adonej
@@ -117,6 +118,10 @@ Public Class MY_JSHUJI
         End If
         my_sql = "SELECT ID,姓名 FROM JSDATA where 姓名='" & SQLSTR(Trim(JSNAME.Text)) & "'"
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
+        If adonej.Rows.Count = 0 Then
+            MsgBox("教师名单中没有该教师")
+            Exit Sub
+        End If
         ' The teacher's ID is stored in the 学生ID column. When names repeat, the first match is
         ' used.
         JSIDSTR = adonej.Rows(0)("ID")
