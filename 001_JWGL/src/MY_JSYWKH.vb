@@ -52,9 +52,9 @@ Partial Public Class MY_JSYWKH
         Dim NOW_year As Integer = NOW_D.Year
         Dim NOW_month As Integer = NOW_D.Month
         XYDCOMM.Items.Clear()
-        ' From February to July the current school year began the previous calendar year. In March
+        ' From January to July the current school year began the previous calendar year. In March
         ' 2024 the last entry is "2023-2024"; in September 2024 it is "2024-2025".
-        If NOW_month >= 2 And NOW_month <= 7 Then
+        If NOW_month >= 1 And NOW_month <= 7 Then
             For SE As Integer = 2020 To NOW_year
                 ' Str puts a leading space before positive numbers, which is why each part is
                 ' trimmed.
