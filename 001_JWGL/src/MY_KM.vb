@@ -101,9 +101,9 @@ Friend Class MY_KM
             Dim myid
             Dim boot_sql As String
             boot_sql = "ALTER TABLE XSQS DROP COLUMN " & mynej
-            ' VB's And evaluates both sides, so the column drop runs even when the KM delete
+            ' AndAlso skips the column drop when the KM delete
             ' fails.
-            If INSERTTABLE(my_sql, SQLDATACONNSTRING) = True And ALTERTABLEBOOT(boot_sql, SQLDATACONNSTRING) = True Then
+            If INSERTTABLE(my_sql, SQLDATACONNSTRING) = True AndAlso ALTERTABLEBOOT(boot_sql, SQLDATACONNSTRING) = True Then
                 ' Moves the reselect key to the previous node. For the first node PrevNode is
                 ' Nothing, this line is skipped, and ID_STR_loca becomes "", so the last node is
                 ' selected instead.
@@ -145,6 +145,10 @@ Friend Class MY_KM
             MsgBox("科目不能有$符号")
             Exit Sub
         End If
+        If Not IsNumeric(Trim(Text1.Text)) Then
+            MsgBox("满分必须是数字")
+            Exit Sub
+        End If
         Dim qnjstr As String
         qnjstr = Mid(Trim(Text2.Text), 1, 2)
         If MY_addiw = True Then '增加的时候
@@ -171,7 +175,7 @@ Friend Class MY_KM
             boot_sql = "ALTER TABLE XSQS ADD " & qnjstr & " float null "
 
 
-            If INSERTTABLE(my_sql, SQLDATACONNSTRING) = True And INSERTTABLE(boot_sql, SQLDATACONNSTRING) = False Then
+            If INSERTTABLE(my_sql, SQLDATACONNSTRING) = True AndAlso INSERTTABLE(boot_sql, SQLDATACONNSTRING) = False Then
                 my_sql = "SELECT * FROM KM WHERE 科目='" & Replace(qnjstr, "'", "''") & "'"
                 Dim tdtabletree As DataTable
                 tdtabletree = READTABLE(my_sql, SQLDATACONNSTRING)
