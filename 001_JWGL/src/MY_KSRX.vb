@@ -135,8 +135,6 @@ Friend Class MY_KSRX
     End Sub
 
     Private Sub MY_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MY_SAVE.Click
-        Text2.Enabled = False
-
         If Trim(Text2.Text) = "" Then
             MsgBox("没有输入考试类型")
             Exit Sub
@@ -161,6 +159,7 @@ Friend Class MY_KSRX
             End If
         Next
         adonej.Dispose()
+        Text2.Enabled = False
 
         If MY_addiw = True Then
 
