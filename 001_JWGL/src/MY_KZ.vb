@@ -119,7 +119,6 @@ Partial Friend Class MY_KZ
     End Sub
 
     Private Sub MY_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MY_SAVE.Click
-        Text2.Enabled = False
         If Trim(Text2.Text) = "" Then
             MsgBox("没有输入科组")
             Exit Sub
@@ -140,6 +139,7 @@ Partial Friend Class MY_KZ
             End If
         Next
         adonej.Dispose()
+        Text2.Enabled = False
         ' True after Add and False after Edit; it decides between INSERT and UPDATE.
         If MY_addiw = True Then
             ' Single quotes are doubled so the name stays one SQL string literal.
