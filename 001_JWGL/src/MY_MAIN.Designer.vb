@@ -445,7 +445,7 @@ Partial Class MY_MAIN
         'ToolStripMenuItem1
         '
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.ToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(253, 24)
         Me.ToolStripMenuItem1.Text = "单科录入成绩"
         '
@@ -558,7 +558,7 @@ Partial Class MY_MAIN
         '全校课表查询ToolStripMenuItem
         '
         Me.全校课表查询ToolStripMenuItem.Name = "全校课表查询ToolStripMenuItem"
-        Me.全校课表查询ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.全校课表查询ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
         Me.全校课表查询ToolStripMenuItem.Size = New System.Drawing.Size(247, 24)
         Me.全校课表查询ToolStripMenuItem.Text = "全校课表查询"
         '
@@ -653,7 +653,7 @@ Partial Class MY_MAIN
         '教师业务考核权重参数ToolStripMenuItem
         '
         Me.教师业务考核权重参数ToolStripMenuItem.Name = "教师业务考核权重参数ToolStripMenuItem"
-        Me.教师业务考核权重参数ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.教师业务考核权重参数ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.W), System.Windows.Forms.Keys)
         Me.教师业务考核权重参数ToolStripMenuItem.Size = New System.Drawing.Size(278, 24)
         Me.教师业务考核权重参数ToolStripMenuItem.Text = "教师业务考核权重参数"
         '
