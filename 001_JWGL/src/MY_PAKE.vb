@@ -1073,6 +1073,9 @@ Public Class MY_PAKE
                 Next
             Next
         Next
+        If o1 = "" Then
+            Exit Sub
+        End If
         Dim k1 As Integer = o1.Length
         If Mid(o1, k1, 1) = "," Then
             o1 = Mid(o1, 1, k1 - 1)
