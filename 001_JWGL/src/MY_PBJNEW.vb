@@ -57,14 +57,22 @@ Friend Class MY_PBJNEW
 		Text2.Enabled = False
 		If Trim(Text2.Text) = "" Then
 			MsgBox("没有输入班数")
+			Text2.Enabled = True
 			Exit Sub
 		Else
 			' The trimmed text converts to Integer, e.g. " 60 " gives 60.
-			xiaoshu = Trim(Text2.Text)
+			Try
+				xiaoshu = Trim(Text2.Text)
+			Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+				MsgBox("班数必须是整数")
+				Text2.Enabled = True
+				Exit Sub
+			End Try
 			If MY_addiw Then
 				my_sql = "INSERT INTO PBJ (班数)VALUES (" & xiaoshu & ")"
 				If INSERTTABLE(my_sql, SQLDATACONNSTRING) Then
 					MsgBox("新增 班数 成功", MsgBoxStyle.OkOnly, "成功存库")
+					LOADTYPE()
 				Else
 					MsgBox("新增 班数 不成功", MsgBoxStyle.OkOnly, "错误")
 				End If
