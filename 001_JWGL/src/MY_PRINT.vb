@@ -42,7 +42,7 @@ Public Class MY_PRINT
             If adonej.Rows.Count <> 0 Then
                 Dim I As Integer
                 For I = 0 To adonej.Rows.Count - 1
-                    CoBKIM.Items.Add(Trim(CStr(adonej.Rows(I).Item("年级"))))
+                    If Not IsDBNull(adonej.Rows(I).Item("年级")) Then CoBKIM.Items.Add(Trim(CStr(adonej.Rows(I).Item("年级"))))
                 Next I
             End If
             If Not IsDBNull(adonej.Rows(0).Item("年级")) Then
@@ -89,9 +89,12 @@ Public Class MY_PRINT
         End If
         If RB2.Checked = True Then
             mynej = Trim(CoBKIM.Text) & Trim(objpbj.Text)
-            ' CInt throws on empty or non-numeric year text, whereas the row-height box goes
+            ' Empty or non-numeric year text is reported and stops the query, whereas the row-height box goes
             ' through Val and falls back to 0.
-            mynNYEAR = CInt(Trim(TextBox1.Text))
+            If Not Integer.TryParse(Trim(TextBox1.Text), mynNYEAR) Then
+                MsgBox("请输入正确的毕业年份")
+                Exit Sub
+            End If
             my_sql = "SELECT 班别,姓名,性别,出生,父母,电话,住址,毕业时间,毕业去向 FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 类别=1 AND 毕业时间=" & CStr(mynNYEAR)
             mydatatable = READTABLE(my_sql, SQLDATACONNSTRING)
             If mydatatable.Rows.Count = 0 Then
