@@ -7,8 +7,8 @@ Public Class MY_REPORT
     End Sub
 
     Private Sub MY_REPORT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ReportViewer2.Width = Me.Width - 5
-        ReportViewer2.Height = Me.Height - 5
+        ReportViewer2.Width = Me.ClientSize.Width - ReportViewer2.Left - 5
+        ReportViewer2.Height = Me.ClientSize.Height - ReportViewer2.Top - 5
         Me.ReportViewer2.LocalReport.DataSources.Clear()
         Me.ReportViewer2.RefreshReport()
         Dim datatable As New Microsoft.Reporting.WinForms.ReportDataSource
@@ -98,8 +98,8 @@ Public Class MY_REPORT
     End Sub
 
     Private Sub MY_REPORT_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        ' Keeps the viewer 5 pixels smaller than the form in each direction.
-        ReportViewer2.Width = Me.Width - 5
-        ReportViewer2.Height = Me.Height - 5
+        ' Keeps the viewer 5 pixels inside the form's client area on the right and bottom.
+        ReportViewer2.Width = Me.ClientSize.Width - ReportViewer2.Left - 5
+        ReportViewer2.Height = Me.ClientSize.Height - ReportViewer2.Top - 5
     End Sub
 End Class
