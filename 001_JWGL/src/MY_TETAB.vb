@@ -184,8 +184,6 @@ Friend Class MY_TETAB
     End Sub
     Private Sub MY_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MY_SAVE.Click
 
-        Text2.Enabled = False
-
         If Trim(Text2.Text) = "" Then
 
             MsgBox("没有输入特种课", MsgBoxStyle.OkOnly)
@@ -219,6 +217,7 @@ Friend Class MY_TETAB
 
         adonej.Dispose()
 
+        Text2.Enabled = False
 
         If MY_addiw Then
             '录入新数据的时候
