@@ -93,6 +93,7 @@ Partial Class MY_USE
         If MsgBox("是否删除" & mynej & "本记录", MsgBoxStyle.YesNo, "删除") = MsgBoxResult.Yes Then
             My_sql = "DELETE FROM USEM WHERE ID=" & ID_STR
             If INSERTTABLE(My_sql, SQLDATACONNSTRING) Then
+                id_str_loca_prev = ""
                 id_str_loca_prev = (TreeView1.Nodes.Item(ID_STR_loca)).PrevNode.Name
                 ID_STR_loca = Trim(id_str_loca_prev)
                 MsgBox("成功删除")
@@ -115,7 +116,6 @@ Partial Class MY_USE
 	
 	Private Sub MY_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MY_SAVE.Click
         Dim i As Integer
-        Text2.Enabled = False : Text1.Enabled = False
         i = 1
         If RadioButton1.Checked = True Then
             i = 1
@@ -161,6 +161,7 @@ Partial Class MY_USE
                 MsgBox("编辑数据不能更新远程题库", , "错误")
             End If
         End If
+        Text2.Enabled = False : Text1.Enabled = False
         MY_SAVE.Enabled = False
         tree11()
     End Sub
@@ -169,7 +170,7 @@ Partial Class MY_USE
         Dim Node As TreeNode
         Node = e.Node
         mynej = Node.Text
-        my_sql = "SELECT * FROM USEM WHERE NAME='" & Replace(mynej, "'", "''") & "'"
+        my_sql = "SELECT * FROM USEM WHERE ID=" & Mid(Node.Name, 8)
         Dim dtable As DataTable
         dtable = READTABLE(my_sql, SQLDATACONNSTRING)
         If dtable.Rows.Count <> 0 Then
