@@ -72,10 +72,10 @@ Public Class MY_XSCHUFA
 
             XYDCOMM.Items.Clear()
 
-            ' February to July belong to the school year that began the previous autumn. In May
+            ' January to July belong to the school year that began the previous autumn. In May
             ' 2024 the last item is "2023-2024"; in September 2024 it is "2024-2025". Both lists
             ' start from 2020.
-            If (MY_mymonth >= 2) And (MY_mymonth <= 7) Then '今年的2月-7月，到去年的2--7月
+            If (MY_mymonth >= 1) And (MY_mymonth <= 7) Then '今年的1月-7月，到去年的1--7月
 
 
 
@@ -211,8 +211,11 @@ Public Class MY_XSCHUFA
         If INSERTTABLE(my_sql, SQLDATACONNSTRING) Then
 
             MsgBox("数据成功更新", , "成功")
-            ' Updates the grid in place instead of reloading, so CHMYINDEX must still point to the
-            ' row with CHMYDESTRID.
+            ' Updates the grid in place instead of reloading, in the row with CHMYDESTRID (a header
+            ' click may have sorted the grid since it was picked).
+            For Each r As DataGridViewRow In DataGridView1.Rows
+                If r.Cells("ID").Value = CHMYDESTRID Then CHMYINDEX = r.Index
+            Next
             DataGridView1.Rows(CHMYINDEX).Cells("处分内容").Value = Trim(hujiname.Text)
             DataGridView1.Rows(CHMYINDEX).Cells("处分等级").Value = Trim(dengji.Text)
             DataGridView1.Rows(CHMYINDEX).Cells("处分时间").Value = Trim(hutime.Text)
@@ -226,12 +229,11 @@ Public Class MY_XSCHUFA
 
 
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
-        CHMYINDEX = e.RowIndex
         ' A header click gives -1; the earlier selection values are kept.
-        If (CHMYINDEX = -1) Then
-            CHMYINDEX = 0
+        If (e.RowIndex = -1) Then
             Exit Sub
         End If
+        CHMYINDEX = e.RowIndex
         CHMYNAMESTR = Trim(DataGridView1.Rows(CHMYINDEX).Cells("姓名").Value.ToString)
         CHMYDESTR = Trim(DataGridView1.Rows(CHMYINDEX).Cells("处分时间").Value.ToString)
         ' The text is converted to the Integer field.
