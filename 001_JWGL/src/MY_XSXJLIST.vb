@@ -111,12 +111,13 @@ Partial Friend Class MY_XSXJLIST
         Dim node As TreeNode = e.Node
         Dim i As Integer
 
-        ' The row is found by class and name, not by ID. With two same-named students in a class,
-        ' the first row returned is shown.
-        my_sql = "SELECT * FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 姓名='" & Replace(Trim(node.Text), "'", "''") & "' AND 类别=0"
+        ' The row is found by the ID in the node key, so each of two same-named students in a class
+        ' shows its own row.
+        my_sql = "SELECT * FROM XSXJ WHERE ID=" & Val(Mid(node.Name, 8)) & " AND 类别=0"
 
         On Error Resume Next
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
+        If adonej Is Nothing Then adonej = New DataTable
         If adonej.Rows.Count <> 0 Then
             typedata(adonej)
             ' Kept so tree11 can reselect this student after a rebuild.
