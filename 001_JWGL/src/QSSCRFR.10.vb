@@ -303,7 +303,7 @@ Partial Public Class QSSCRFR
             Next
             Dim ik As Integer
             For ik = 0 To AllowedTypeTab.Rows.Count - 1
-                ProgressBar1.Value = 70 + 25 * iy / (OBJPB.Items.Count + 1)
+                ProgressBar1.Value = 70 + 25 * ik / (AllowedTypeTab.Rows.Count + 1)
                 Dim kmmc As String = Trim(AllowedTypeTab.Rows(ik)("科目"))
                 Dim man As String = Trim(AllowedTypeTab.Rows(ik)("满分"))
                 Dim fieldnamesstring() As String = New String(publdatatab.Columns.Count) {}
@@ -684,7 +684,7 @@ Partial Public Class QSSCRFR
             '---------------------------------------------------------------
             Dim ik As Integer
             For ik = 0 To allchecktksdt.Rows.Count - 1
-                ProgressBar1.Value = 70 + 25 * obb / (OBJPB.Items.Count + 1)
+                ProgressBar1.Value = 70 + 25 * ik / (allchecktksdt.Rows.Count + 1)
                 Dim kmname As String = Trim(allchecktksdt.Rows(ik).Item("科目"))
                 Dim kmfz As String = Trim(allchecktksdt.Rows(ik).Item("满分"))
                 '----------------------------------------------------------------------------
