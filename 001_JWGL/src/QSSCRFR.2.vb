@@ -81,6 +81,7 @@ Partial Class QSSCRFR
         Catch ex As System.Exception
             MsgBox(ex.Message)
             olecon.Close()
+            Return ""
         End Try
         ' Only the name in the first listed row is returned.
         Return schemaTable.Rows(0)("TABLE_NAME")
