@@ -145,15 +145,14 @@ Partial Public Class QSSCRFR
             CLsta(1, 0) = "实考人数"
             Dim SKRS As Integer = 0
             CLsta(2, 0) = "总  分"
-            Dim zzzf As Integer = 0
+            Dim zzzf As Double = 0
 
             For I = 1 To kimcoun
                 For I_kj = 0 To myclasst.Rows.Count - 1
                     ' A negative value marks a score as not sat and is left out of SKRS and the
                     ' total. An empty cell reads as 0 through Val and counts as sat.
                     If Val(myclasst.Rows(I_kj)(table(I)).ToString) >= 0 Then
-                        ' zzzf is an Integer, so each sum with the Double from Val is rounded back
-                        ' to a whole number, and fractional scores do not add up exactly.
+                        ' zzzf is a Double, so fractional scores from Val add up without rounding.
                         zzzf = zzzf + Val(myclasst.Rows(I_kj)(table(I)).ToString)
                         SKRS = SKRS + 1
                     End If
@@ -178,9 +177,9 @@ Partial Public Class QSSCRFR
                 sum_two = 0
                 For I_kj = 0 To myclasst.Rows.Count - 1
                     If Val(myclasst.Rows(I_kj)(table(I)).ToString) >= 0 Then
-                        ' The deviation is taken from zzzf divided by the full row count, while
-                        ' the sum is divided by SKRS. The two agree only when no row is negative.
-                        sum_two = sum_two + (Val(myclasst.Rows(I_kj)(table(I)).ToString) - zzzf / myclasst.Rows.Count) ^ 2
+                        ' The deviation is taken from zzzf divided by SKRS, the same count that
+                        ' divides the sum.
+                        sum_two = sum_two + (Val(myclasst.Rows(I_kj)(table(I)).ToString) - zzzf / SKRS) ^ 2
                     End If
                 Next
             Next
