@@ -84,7 +84,7 @@ Partial Public Class QSSCRFR
             Next
         Next
         ' Rounded to 2 decimals. For example, 9,850 marks points over 120 marks gives 82.08.
-        If ge <> 0 Then ALL_PJF = Math.Round(SUM / ge, 2)
+        If ge <> 0 Then ALL_PJF = Math.Round(SUM / ge, 2) Else ALL_PJF = 0
         ' A zero average is stored as 1, so ALL_PJF is never 0 after this line.
         If ALL_PJF = 0 Then ALL_PJF = 1
         For j = 1 To kimcoun
@@ -96,7 +96,7 @@ Partial Public Class QSSCRFR
         Next
         ' Percentage to one decimal. For example, q1 = 37 and ge = 120 gives 30.8. A result of 0
         ' is then stored as 1.
-        If ge <> 0 Then ALL_HGL = Math.Round(q1 / ge * 100, 1)
+        If ge <> 0 Then ALL_HGL = Math.Round(q1 / ge * 100, 1) Else ALL_HGL = 0
         If ALL_HGL = 0 Then ALL_HGL = 1
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         For j = 1 To kimcoun
@@ -105,7 +105,7 @@ Partial Public Class QSSCRFR
                 If Val(dattb1.Rows(i).Item(strar(j)).ToString) >= ISLline(j) Then q1 = q1 + 1
             Next
         Next
-        If ge <> 0 Then ALL_ISL = Math.Round(q1 / ge * 100, 1)
+        If ge <> 0 Then ALL_ISL = Math.Round(q1 / ge * 100, 1) Else ALL_ISL = 0
         If ALL_ISL = 0 Then ALL_ISL = 1
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         For j = 1 To kimcoun
@@ -118,7 +118,7 @@ Partial Public Class QSSCRFR
                 End If
             Next
         Next
-        If ge <> 0 Then ALL_ZXR = Math.Round(q1 / ge * 100, 1)
+        If ge <> 0 Then ALL_ZXR = Math.Round(q1 / ge * 100, 1) Else ALL_ZXR = 0
         If ALL_ZXR = 0 Then ALL_ZXR = 1
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     End Sub
