@@ -208,21 +208,21 @@ Partial Public Class QSSCRFR
             workBook.Write(ms2)
             workBook = Nothing
             ' FileMode.Create truncates an existing file of the same name.
-            Dim fs As New System.IO.FileStream(savefiledlg.FileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            Using fs As New System.IO.FileStream(savefiledlg.FileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
 
-            Dim data As Byte() = ms2.ToArray()
-            fs.Write(data, 0, data.Length)
-            fs.Flush()
-            ms2.Close()
-            ms2.Dispose()
-
-
-            If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                newopenexcel(savefiledlg.FileName)
-            End If
+                Dim data As Byte() = ms2.ToArray()
+                fs.Write(data, 0, data.Length)
+                fs.Flush()
+                ms2.Close()
+                ms2.Dispose()
 
 
-            fs.Close()
+                If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
+                    newopenexcel(savefiledlg.FileName)
+                End If
+
+
+            End Using
             savefiledlg.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
