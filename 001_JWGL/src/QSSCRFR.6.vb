@@ -80,6 +80,7 @@ OUTR:
         End With
         Dim DABUSHU As Integer = 1
         XUHAO = 0
+        max_sumscr = -1
         For r = 0 To myview.Count - 1
 
 
@@ -114,6 +115,7 @@ OUTR:
 
             DABUSHU = 1
             XUHAO = 0
+            max_sumscr = -1
             For r = 0 To myview.Count - 1
 
 
@@ -254,7 +256,7 @@ OUTT:
         Dim SUMSCR, XUHAO, max_sumscr, JINGXO, DRISCR, DRIRANK As Double
         SUMSCR = 0
         XUHAO = 0
-        max_sumscr = 0
+        max_sumscr = -1
 
         JINGXO = 0
         DRIRANK = 0
@@ -340,6 +342,7 @@ OUTR:
 
             DABUSHU = 1
             XUHAO1 = 0
+            max_sumscr = -1
             r = 0
             While r <= myview.Count - 1
 
