@@ -261,6 +261,7 @@ CLOSS2:
         For I As Integer = 0 To KIMDATA.Rows.Count - 1
             RC = 0
             Dim ZDF As Single = 0
+            Dim ZDF_SET As Boolean = False
             For K As Integer = 0 To my_dataset.Rows.Count - 1
 
                 If IsDBNull(my_dataset.Rows(K).Item(MYKCSTR(I))) Then
@@ -273,6 +274,10 @@ CLOSS2:
 
                 If my_dataset.Rows(K).Item(MYKCSTR(I)) >= 0 Then
                     RC = (Val(my_dataset.Rows(K).Item(MYKCSTR(I)).ToString))
+                    If Not ZDF_SET Then
+                        ZDF = RC
+                        ZDF_SET = True
+                    End If
                 End If
 CLOSS3:
                 If K = 0 Then
