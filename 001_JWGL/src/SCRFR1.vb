@@ -108,6 +108,7 @@ Public Class SCRFR1
                         ' A match ends the scan; after a full scan with no match, isnewblag is
                         ' left True and the student is appended.
                         If bbie1 = bbie And bname1 = bname Then
+                            isnewblag = False
 
                             ' Only subjects listed in KM are copied; other source columns are
                             ' ignored, and a subject missing from the source keeps its destination
@@ -179,9 +180,8 @@ Public Class SCRFR1
             ProgressBar1.Visible = False
             Return GODARE
         Catch ex As Exception
-            ' On error, the table comes back with whatever rows were already merged or added
-            ' before the failure.
-            MsgBox(ex.Message)
+            ' On error, the exception is passed on to the caller, which shows its message.
+            Throw
 
         End Try
         Return GODARE
