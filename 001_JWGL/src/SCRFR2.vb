@@ -249,10 +249,10 @@ Public Class SCRFR2
                     Dim Int2 = date1.Month
                     XYDCOMM.Items.Clear()
                     XYDCOMM2.Items.Clear()
-                    ' From month 2 to 7 the school year is named by the year it ends in, otherwise
+                    ' From month 1 to 7 the school year is named by the year it ends in, otherwise
                     ' by the year it starts in. In month 3 of year Y the last entry is (Y-1)-Y,
                     ' and in month 9 it is Y-(Y+1). The last entry is preselected.
-                    If Int2 >= 2 And Int2 <= 7 Then
+                    If Int2 >= 1 And Int2 <= 7 Then
                         For myi = 2020 To int1
                             XYDCOMM.Items.Add(Trim(Str(myi - 1)) & "-" & Trim(Str(myi)))
                             XYDCOMM2.Items.Add(Trim(Str(myi - 1)) & "-" & Trim(Str(myi)))
@@ -468,12 +468,12 @@ Public Class SCRFR2
         ' better place in the exam loaded by Button2. Example: rank 20 in one and rank 8 in the
         ' other gives 12.
         For myi = 0 To oldqsavgdata.Count - 1
-            objk = oldqsavgdata.Item(myi).Item("姓名")
+            objk = oldqsavgdata.Item(myi).Item("姓名").ToString
             ' Students are matched by 姓名 alone and the first match wins. Two students with the
             ' same name in a grade therefore share one counterpart, and a student with no match
             ' keeps 进步 empty.
             For myj = 0 To newqsavgdata.Count - 1
-                If newqsavgdata.Item(myj).Item("姓名") = objk Then
+                If newqsavgdata.Item(myj).Item("姓名").Equals(objk) Then
                     myqsbz = newqsavgdata.Item(myj).Item("级名") - oldqsavgdata.Item(myi).Item("级名")
                     oldqsavgdata.Item(myi).Item("进步") = myqsbz
                     myqsbz = 0
@@ -520,9 +520,9 @@ Public Class SCRFR2
         myi = 0
         While myi <= jg.Rows.Count - 1
             ProgressBar1.Value = 60 + 40 / jg.Rows.Count * myi
-            Dim objk2 As String = jg.Rows(myi).Item("姓名")
+            Dim objk2 As String = jg.Rows(myi).Item("姓名").ToString
             For myj = 0 To newqsavgdata.Count - 1
-                If newqsavgdata.Item(myj).Item("姓名") = objk2 Then
+                If newqsavgdata.Item(myj).Item("姓名").Equals(objk2) Then
                     For mym = 0 To newkimda.Rows.Count - 1
                         Dim objk3, objk4, objk5, objk6 As String
                         If jg.Rows(myi).Item(mykimm(mym)) = "缺考" Then
@@ -741,7 +741,7 @@ Public Class SCRFR2
         Dim qsbz2 As Integer = 0
         Dim kkktyui As DataView = newqsavgdata
         For myi = 0 To kkktyui.Count - 1
-            If kkktyui.Item(myi).Item("姓名") = nameobj Then
+            If kkktyui.Item(myi).Item("姓名").Equals(nameobj) Then
                 qsbz2 = kkktyui.Item(myi).Item("级名")
                 Exit For
             End If
