@@ -24,6 +24,11 @@ Public Class TCPIMAGE
                 localIP = dns.AddressList(0).ToString()
             End If
         End If
+        If localIP = "" Then
+            For Each addr As System.Net.IPAddress In dns.AddressList
+                If addr.AddressFamily = AddressFamily.InterNetwork AndAlso Not System.Net.IPAddress.IsLoopback(addr) Then localIP = addr.ToString() : Exit For
+            Next
+        End If
         If IsNothing(addroid_ip4thThreadRead2) Then
             android_jxtcpPpot = chechippot(android_jxtcpPpot)
             addroid_ip4thThreadRead2 = New Thread(AddressOf App_ip4lierdata11)
@@ -97,14 +102,14 @@ Public Class TCPIMAGE
         memoryStream.Write(TBobj, 0, TBobj.Length)
         memoryStream.Seek(0, System.IO.SeekOrigin.Begin)
         objimage2 = Image.FromStream(memoryStream)
-        memoryStream.Close()
-        memoryStream.Dispose()
         PictureBox1.Image = objimage2
         adroidtcpdata.Rows.Clear()  '收到数据后清空
         If MY_Boolean_NAME = "MY_XSXJ_IMAGE" Then MY_XSXJ.xsimage.Image = imagegonew(objimage2, MY_XSXJ.xsimage.Width)
         If MY_Boolean_NAME = "MY_JSDATA_IMAGE" Then MY_JSDATA.xsimage.Image = imagegonew(objimage2, MY_JSDATA.xsimage.Width)
         If MY_Boolean_NAME = "MY_BYXSXJ_IMAGE" Then MY_BYXSXJ.xsimage.Image = imagegonew(objimage2, MY_BYXSXJ.xsimage.Width)
         objimage2.Dispose()
+        memoryStream.Close()
+        memoryStream.Dispose()
         Me.Close()
 
     End Sub
