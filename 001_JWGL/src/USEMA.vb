@@ -86,7 +86,7 @@ Partial Class USEMA
         checkDirectoryFileAttributes = False
         For Each path1 As String In Directory.GetFiles(Path)
             Dim fileAttr As FileAttributes = File.GetAttributes(path1)
-            If fileAttr = FileAttributes.ReadOnly + FileAttributes.Archive Then
+            If (fileAttr And FileAttributes.ReadOnly) = FileAttributes.ReadOnly Then
                 checkDirectoryFileAttributes = True
                 Exit For
             End If
@@ -130,12 +130,15 @@ Partial Class USEMA
                 For i As Integer = 0 To str_out.Length - 1
                     Dim chr As String = ""
                     chr = Mid(str_out, i + 1, 1)
-                    If chr = "$" Or i = str_out.Length - 1 Then
+                    If chr = "$" Then
                         outbuf(stnumb) = st_string
                         st_string = ""
                         stnumb = stnumb + 1
                     Else
                         st_string = st_string + chr
+                        If i = str_out.Length - 1 Then
+                            outbuf(stnumb) = st_string
+                        End If
                     End If
                 Next
 
