@@ -82,7 +82,6 @@ Public Class previewgrid
                     ' Row height is one line of header text, taken from the last visible column
                     ' measured.
                     RowHeigth = nWidth.Height
-                    .Dispose()
                     Dim r As Integer
                     For r = 0 To DGV.Rows.Count - 1
                         With DGV.Rows(r)
@@ -96,7 +95,6 @@ Public Class previewgrid
                                     End If
                                 End If
                             End If
-                            .Dispose()
                         End With
                     Next
                 End With
@@ -120,6 +118,7 @@ Public Class previewgrid
                 Return Scale
             End If
         Next
+        Return 1
     End Function
 
     Private Sub GetFitHeightOfRow(ByVal pScale As Integer)
@@ -147,7 +146,8 @@ Public Class previewgrid
         GetLargestWidthOfColumn(Myg)
         GetFitHeightOfRow(GetFitWidthOfColumn(e.MarginBounds.Width))
         Dim g As Graphics = e.Graphics
-        Dim mysizecol As SizeF = e.Graphics.MeasureString(sstr, New Font("宋体", sl, FontStyle.Bold))
+        Dim TitleFont As New Font("宋体", sl, FontStyle.Bold)
+        Dim mysizecol As SizeF = e.Graphics.MeasureString(sstr, TitleFont)
         ' The title sits centred in the top margin. With top 100 and title height 20,
         ' MainStartHeigth is 120, the header starts at 70 and the title is drawn at y 50.
         MainStartHeigth = mysizecol.Height + e.MarginBounds.Top
@@ -170,7 +170,8 @@ Public Class previewgrid
         StartHeigth += RowHeigth
         ' Rows continue while the next row's top is below MarginBounds.Height and rows remain. hi
         ' carries over to the next page.
-        Do While (hi < DGV.Rows.Count And StartHeigth < e.MarginBounds.Height)
+        Dim pageRows As Integer = 0
+        Do While (hi < DGV.Rows.Count And (StartHeigth < e.MarginBounds.Height Or pageRows = 0))
 
             StartPos = e.MarginBounds.Left
             Dim sRow As Object = New Object
@@ -198,6 +199,7 @@ Public Class previewgrid
             Next
             StartHeigth += RowHeigth
             hi += 1
+            pageRows += 1
         Loop
 
         ' The title is drawn after the rows because it is centred over the table width, which is
@@ -205,16 +207,18 @@ Public Class previewgrid
         ' the font steps down from sl (9 + 5 = 14 by default). If no size fits, no title is drawn.
         If (StartPos - e.MarginBounds.Left) < mysizecol.Width Then
             For j As Integer = sl To 1 Step -1
-
-                mysizecol = e.Graphics.MeasureString(Title, New Font("宋体", j, FontStyle.Bold))
-                If mysizecol.Width < (StartPos - e.MarginBounds.Left) Then
-                    g.DrawString(sstr, New Font("宋体", j, FontStyle.Bold), Brushes.Black, (StartPos - e.MarginBounds.Left - mysizecol.Width) / 2 + e.MarginBounds.Left, (MainStartHeigth - mysizecol.Height) / 2)
-                    Exit For
-                End If
+                Using StepFont As New Font("宋体", j, FontStyle.Bold)
+                    mysizecol = e.Graphics.MeasureString(Title, StepFont)
+                    If mysizecol.Width < (StartPos - e.MarginBounds.Left) Then
+                        g.DrawString(sstr, StepFont, Brushes.Black, (StartPos - e.MarginBounds.Left - mysizecol.Width) / 2 + e.MarginBounds.Left, (MainStartHeigth - mysizecol.Height) / 2)
+                        Exit For
+                    End If
+                End Using
             Next j
         Else
-            g.DrawString(sstr, New Font("宋体", sl, FontStyle.Bold), Brushes.Black, (StartPos - e.MarginBounds.Left - mysizecol.Width) / 2 + e.MarginBounds.Left, (MainStartHeigth - mysizecol.Height) / 2)
+            g.DrawString(sstr, TitleFont, Brushes.Black, (StartPos - e.MarginBounds.Left - mysizecol.Width) / 2 + e.MarginBounds.Left, (MainStartHeigth - mysizecol.Height) / 2)
         End If
+        TitleFont.Dispose()
 
         ' Bottom rule of the table.
         g.DrawLine(Pens.Black, e.MarginBounds.Left, StartHeigth, StartPos, StartHeigth)
@@ -266,8 +270,9 @@ Public Class previewgrid
         PrintDocument1.PrinterSettings = printnameobj.PrinterSettings
     End Sub
     Public Sub PrintPreviewFont()
-        FontDialog1.ShowDialog()
-        PrintFont = FontDialog1.Font
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            PrintFont = FontDialog1.Font
+        End If
     End Sub
     Public Sub Print()
         PrintDocument1.Print()
@@ -352,7 +357,6 @@ Public Class previewgrid2
                     Dim nWidth As SizeF = g.MeasureString(.HeaderText, PrintFont)
                     orgColumnsWidth(j) = .HeaderCell.Size.Width
                     RowHeigth = nWidth.Height
-                    .Dispose()
                     Dim r As Integer
                     For r = 0 To DGV.Rows.Count - 1
                         With DGV.Rows(r)
@@ -364,7 +368,6 @@ Public Class previewgrid2
                                     End If
                                 End If
                             End If
-                            .Dispose()
                         End With
                     Next
                 End With
@@ -385,6 +388,7 @@ Public Class previewgrid2
                 Return Scale
             End If
         Next
+        Return 1
     End Function
 
     Private Sub GetFitHeightOfRow(ByVal pScale As Integer)
@@ -406,11 +410,14 @@ Public Class previewgrid2
         GetLargestWidthOfColumn(Myg)
         GetFitHeightOfRow(GetFitWidthOfColumn(e.MarginBounds.Width))
         Dim g As Graphics = e.Graphics
-        Dim mysizecol As SizeF = e.Graphics.MeasureString(sstr, New Font("宋体", sl, FontStyle.Bold))
+        Dim mysizecol As SizeF
+        Using TitleFont As New Font("宋体", sl, FontStyle.Bold)
+            mysizecol = e.Graphics.MeasureString(sstr, TitleFont)
+        End Using
         ' No top title band here. The title is repeated inside every record block.
         MainStartHeigth = e.MarginBounds.Top
         StartHeigth = MainStartHeigth
-        Do While (hi < DGV.Rows.Count And StartHeigth < e.MarginBounds.Height)
+        Do While (hi < DGV.Rows.Count And (StartHeigth = MainStartHeigth Or StartHeigth + mysizecol.Height + RowHeigth * 2 < e.MarginBounds.Height))
             StartPos = e.MarginBounds.Left
 
             ' The title is measured in the bold font but drawn in PrintFont. It is shifted right
@@ -476,7 +483,7 @@ Public Class previewgrid2
             ' One record per loop pass. hi carries over to the next page like in previewgrid.
             hi += 1
         Loop
-        If StartHeigth + RowHeigth > e.MarginBounds.Height And hi < DGV.Rows.Count Then
+        If hi < DGV.Rows.Count Then
             StartPos = e.MarginBounds.Left + 5
             StartHeigth += 2
             g.DrawString("-" & Trim(Str(pNo)) & "-", PrintFont, Brushes.Black, StartPos, StartHeigth)
@@ -517,8 +524,9 @@ Public Class previewgrid2
         PrintDocument1.PrinterSettings = printnameobj.PrinterSettings
     End Sub
     Public Sub PrintPreviewFont()
-        FontDialog1.ShowDialog()
-        PrintFont = FontDialog1.Font
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            PrintFont = FontDialog1.Font
+        End If
     End Sub
     Public Sub Print()
         PrintDocument1.Print()
