@@ -82,10 +82,10 @@ Public Class addqs
         xyear = xtime.Year
         xmonth = xtime.Month
         XYDCOMM.Items.Clear()
-        ' From February to July the current school year began in the previous calendar year. In
+        ' From January to July the current school year began in the previous calendar year. In
         ' March 2023 the list runs 2019-2020 to 2022-2023; in October 2023 it runs 2020-2021 to
         ' 2023-2024. The last item, the current school year, is selected.
-        If xmonth >= 2 And xmonth <= 7 Then
+        If xmonth >= 1 And xmonth <= 7 Then
             For i = 2020 To xyear
                 XYDCOMM.Items.Add(Trim(Str(i - 1)) & "-" & Trim(Str(i)))
             Next
@@ -128,6 +128,9 @@ Public Class addqs
                     my_sql = "INSERT INTO XSQS (姓名,班别,学年度,学期,考试类型,学生ID)" & "VALUES ('" & SqlStr(nname) & "','" & SqlStr(nbj) & "','" & SqlStr(myxyear) & "','" & SqlStr(myxueqi) & "','" & SqlStr(myskstype) & "'," & oid & ")"
                     Dim xin As Boolean = INSERTTABLE(my_sql, SQLDATACONNSTRING)
                     If xin = False Then
+                        MsgBox(nname & "成绩空表新增失败")
+                        MYDT.Dispose()
+                        Exit Sub
                     End If
                 End If
                 MYDT.Dispose()
@@ -218,6 +221,8 @@ Public Class addqs
                 My_sql = "UPDATE XSQS SET " & qsbj & "  WHERE 姓名='" & SqlStr(usname) & "' AND  班别='" & SqlStr(mynej) & "'  AND 学年度='" & SqlStr(myxyear) & "' AND 学期='" & SqlStr(myxueqi) & "' AND 考试类型='" & SqlStr(myskstype) & "'"
                 Dim xin As Boolean = INSERTTABLE(my_sql, SQLDATACONNSTRING)
                 If xin = False Then
+                    MsgBox(usname & "成绩更新失败")
+                    Exit Sub
                 End If
             End If
         Next
@@ -257,7 +262,7 @@ Public Class addqs
         Next
         '检测首行是否存在班别列
         Dim zbieok As Boolean = False
-        For kk As Integer = 0 To mydbtable.Columns.Count - 1
+        For kk As Integer = 0 To myexceltable.Columns.Count - 1
             If mynamelist(kk) = "班别" Then
                 zbieok = True
                 Exit For
@@ -271,7 +276,7 @@ Public Class addqs
         End If
         '再检测 姓名 列
         zbieok = False
-        For kk As Integer = 0 To mydbtable.Columns.Count - 1
+        For kk As Integer = 0 To myexceltable.Columns.Count - 1
             If mynamelist(kk) = "姓名" Then
                 zbieok = True
                 Exit For
@@ -295,7 +300,7 @@ Public Class addqs
             Next
             For k As Integer = 0 To kmlist.Length - 1
                 zbieok = False
-                For kk As Integer = 0 To mydbtable.Columns.Count - 1
+                For kk As Integer = 0 To myexceltable.Columns.Count - 1
                     If Trim(mynamelist(kk)) = Trim(kmlist(k)) Then
 
                         zbieok = True
@@ -399,7 +404,7 @@ Public Class addqs
                     For k As Integer = 0 To mykmdt.Rows.Count - 1
                         ' Each subject name is used both as the Excel column to read and as the
                         ' XSQS column to set.
-                        Dim mykmn As String = mykmdt.Rows(k)("科目")
+                        Dim mykmn As String = Trim(mykmdt.Rows(k)("科目"))
                         If Not IsDBNull(mynewsqdt.Rows(j)(mykmn)) Then
                             If Trim(mynewsqdt.Rows(j)(mykmn)) <> "" AndAlso IsSqlNumber(Trim(mynewsqdt.Rows(j)(mykmn))) Then
                                 myqs = myqs & mykmn & "=" & Trim(mynewsqdt.Rows(j)(mykmn)) & ","
@@ -414,6 +419,8 @@ Public Class addqs
                         my_sql = "UPDATE XSQS SET " & myqs & "  WHERE 姓名='" & SqlStr(xname) & "' AND  班别='" & SqlStr(mynej) & "'  AND 学年度='" & SqlStr(myxyear) & "' AND 学期='" & SqlStr(myxueqi) & "' AND 考试类型='" & SqlStr(myskstype) & "'"
                         Dim xin As Boolean = INSERTTABLE(my_sql, SQLDATACONNSTRING)
                         If xin = False Then
+                            MsgBox(xname & "成绩更新失败")
+                            Exit Sub
                         End If
                     End If
                 End If
