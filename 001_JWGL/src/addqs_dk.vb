@@ -59,7 +59,7 @@ Public Class addqs_dk
         Dim objyear As Integer = mynow.Year
         Dim objmonth As Integer = mynow.Month
         XYDCOMM.Items.Clear()
-        If (objmonth >= 2 And objmonth <= 7) Then
+        If (objmonth >= 1 And objmonth <= 7) Then
             For I = 2020 To objyear
                 XYDCOMM.Items.Add(Trim(Str(I - 1)) & "-" & Trim(Str(I)))
             Next
@@ -123,6 +123,7 @@ Public Class addqs_dk
         If ANSWERX = MsgBoxResult.No Then
             Exit Sub
         End If
+        Dim saveOK As Boolean = True
         For J = 0 To qsGridView.Rows.Count - 1
             Dim myxm As String = Trim(qsGridView.Rows(J).Cells("姓名").Value)
             Dim objnoteX As String = ""
@@ -149,12 +150,16 @@ Public Class addqs_dk
                 my_sql = "UPDATE XSQS SET " & objnoteX & "  WHERE 姓名='" & Replace(myxm, "'", "''") & "' AND  班别='" & Replace(mynej, "'", "''") & "'  AND 学年度='" & Replace(objxnd, "'", "''") & "' AND 学期='" & Replace(objxqcass, "'", "''") & "' AND 考试类型='" & Replace(objkscass, "'", "''") & "'"
                 Dim myadoOK As Boolean = INSERTTABLE(my_sql, SQLDATACONNSTRING)
                 If (myadoOK = False) Then
-
+                    saveOK = False
                 End If
             End If
 
         Next
-        MsgBox("更新完毕")
+        If saveOK Then
+            MsgBox("更新完毕")
+        Else
+            MsgBox("部分成绩数据更新失败")
+        End If
     End Sub
 
     Private Sub OBJKM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OBJKM.SelectedIndexChanged
@@ -220,6 +225,7 @@ Public Class addqs_dk
             Exit Sub
         End If
 
+        Dim importOK As Boolean = True
         For I = 0 To adonej.Rows.Count - 1
 
             Dim myxm As String = Trim(adonej.Rows(I).Item("姓名"))
@@ -231,7 +237,8 @@ Public Class addqs_dk
                         If Trim(adoverique.Rows(J).Item(CLONAME)) <> "" Then
                             my_sql = "UPDATE XSQS SET " & CLONAME & "='" & Replace(Trim(adoverique.Rows(J).Item(CLONAME)), "'", "''") & "'  WHERE 姓名='" & Replace(myxm, "'", "''") & "' AND  班别='" & Replace(mynej, "'", "''") & "'  AND 学年度='" & Replace(objxnd, "'", "''") & "' AND 学期='" & Replace(objxqcass, "'", "''") & "' AND 考试类型='" & Replace(objkscass, "'", "''") & "'"
                             Dim myadoOK As Boolean = INSERTTABLE(my_sql, SQLDATACONNSTRING)
-                            If myadoOK = True Then
+                            If myadoOK = False Then
+                                importOK = False
                             End If
                         End If
 
@@ -241,7 +248,11 @@ Public Class addqs_dk
             Next
         Next
 
-        MsgBox("从Excel中更新数据库完成 ")
+        If importOK Then
+            MsgBox("从Excel中更新数据库完成 ")
+        Else
+            MsgBox("从Excel中更新数据库时部分数据更新失败")
+        End If
         listqs()
 
     End Sub
@@ -274,7 +285,7 @@ Public Class addqs_dk
                 colnt(cout) = Trim(ADO_EXCEL_RETURN.Columns(cout).ColumnName)
             Next
             IFOK = False
-            For cout = 0 To AD_EXCEL_NEJ.Columns.Count - 1
+            For cout = 0 To ADO_EXCEL_RETURN.Columns.Count - 1
                 If colnt(cout) = "班别" Then
                     IFOK = True
                     Exit For
@@ -288,7 +299,7 @@ Public Class addqs_dk
                 Return AD_EXCEL_NEJ
             End If
             IFOK = False
-            For cout = 0 To AD_EXCEL_NEJ.Columns.Count - 1
+            For cout = 0 To ADO_EXCEL_RETURN.Columns.Count - 1
                 If colnt(cout) = "姓名" Then
                     IFOK = True
                     Exit For
@@ -302,7 +313,7 @@ Public Class addqs_dk
                 Return AD_EXCEL_NEJ
             End If
             IFOK = False
-            For cout = 0 To AD_EXCEL_NEJ.Columns.Count - 1
+            For cout = 0 To ADO_EXCEL_RETURN.Columns.Count - 1
                 If colnt(cout) = Trim(OBJKM.Text) Then
                     IFOK = True
                     Exit For
