@@ -427,10 +427,16 @@ Friend Class frmLogin
                 If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF") Then
                     '压缩数据库
                     Me.Cursor = Cursors.WaitCursor
-                    Dim eng As New SqlCeEngine(SqlCeConnStr)
-                    eng.Compact(SqlCeConnStr)
-                    Me.Cursor = Cursors.Arrow
-                    MsgBox("压缩完成")
+                    Try
+                        Using eng As New SqlCeEngine(SqlCeConnStr)
+                            eng.Compact(SqlCeConnStr)
+                        End Using
+                        Me.Cursor = Cursors.Arrow
+                        MsgBox("压缩完成")
+                    Catch ex As Exception
+                        Me.Cursor = Cursors.Arrow
+                        MsgBox(ex.Message)
+                    End Try
                 Else
                     MsgBox("数据库文件不存在")
                     Exit Sub
@@ -457,24 +463,25 @@ Friend Class frmLogin
             Dim SqlCeConnStr As String
             SqlCeConnStr = "Data Source=" & System.Windows.Forms.Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF;Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & CStr(mysixjyssize)
 
-            Dim eng As New SqlCeEngine(SqlCeConnStr)
-            If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF") Then
-                ' Repair runs only when Verify reports damage and the user confirms.
-                If eng.Verify = False Then
-                    '修复数据库
-                    If MsgBox(Trim(MY_KIM_CONS_NAME) & "损坏，是否修复？", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                        Me.Cursor = Cursors.WaitCursor
-                        eng.Repair(SqlCeConnStr, RepairOption.RecoverCorruptedRows)
-                        Me.Cursor = Cursors.Arrow
-                        MsgBox(Trim(MY_KIM_CONS_NAME) & "修复完成！")
+            Using eng As New SqlCeEngine(SqlCeConnStr)
+                If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF") Then
+                    ' Repair runs only when Verify reports damage and the user confirms.
+                    If eng.Verify = False Then
+                        '修复数据库
+                        If MsgBox(Trim(MY_KIM_CONS_NAME) & "损坏，是否修复？", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
+                            Me.Cursor = Cursors.WaitCursor
+                            eng.Repair(SqlCeConnStr, RepairOption.RecoverCorruptedRows)
+                            Me.Cursor = Cursors.Arrow
+                            MsgBox(Trim(MY_KIM_CONS_NAME) & "修复完成！")
+                        End If
+                    Else
+                        MsgBox(Trim(MY_KIM_CONS_NAME) & "无损坏，不用修复")
                     End If
                 Else
-                    MsgBox(Trim(MY_KIM_CONS_NAME) & "无损坏，不用修复")
+                    MsgBox("数据库文件不存在")
+                    Exit Sub
                 End If
-            Else
-                MsgBox("数据库文件不存在")
-                Exit Sub
-            End If
+            End Using
         Else
             MsgBox(zzdrive & "剩余容量不足数据库文件的2倍,不能压缩数据库文件")
         End If

@@ -416,10 +416,15 @@ Namespace System.Data.SqlServerCe
     ' Compact writes the file anew (VACUUM); Repair rebuilds it from its schema and the rows that can
     ' still be read; Verify runs SQLite's integrity check.
     Public Class SqlCeEngine
+        Implements IDisposable
         Private ReadOnly _connectionString As String
 
         Public Sub New(ByVal connectionString As String)
             _connectionString = connectionString
+        End Sub
+
+        ' Each call opens and closes its own connection, so there is nothing to release.
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         Private Function Run(ByVal sql As String) As Object
