@@ -11,6 +11,7 @@ Partial Friend Class MY_XSXJ
 
         trimtext()
         PRINTDATATAB = Nothing
+        TreeView1.SelectedNode = Nothing
         TreeView1.Nodes.Clear()
         mynej = Trim(CoBKIM.Text) & Trim(objpbj.Text)
         my_sql = "SELECT * FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 类别=0 ORDER BY ID ASC"
@@ -176,7 +177,7 @@ Partial Friend Class MY_XSXJ
             adonej.Rows.Add(adoNEWx)
             If XSXJ_TABL(adonej, sqldataconnstring, True) = True Then
                 Dim adoid_str As String = Trim(xsname.Text)
-                my_sql = "SELECT * FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 姓名='" & Replace(adoid_str, "'", "''") & "' AND 类别=0"
+                my_sql = "SELECT * FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 姓名='" & Replace(adoid_str, "'", "''") & "' AND 类别=0 ORDER BY ID DESC"
                 Dim pp As DataTable
                 On Error Resume Next
                 pp = READTABLE(my_sql, sqldataconnstring)
@@ -218,7 +219,7 @@ Partial Friend Class MY_XSXJ
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Dim tn As TreeNode = e.Node
         My_func = True
-        my_sql = "SELECT * FROM XSXJ WHERE 班别='" & Replace(mynej, "'", "''") & "' AND 姓名='" & Replace(Trim(tn.Text), "'", "''") & "' AND 类别=0"
+        my_sql = "SELECT * FROM XSXJ WHERE ID=" & Val(Mid(tn.Name, 8)) & " AND 类别=0"
         On Error Resume Next
         PRINTDATATAB = Nothing
         adonej = READTABLE(my_sql, sqldataconnstring)
@@ -350,8 +351,9 @@ Partial Friend Class MY_XSXJ
         Rtn = CommonDialog1Open.ShowDialog
         If Rtn = Windows.Forms.DialogResult.OK Then
             If CommonDialog1Open.FileName <> "" Then
-                Dim image As Image = System.Drawing.Image.FromFile(CommonDialog1Open.FileName, False)
-                xsimage.Image = imagegonew(image, xsimage.Width)
+                Using tmp As Image = System.Drawing.Image.FromFile(CommonDialog1Open.FileName, False)
+                    xsimage.Image = imagegonew(tmp, xsimage.Width)
+                End Using
             End If
 
 
@@ -452,7 +454,7 @@ Partial Friend Class MY_XSXJ
             MYCOLNAMESTR(i) = Trim(datatab1.Columns(i).ColumnName)
         Next
         Dim CHECKcol As Boolean = False
-        For i As Integer = 0 To datatab.Columns.Count - 1
+        For i As Integer = 0 To datatab1.Columns.Count - 1
             If MYCOLNAMESTR(i) = "班别" Then
                 CHECKcol = True
                 Exit For
@@ -468,7 +470,7 @@ Partial Friend Class MY_XSXJ
         Dim mychecklie() As String = {"姓名", "性别", "出生", "父母", "电话", "住址"}
         For i As Integer = 0 To mychecklie.Length - 1
             CHECKcol = False
-            For ii As Integer = 0 To datatab.Columns.Count - 1
+            For ii As Integer = 0 To datatab1.Columns.Count - 1
                 If Trim(MYCOLNAMESTR(ii)) = Trim(mychecklie(i)) Then
                     CHECKcol = True
                     Exit For
