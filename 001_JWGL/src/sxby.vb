@@ -97,9 +97,11 @@ Public Class sxby
             Dim bj2 As String = Mid(bj, 3, g1 - 2)
             My_sql = "UPDATE XSXJ SET 班别='" & Replace(nej2 & bj2, "'", "''") & "' WHERE ID=" & gg
 
-            ' A failed update does not stop the loop, and the completion message still shows.
-            If INSERTTABLE(My_sql, SQLDATACONNSTRING) = True Then
-
+            ' A failed update stops the loop and is reported instead of the completion message.
+            If INSERTTABLE(My_sql, SQLDATACONNSTRING) = False Then
+                MsgBox("升级失败")
+                ProgressBar1.Value = 0
+                Exit Sub
             End If
         Next
         ProgressBar1.Value = 100
@@ -118,8 +120,12 @@ Public Class sxby
             Exit Sub
         End If
 
-        ' Non-numeric text throws on this conversion.
-        Dim nian2 As Integer = Trim(TextBox1.Text)
+        ' Non-numeric text is reported and stops the handler.
+        Dim nian2 As Integer
+        If Not Integer.TryParse(Trim(TextBox1.Text), nian2) Then
+            MsgBox("毕业年份无效")
+            Exit Sub
+        End If
 
         My_sql = "SELECT ID,班别 FROM XSXJ where 班别 LIKE '" & Replace(nej1, "'", "''") & "%' " & _
                  " AND 类别=0"
@@ -149,8 +155,10 @@ Public Class sxby
             ' Setting 类别=1 drops these students from every 类别=0 query on this form.
             My_sql = "UPDATE XSXJ SET 类别=1,毕业时间=" & nian2 & "   WHERE ID=" & gg
 
-            If INSERTTABLE(My_sql, SQLDATACONNSTRING) = True Then
-
+            If INSERTTABLE(My_sql, SQLDATACONNSTRING) = False Then
+                MsgBox("毕业处理失败")
+                ProgressBar1.Value = 0
+                Exit Sub
             End If
         Next
         ProgressBar1.Value = 100
