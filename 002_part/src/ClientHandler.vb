@@ -15,7 +15,7 @@ Public Class ClientHandler
     Private Shared encode As Encoding = Encoding.Default
 
     Public Sub MAIN()
-        On Error Resume Next
+        On Error GoTo FailRequest
         alldone.Reset()
         acceptSocket.NoDelay = False
         Dim ipe As IPEndPoint = acceptSocket.RemoteEndPoint
@@ -31,7 +31,7 @@ Public Class ClientHandler
             command = encode.GetString(recBuf.ToArray, 0, recBuf.Count)
             Dim nCount As Integer = Val(Trim(command))
 
-            If nCount = 0 Then
+            If nCount <= 0 Then
                 connvitstr = CONNVIT
             Else
                 connvitstr = nCount
@@ -50,8 +50,13 @@ Public Class ClientHandler
             acceptSocket.Send(encode.GetBytes(Str(connvitstr)))
 
             Dim command1 As String = String.Empty
-            acceptSocket.Receive(buf1byte)
-            command1 = encode.GetString(buf1byte.ToArray, 0, buf1byte.Count)
+            Dim gotlen As Integer = 0
+            Do While gotlen < nsizebuf
+                Dim rlen As Integer = acceptSocket.Receive(buf1byte, gotlen, nsizebuf - gotlen, SocketFlags.None)
+                If rlen <= 0 Then Exit Do
+                gotlen = gotlen + rlen
+            Loop
+            command1 = encode.GetString(buf1byte, 0, gotlen)
 
 
             ''我已经知道了  数据库的 语句
@@ -70,7 +75,7 @@ Public Class ClientHandler
             ms.Seek(0, SeekOrigin.Begin)
 
             Dim sislend As Integer = ms.Length
-            Dim BUFF(sislend) As Byte
+            Dim BUFF(sislend - 1) As Byte
 
             ms.Read(BUFF, 0, ms.Length)
             readproc = sislend
@@ -109,6 +114,10 @@ Public Class ClientHandler
         acceptSocket.Shutdown(System.Net.Sockets.SocketShutdown.Both)
         acceptSocket.Dispose()
         alldone.Set()
+        Exit Sub
+FailRequest:
+        acceptSocket.Close()
+        alldone.Set()
     End Sub
     Public Class stateobj
         Public worksock As Socket = Nothing
@@ -138,7 +147,11 @@ Public Class ClientHandler
 
             mycland.Close()
         Catch ex As Exception
-
+        Finally
+            mycland.Close()
+            MyComm.Dispose()
+            MyDataAddapters.Dispose()
+            mycland.Dispose()
         End Try
 
 
