@@ -14,7 +14,7 @@ Public Class ClientHandler2
     Public alldone As New ManualResetEvent(False)
     Private Shared ReadOnly encode As Encoding = Encoding.Default
     Sub MAIN2()
-        On Error Resume Next
+        On Error GoTo CleanUp
         alldone.Reset()
         acceptSocket2.NoDelay = False
         Dim remoteIp = DirectCast(acceptSocket2.RemoteEndPoint, IPEndPoint)
@@ -27,7 +27,7 @@ Public Class ClientHandler2
             acceptSocket2.Receive(line_Byte2)
             buffer_Str2 = encode.GetString(line_Byte2.ToArray(), 0, line_Byte2.Count())
             len = Val(Trim(buffer_Str2))
-            If len = 0 Then
+            If len <= 0 Then
                 MYSETCONNVIT = CONNVIT
             Else
                 MYSETCONNVIT = len
@@ -47,7 +47,12 @@ Public Class ClientHandler2
             '接收指令代码********************************************
             Dim buffer_Str3 As String = String.Empty
 
-            acceptSocket2.Receive(s3)
+            Dim got3 As Integer = 0
+            While got3 < len2
+                Dim n3 As Integer = acceptSocket2.Receive(s3, got3, len2 - got3, SocketFlags.None)
+                If n3 = 0 Then Exit While
+                got3 += n3
+            End While
             buffer_Str3 = encode.GetString(s3.ToArray(), 0, s3.Count())
 
             Dim strMsg2 As String = Mid(buffer_Str3, 7, buffer_Str3.Length - 6)
@@ -73,7 +78,13 @@ Public Class ClientHandler2
             While remaining <> 0
                 Dim amtTransferred As Integer = Math.Min(MYSETCONNVIT, remaining)
 
-                received += acceptSocket2.Receive(s, offset, amtTransferred, SocketFlags.None)
+                Dim chunkGot As Integer = 0
+                While chunkGot < amtTransferred
+                    Dim n As Integer = acceptSocket2.Receive(s, offset + chunkGot, amtTransferred - chunkGot, SocketFlags.None)
+                    If n = 0 Then Exit While
+                    chunkGot += n
+                End While
+                received += chunkGot
                 acceptSocket2.Send(encode.GetBytes("okok"))
 
                 offset += amtTransferred
@@ -102,6 +113,7 @@ Public Class ClientHandler2
             End If
 
         End If
+CleanUp:
         acceptSocket2.Dispose()
         alldone.Set()
     End Sub
@@ -119,6 +131,8 @@ Public Class ClientHandler2
             ada.Fill(objTable)
             conn.Close()
         Catch ex As Exception
+        Finally
+            conn.Dispose()
         End Try
         Return objTable
     End Function
@@ -195,11 +209,12 @@ Public Class ClientHandler2
                 con.Close()
                 Return "1"
             Else
+                con.Close()
                 Return "0"
             End If
         Catch ex As Exception
             con.Close()
-            MsgBox(ex.Message)
+            System.Diagnostics.Debug.WriteLine(ex.Message)
             Return "0"
         End Try
     End Function
