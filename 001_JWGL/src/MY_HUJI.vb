@@ -112,10 +112,10 @@ Public Class MY_HUJI
 
         XYDCOMM.Items.Clear()
 
-        ' February to July belongs to the school year that began the previous autumn. In March
+        ' January to July belongs to the school year that began the previous autumn. In March
         ' 2024 the list runs 2019-2020 … 2023-2024; in September 2024 it runs 2020-2021 …
         ' 2024-2025.
-        If mymonth >= 2 And mymonth <= 7 Then
+        If mymonth >= 1 And mymonth <= 7 Then
 
             For i = 2020 To myyear
 

@@ -282,9 +282,9 @@ Friend Class MY_JSDANGAN
         Dim myyearstr As Integer = TodayDate.Year
         Dim mymoutstr As Integer = TodayDate.Month
         XYDCOMM.Items.Clear()
-        ' From February to July the current year closes the academic year, otherwise it opens one.
+        ' From January to July the current year closes the academic year, otherwise it opens one.
         ' In March 2024 the last item is "2023-2024"; in September 2024 it is "2024-2025".
-        If mymoutstr >= 2 And mymoutstr <= 7 Then
+        If mymoutstr >= 1 And mymoutstr <= 7 Then
             For xui As Integer = 2020 To myyearstr
                 XYDCOMM.Items.Add(Trim(Str(xui - 1)) & "-" & Trim(Str(xui)))
             Next

@@ -29,7 +29,7 @@ Public Class MY_KEZU
         Dim Mon As Integer = thisY.Month
         Me.XYDCOMM.Items.Clear()
         Dim j2 As Integer = 0
-        If Mon >= 2 And Mon <= 7 Then
+        If Mon >= 1 And Mon <= 7 Then
             For j2 = 2020 To YY
                 Me.XYDCOMM.Items.Add(Trim(Str(j2 - 1)) & "-" & Trim(Str(j2)))
             Next j2

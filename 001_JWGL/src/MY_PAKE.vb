@@ -1039,7 +1039,7 @@ Public Class MY_PAKE
         Y1 = DT1.Year
         M1 = DT1.Month
         XYDCOMM.Items.Clear()
-        If M1 >= 2 And M1 <= 7 Then
+        If M1 >= 1 And M1 <= 7 Then
             For j = 2020 To Y1
                 XYDCOMM.Items.Add(Trim(Str(j - 1)) & "-" & Trim(Str(j)))
             Next

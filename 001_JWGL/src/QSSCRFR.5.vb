@@ -303,10 +303,10 @@ Partial Public Class QSSCRFR
         Dim YEARDATA As Integer = RIQI.Year
         Dim MONHDATA As Integer = RIQI.Month
         XYDCOMM.Items.Clear()
-        ' Months 2 to 7 are treated as the second half of a school year, so the year runs from X-1
+        ' Months 1 to 7 are treated as the second half of a school year, so the year runs from X-1
         ' to X. Otherwise it runs from X to X+1. In March 2024 the list ends with "2023-2024"; in
         ' October 2024 it ends with "2024-2025".
-        If MONHDATA >= 2 And MONHDATA <= 7 Then
+        If MONHDATA >= 1 And MONHDATA <= 7 Then
             For X = 2020 To YEARDATA
                 XYDCOMM.Items.Add(Trim(Str(X - 1)) & "-" & Trim(Str(X)))
             Next
