@@ -127,7 +127,6 @@ Partial Friend Class MY_NEJ
     End Sub
 
     Private Sub MY_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MY_SAVE.Click
-        Text2.Enabled = False
         If Trim(Text2.Text) = "" Then
             MsgBox("没有输入年级")
             Exit Sub
@@ -154,6 +153,7 @@ Partial Friend Class MY_NEJ
             End If
         Next
         adonej.Dispose()
+        Text2.Enabled = False
 
         If MY_addiw = True Then
 
