@@ -381,13 +381,13 @@ Partial Public Class EXCELQSSCRFR
             wb = Nothing
             ' FileMode.Create overwrites an existing file. If another program holds the file open,
             ' this throws and the export ends in the Catch.
-            Dim outfile As FileStream = New FileStream(filepath, FileMode.Create, FileAccess.Write)
-            Dim filedata As Byte() = ms.ToArray()
-            outfile.Write(filedata, 0, filedata.Length)
-            outfile.Flush()
-            ms.Close()
-            ms.Dispose()
-            outfile.Close()
+            Using outfile As New FileStream(filepath, FileMode.Create, FileAccess.Write)
+                Dim filedata As Byte() = ms.ToArray()
+                outfile.Write(filedata, 0, filedata.Length)
+                outfile.Flush()
+                ms.Close()
+                ms.Dispose()
+            End Using
             ProgressBar1.Value = 100
             ProgressBar1.Visible = False
             ' Opening in Excel is optional. Cancel leaves the file saved.

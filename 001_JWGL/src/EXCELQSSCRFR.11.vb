@@ -436,15 +436,15 @@ Partial Public Class EXCELQSSCRFR
             Dim ms As MemoryStream = New MemoryStream() '创建内存流
             workbook.Write(ms)
             workbook = Nothing
-            Dim fs As FileStream = New FileStream(strfile, FileMode.Create, FileAccess.Write) '创建文件流
-            ' ToArray copies the whole buffer whatever the position and still works after the
-            ' stream is closed. FileMode.Create overwrites an existing file.
-            Dim data As Byte() = ms.ToArray()
-            fs.Write(data, 0, data.Length)
-            fs.Flush()
-            ms.Close()
-            ms.Dispose()
-            fs.Close()
+            Using fs As New FileStream(strfile, FileMode.Create, FileAccess.Write) '创建文件流
+                ' ToArray copies the whole buffer whatever the position and still works after the
+                ' stream is closed. FileMode.Create overwrites an existing file.
+                Dim data As Byte() = ms.ToArray()
+                fs.Write(data, 0, data.Length)
+                fs.Flush()
+                ms.Close()
+                ms.Dispose()
+            End Using
 
             ProgressBar1.Value = 100
             ProgressBar1.Visible = False

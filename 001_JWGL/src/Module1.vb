@@ -910,18 +910,18 @@ Module Module1
             Dim ms As New MemoryStream()
             workbook.Write(ms)
             workbook = Nothing
-            Dim fs As New IO.FileStream(sdialog.FileName, IO.FileMode.Create, IO.FileAccess.Write)
-            Dim mydata As Byte() = ms.ToArray()
+            Using fs As New IO.FileStream(sdialog.FileName, IO.FileMode.Create, IO.FileAccess.Write)
+                Dim mydata As Byte() = ms.ToArray()
 
-            fs.Write(mydata, 0, mydata.Length)
-            fs.Flush()
-            ms.Close()
-            ms.Dispose()
+                fs.Write(mydata, 0, mydata.Length)
+                fs.Flush()
+                ms.Close()
+                ms.Dispose()
 
-            If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                newopenexcel(sdialog.FileName)
-            End If
-            fs.Close()
+                If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
+                    newopenexcel(sdialog.FileName)
+                End If
+            End Using
             sdialog.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -1314,14 +1314,14 @@ Module Module1
             Dim ms As New MemoryStream()
             workbook.Write(ms)
             workbook = Nothing
-            Dim fs As New IO.FileStream(sdialog.FileName, IO.FileMode.Create, IO.FileAccess.Write)
-            Dim mydata As Byte() = ms.ToArray()
+            Using fs As New IO.FileStream(sdialog.FileName, IO.FileMode.Create, IO.FileAccess.Write)
+                Dim mydata As Byte() = ms.ToArray()
 
-            fs.Write(mydata, 0, mydata.Length)
-            fs.Flush()
-            ms.Close()
-            ms.Dispose()
-            fs.Close()
+                fs.Write(mydata, 0, mydata.Length)
+                fs.Flush()
+                ms.Close()
+                ms.Dispose()
+            End Using
             MsgBox("成功保存在" & sdialog.FileName)
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -369,13 +369,13 @@ Partial Public Class QSSCRFR
             Dim m1 As New MemoryStream()
             workbook.Write(m1)
             workbook = Nothing
-            Dim fs As FileStream = New FileStream(myFile, FileMode.Create, FileAccess.Write)
-            Dim data As Byte() = m1.ToArray()
-            fs.Write(data, 0, data.Length)
-            fs.Flush()
-            m1.Close()
-            m1.Dispose()
-            fs.Close()
+            Using fs As New FileStream(myFile, FileMode.Create, FileAccess.Write)
+                Dim data As Byte() = m1.ToArray()
+                fs.Write(data, 0, data.Length)
+                fs.Flush()
+                m1.Close()
+                m1.Dispose()
+            End Using
             ProgressBar1.Value = 100
             ProgressBar1.Visible = False
             If MsgBox("成功导出！是否用EXCEL打开", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
@@ -759,13 +759,13 @@ Partial Public Class QSSCRFR
             wb = Nothing
             ' FileMode.Create overwrites an existing file. If another program holds the file open,
             ' this throws and the export ends in the Catch.
-            Dim outfile As FileStream = New FileStream(filepath, FileMode.Create, FileAccess.Write)
-            Dim filedata As Byte() = ms.ToArray()
-            outfile.Write(filedata, 0, filedata.Length)
-            outfile.Flush()
-            ms.Close()
-            ms.Dispose()
-            outfile.Close()
+            Using outfile As New FileStream(filepath, FileMode.Create, FileAccess.Write)
+                Dim filedata As Byte() = ms.ToArray()
+                outfile.Write(filedata, 0, filedata.Length)
+                outfile.Flush()
+                ms.Close()
+                ms.Dispose()
+            End Using
             ProgressBar1.Value = 100
             ProgressBar1.Visible = False
             ' Opening in Excel is optional. Cancel leaves the file saved.
