@@ -70,9 +70,8 @@ Partial Public Class EXCELQSSCRFR
                 End If
             Next R
         Next TEMP
-        ' The average is rounded to two places. If spljd is 0, the field keeps whatever it held
-        ' before this call.
-        If spljd <> 0 Then ALL_PJF = Math.Round(KLS / spljd, 2)
+        ' The average is rounded to two places. If spljd is 0, it is 0.
+        If spljd <> 0 Then ALL_PJF = Math.Round(KLS / spljd, 2) Else ALL_PJF = 0
 
         ' A zero result is stored as 1, so the four fields are never 0 after this call.
         If ALL_PJF = 0 Then ALL_PJF = 1
@@ -87,7 +86,7 @@ Partial Public Class EXCELQSSCRFR
             Next R
         Next TEMP
         ' The rate is a percentage to one decimal: 45 of 60 counted scores gives 75.0.
-        If spljd <> 0 Then ALL_HGL = Math.Round((c / spljd) * 100, 1)
+        If spljd <> 0 Then ALL_HGL = Math.Round((c / spljd) * 100, 1) Else ALL_HGL = 0
         If ALL_HGL = 0 Then ALL_HGL = 1
         For TEMP = 1 To kimcoun
             c = 0
@@ -97,7 +96,7 @@ Partial Public Class EXCELQSSCRFR
                 End If
             Next R
         Next TEMP
-        If spljd <> 0 Then ALL_ISL = Math.Round((c / spljd) * 100, 1)
+        If spljd <> 0 Then ALL_ISL = Math.Round((c / spljd) * 100, 1) Else ALL_ISL = 0
         If ALL_ISL = 0 Then ALL_ISL = 1
         For TEMP = 1 To kimcoun
             c = 0
@@ -108,7 +107,7 @@ Partial Public Class EXCELQSSCRFR
                 End If
             Next R
         Next TEMP
-        If spljd <> 0 Then ALL_ZXR = Math.Round((c / spljd) * 100, 1)
+        If spljd <> 0 Then ALL_ZXR = Math.Round((c / spljd) * 100, 1) Else ALL_ZXR = 0
         If ALL_ZXR = 0 Then ALL_ZXR = 1
     End Sub
 
