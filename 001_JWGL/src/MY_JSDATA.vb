@@ -398,8 +398,9 @@ Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.Event
     CommonDialog1Open.Filter = "JPG文件|*.JPG|BMP文件|*.BMP|PNG文件|*.PNG|Icon文件|*.ICO"
     If CommonDialog1Open.ShowDialog() = Windows.Forms.DialogResult.OK Then
         If CommonDialog1Open.FileName <> "" Then
-            Dim xsimage0 As System.Drawing.Image = System.Drawing.Image.FromFile(CommonDialog1Open.FileName, False)
-            xsimage.Image = imagegonew(xsimage0, xsimage.Width)
+            Using xsimage0 As System.Drawing.Image = System.Drawing.Image.FromFile(CommonDialog1Open.FileName, False)
+                xsimage.Image = imagegonew(xsimage0, xsimage.Width)
+            End Using
         End If
     End If
     CommonDialog1Open.Dispose()
@@ -501,7 +502,7 @@ Public Function OPENJSDADA_EXCEL() As DataTable
     Dim i, j, k As Integer
     For j = 0 To ARR2.Length - 1
         CANBOOLEAN = False
-        For k = 0 To GOBACKTAB.Columns.Count - 1
+        For k = 0 To EXCELTAB.Columns.Count - 1
             If Trim(ARR1(k)) = Trim(ARR2(j)) Then
                 CANBOOLEAN = True
                 Exit For

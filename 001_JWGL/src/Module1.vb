@@ -729,7 +729,7 @@ Module Module1
             newcolumns(z) = Trim(datagfe.Columns(z).ColumnName)
         Next
         boolnej = False
-        For kim3 As Integer = 0 To goodjg.Columns.Count - 1
+        For kim3 As Integer = 0 To datagfe.Columns.Count - 1
             If newcolumns(kim3) = "班别" Then
                 boolnej = True
                 Exit For
@@ -742,7 +742,7 @@ Module Module1
             Return goodjg
         End If
         boolnej = False
-        For kim3 As Integer = 0 To goodjg.Columns.Count - 1
+        For kim3 As Integer = 0 To datagfe.Columns.Count - 1
             If newcolumns(kim3) = "姓名" Then
                 boolnej = True
                 Exit For
@@ -765,7 +765,7 @@ Module Module1
             Next
             For kims As Integer = 0 To stringkm.Length - 1
                 boolnej = False
-                For m2 As Integer = 0 To goodjg.Columns.Count - 1
+                For m2 As Integer = 0 To datagfe.Columns.Count - 1
                     If Trim(newcolumns(m2)) = Trim(stringkm(kims)) Then
                         boolnej = True
                         Exit For
