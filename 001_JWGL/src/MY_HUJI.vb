@@ -316,8 +316,11 @@ Public Class MY_HUJI
 
             MsgBox("数据成功更新", MsgBoxStyle.OkOnly, "成功")
 
-            ' The grid row is patched in place instead of reloading, so the current position is
-            ' kept.
+            ' The grid row with CHMYDESTRID is patched in place instead of reloading, so the current
+            ' position is kept (a header click may have sorted the grid since it was picked).
+            For Each r As DataGridViewRow In DataGridView1.Rows
+                If r.Cells("ID").Value = CHMYDESTRID Then CHMYINDEX = r.Index
+            Next
             DataGridView1.Rows(CHMYINDEX).Cells("奖名").Value = Trim(hujiname.Text)
             DataGridView1.Rows(CHMYINDEX).Cells("等级").Value = Trim(dengji.Text)
             DataGridView1.Rows(CHMYINDEX).Cells("时间").Value = Trim(hutime.Text)

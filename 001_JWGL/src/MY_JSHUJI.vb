@@ -153,8 +153,11 @@ Public Class MY_JSHUJI
         my_sql = "UPDATE HUJITAB SET 奖名='" & SQLSTR(Trim(hujiname.Text)) & "',  等级='" & SQLSTR(Trim(dengji.Text)) & "', 时间='" & SQLSTR(Trim(hutime.Text)) & "'   where ID=" & CHMYDESTRID
         If INSERTTABLE(my_sql, SQLDATACONNSTRING) = True Then
             MsgBox("数据成功更新", MsgBoxStyle.OkOnly, "成功")
-            ' The edited cells are patched in place instead of reloading, so CHMYINDEX still
-            ' points at the same row.
+            ' The edited cells are patched in place instead of reloading, in the row with CHMYDESTRID
+            ' (a header click may have sorted the grid since it was picked).
+            For Each r As DataGridViewRow In DataGridView1.Rows
+                If r.Cells("ID").Value = CHMYDESTRID Then CHMYINDEX = r.Index
+            Next
             DataGridView1.Rows(CHMYINDEX).Cells("奖名").Value = Trim(hujiname.Text)
             DataGridView1.Rows(CHMYINDEX).Cells("等级").Value = Trim(dengji.Text)
             DataGridView1.Rows(CHMYINDEX).Cells("时间").Value = Trim(hutime.Text)
