@@ -155,7 +155,7 @@ Partial Public Class EXCELQSSCRFR
             Dim skr As Integer
             skr = 0
             newstring(2, 0) = "总  分"
-            Dim ZFsum As Integer
+            Dim ZFsum As Double
             ZFsum = 0
             ' Only negative values mark a missing score. Val of an empty string is 0, so a blank
             ' cell counts as a sat score of 0. skr counts valid entries across all subjects.
