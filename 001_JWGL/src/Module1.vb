@@ -552,7 +552,13 @@ Module Module1
                         If objlen < bytesRecv Then
                             bytesRecv = objlen
                         End If
-                        totalRecv += mysocket.Receive(data12, recvArea, bytesRecv, SocketFlags.None)
+                        Dim got As Integer = 0
+                        Do While got < bytesRecv
+                            Dim n As Integer = mysocket.Receive(data12, recvArea + got, bytesRecv - got, SocketFlags.None)
+                            If n = 0 Then Exit Do
+                            got += n
+                        Loop
+                        totalRecv += got
 
                         mysocket.Send(encoder.GetBytes("okok"))
 
