@@ -74,12 +74,48 @@ Public Class RecordFormTests
         Assert.Equal({"男", "本科", "高级教师", "语文"}, {added("性别"), added("学历"), added("职称"), added("科组")})
     End Sub
 
+    ' Two students of one name in a class: picking the second shows its own record, in the student
+    ' and graduate forms and lists.
+    <Theory>
+    <InlineData(GetType(MY_XSXJ), 0)>
+    <InlineData(GetType(MY_XSXJLIST), 0)>
+    <InlineData(GetType(MY_BYXSXJ), 1)>
+    <InlineData(GetType(MY_BYXSXJLIST), 1)>
+    Public Sub EachOfTwoNamesakesShowsItsOwnRecord(ByVal formType As Type, ByVal kind As Integer)
+        INSERTTABLE("INSERT INTO NEJ (年级)VALUES ('初一')", conn)
+        INSERTTABLE("INSERT INTO PBJ (班数)VALUES (1)", conn)
+        For Each phone As String In {"111", "222"}
+            INSERTTABLE("INSERT INTO XSXJ (姓名,班别,类别,毕业时间,电话)VALUES ('张三','初一(1)'," & kind & "," & Now.Year & ",'" & phone & "')", conn)
+        Next
+        Using form As Form = Activator.CreateInstance(formType)
+            Dim f As Object = form
+            form.Show()
+            f.TreeView1.SelectedNode = f.TreeView1.Nodes(1)
+            Assert.Equal("222", f.XSTC.Text)
+        End Using
+    End Sub
+
+    ' 保存 with a full score that is not a number refuses the subject: no KM row, no XSQS column.
+    <Fact>
+    Public Sub SubjectWithoutANumericFullScoreIsRefused()
+        Using f As New MY_KM
+            f.Show()
+            f.MY_ADD.PerformClick()
+            f.Text2.Text = "物理" : f.Text1.Text = ""
+            Dialogs.Answering(Sub() f.MY_SAVE.PerformClick())
+            Assert.Equal({"满分必须是数字"}, Dialogs.Shown)
+        End Using
+        Assert.Equal(0, READTABLE("SELECT * FROM KM", conn).Rows.Count)
+        Assert.False(READTABLE("SELECT * FROM XSQS", conn).Columns.Contains("物理"))
+    End Sub
+
     ' A record picked in one term, then 确定 on another term: 更新 asks for a row instead of
     ' changing the record that is no longer listed (and patching the first listed row).
     <Theory>
-    <InlineData(GetType(MY_HUJI), "HUJITAB", "奖名")>
-    <InlineData(GetType(MY_XSCHUFA), "XSJSCHUFA", "处分内容")>
-    Public Sub UpdateAfterReloadAsksForARow(ByVal formType As Type, ByVal table As String, ByVal content As String)
+    <InlineData(GetType(MY_HUJI), "HUJITAB", "奖名", "学生")>
+    <InlineData(GetType(MY_XSCHUFA), "XSJSCHUFA", "处分内容", "学生")>
+    <InlineData(GetType(MY_JSHUJI), "HUJITAB", "奖名", "教师")>
+    Public Sub UpdateAfterReloadAsksForARow(ByVal formType As Type, ByVal table As String, ByVal content As String, ByVal kind As String)
         INSERTTABLE("INSERT INTO NEJ (年级)VALUES ('初一')", conn)
         INSERTTABLE("INSERT INTO PBJ (班数)VALUES (1)", conn)
         INSERTTABLE("INSERT INTO JSDATA (姓名)VALUES ('王老师')", conn)
@@ -90,7 +126,7 @@ Public Class RecordFormTests
             Dialogs.Answering(Sub()
                                   form.Show()
                                   For Each term As String In {"第一学期", "第二学期"}
-                                      INSERTTABLE("INSERT INTO " & table & " (学年度,学期,类别," & content & ")VALUES ('" & c("XYDCOMM").Text & "','" & term & "','学生','甲')", conn)
+                                      INSERTTABLE("INSERT INTO " & table & " (学年度,学期,类别," & content & ")VALUES ('" & c("XYDCOMM").Text & "','" & term & "','" & kind & "','甲')", conn)
                                   Next
                                   c("Button5").PerformClick()
                                   cellClick.Invoke(form, {c("DataGridView1"), New DataGridViewCellEventArgs(0, 0)})

@@ -88,4 +88,21 @@ Public Class ReportTests
         Assert.Equal("JWGL.全校课总表.rdlc    SCHOOLNAME: XX市XX学校2024-2025第一学期 课程总表 | 初一(2),初一(3)", Got(viewer, "班别"))
         Assert.Equal("语,语", Got(viewer, "星期11").Split("|"c)(1).Trim())
     End Sub
+
+    ' With the grade filter on, the chosen range counts that grade's classes.
+    <Fact>
+    Public Sub WholeSchoolTimetableOfOneGradePrintsItsChosenClasses()
+        INSERTTABLE("INSERT INTO NEJ (年级) VALUES ('初二')", conn)
+        For Each bj As String In {"初一(1)", "初一(2)", "初二(1)", "初二(2)"}
+            INSERTTABLE("INSERT INTO KECHBI (学年度, 学期, 班别, 星期11) VALUES ('2024-2025', '第一学期', '" & bj & "', '语文赵')", conn)
+        Next
+        Dim form As New ALLKBLIST()
+        form.Show()
+        form.XYDCOMM.Text = "2024-2025"
+        form.CheckBox1.Checked = True : form.NEJBOX.Text = "初二"
+        form.Button1.PerformClick()
+        form.CheckBox2.Checked = False
+        form.N2.Value = 2 : form.N1.Value = 1
+        Assert.EndsWith("| 初二(1),初二(2)", Got(Print(form, form.Button2), "班别"))
+    End Sub
 End Class

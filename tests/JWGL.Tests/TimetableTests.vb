@@ -143,6 +143,27 @@ Public Class TimetableTests
         Assert.Equal("", Cells("KECHBI3", "姓名", "张三")(0))
     End Sub
 
+    ' A row of 初一(1) picked, then 初一(2) listed: 更新 asks for a row instead of changing the
+    ' 初一(1) row that is no longer listed.
+    <Fact>
+    Public Sub UpdateAfterAnotherClassIsListedAsksForARow()
+        EnterSchool()
+        Dim j As New JSREKE
+        j.Show()
+        j.RadioButton1.Checked = True
+        j.NEJBOX.Text = "初一" : j.OBJPB.Text = "(1)"
+        j.Button5.PerformClick()
+        Dim cellClick = GetType(JSREKE).GetMethod("DataGridView1_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        cellClick.Invoke(j, {j.DataGridView1, New DataGridViewCellEventArgs(0, 0)})
+        j.OBJPB.Text = "(2)"
+        j.Button5.PerformClick()
+        j.SKCOUN.Text = "3"
+        Dialogs.Answering(Sub() j.Button3.PerformClick(), DialogResult.Yes)
+        j.Close()
+        Assert.Equal("请在表中选择更新的数据", Dialogs.Shown.Last())
+        Assert.Empty(READTABLE("SELECT * FROM JCBW2 WHERE 节数=3", conn).Rows)
+    End Sub
+
     <Fact>
     Public Sub SecondOpeningRunsAgainAndOneGradeRunLeavesTheOtherGrade()
         EnterSchool()
