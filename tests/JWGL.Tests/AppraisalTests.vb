@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Issue 7: teacher appraisal (MY_JSYWKH) and its weights (MY_JSYWKHQZ), through the forms' own
+' Teacher appraisal (MY_JSYWKH) and its weights (MY_JSYWKHQZ), through the forms' own
 ' buttons on a fresh database. The weights file is the program's own, in Application.StartupPath.
 Public Class AppraisalTests
     Implements IDisposable

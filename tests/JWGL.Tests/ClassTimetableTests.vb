@@ -1,5 +1,5 @@
 
-' Issue 6: the class timetable (NEJPBJKB: view, 调课, print) and the teacher timetable (JSTYPEJKB:
+' The class timetable (NEJPBJKB: view, 调课, print) and the teacher timetable (JSTYPEJKB:
 ' view, print).
 Public Class ClassTimetableTests
     Private ReadOnly conn As String = TestDatabase.Fresh()

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.UserModel
 
-' EXCELQSSCRFR (Excel成绩分析, issue 9) through its own buttons on a workbook made here: grade 初一,
+' EXCELQSSCRFR (Excel成绩分析) through its own buttons on a workbook made here: grade 初一,
 ' classes (1) and (2), subjects 语文/数学/英语 (满分 100), a 缺考 mark and tied scores. Every cell of the
 ' workbook is filled, so the reading does not meet btnImportexcel's blank-cell shift.
 Public Class ExcelQsscrfrTests

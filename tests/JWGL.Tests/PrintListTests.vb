@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 Imports System.Reflection
 
-' Issue 17: 报表打印查询 (MY_PRINT) prints a class list through the grid printer (MYP), before and
+' 报表打印查询 (MY_PRINT) prints a class list through the grid printer (MYP), before and
 ' after a preview. Printing needs a printer (CUPS with the cups-pdf queue, as .ci/run sets up).
 Public Class PrintListTests
     Private ReadOnly conn As String = TestDatabase.Fresh()
@@ -10,7 +10,7 @@ Public Class PrintListTests
     ' is read back with ghostscript's ps2ascii.
     Private Class Recorder
         Inherits StandardPrintController
-        Public ReadOnly File As String = IO.Path.Combine(IO.Path.GetTempPath(), "jwgl-i17.ps")
+        Public ReadOnly File As String = IO.Path.Combine(IO.Path.GetTempPath(), "jwgl-打印.ps")
 
         Public Overrides Sub OnStartPrint(ByVal document As PrintDocument, ByVal e As PrintEventArgs)
             IO.File.Delete(File)

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports NPOI.SS.UserModel
 
-' Score analysis from the database (QSSCRFR, issue 8), through the form's own buttons, on 初三 with two
+' Score analysis from the database (QSSCRFR), through the form's own buttons, on 初三 with two
 ' classes and three subjects (语文 out of 120): ties in totals and in subjects, and 张三 absent in 数学.
 '   初三(1): 张一 90/80/70 = 240, 张二 90/70/80 = 240, 张三 60/—/50 = 110
 '   初三(2): 李一 100/95/90 = 285, 李二 80/80/40 = 200, 李三 50/30/20 = 100
@@ -28,7 +28,7 @@ Public Class QsscrfrTests
             Assert.True(INSERTTABLE("INSERT INTO XSQS (姓名,班别,学年度,学期,考试类型,学生ID,语文,数学,英语)VALUES ('" & s(0) & "','" & s(1) &
                                     "','2024-2025','第一学期','中段',0," & s(2) & "," & s(3) & "," & s(4) & ")", conn))
         Next
-        KMIMYLILENAME = Path.Combine(TestDatabase.Folder, "i8成绩分析参数.xml")
+        KMIMYLILENAME = Path.Combine(TestDatabase.Folder, "成绩分析参数.xml")
         File.Delete(KMIMYLILENAME)
         KIMSC1 = New DataSet
         form = Opened()
@@ -143,8 +143,8 @@ Public Class QsscrfrTests
 
     <Fact>
     Public Sub OneClickExportWritesTheWorkbookWithAndWithoutAllSubjects()
-        Dim xls As String = Path.Combine(TestDatabase.Folder, "i8导出.xls")
-        Dim xlsx As String = Path.Combine(TestDatabase.Folder, "i8全科导出.xlsx")
+        Dim xls As String = Path.Combine(TestDatabase.Folder, "导出.xls")
+        Dim xlsx As String = Path.Combine(TestDatabase.Folder, "全科导出.xlsx")
         File.Delete(xls) : File.Delete(xlsx)
         Tick("数学")
         form.CheckBox4.Checked = False

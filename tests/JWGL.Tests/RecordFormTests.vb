@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.UserModel
 
-' Issue 12: 取消 in the one-field record forms, the picked record in the award and punishment
+' 取消 in the one-field record forms, the picked record in the award and punishment
 ' forms, and the Excel import, each through the program's own code on a fresh database.
 Public Class RecordFormTests
     Private ReadOnly conn As String = TestDatabase.Fresh()
@@ -143,7 +143,7 @@ Public Class ExcelImportTests
     ' An absent cell (a student's missing score) stays in its own column.
     <Fact>
     Public Sub ImportKeepsValuesInTheirColumnsPastABlankCell()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "jwgl-i12-成绩.xls")
+        Dim file As String = Path.Combine(Path.GetTempPath(), "jwgl-成绩.xls")
         Dim book As New HSSFWorkbook()
         Dim sheet As ISheet = book.CreateSheet("成绩")
         Dim header As IRow = sheet.CreateRow(0)

@@ -1,6 +1,6 @@
 Imports System.Text
 
-' Issue 4: the registration dialog, the about box and the own-password change, run through their
+' The registration dialog, the about box and the own-password change, run through their
 ' buttons on a fresh database.
 Public Class RegistrationTests
     Private ReadOnly conn As String = TestDatabase.Fresh()

@@ -1,4 +1,4 @@
-' Issue 15: score entry (addqs, addqs_dk) through the forms' own buttons, on 初一(1) with three
+' Score entry (addqs, addqs_dk) through the forms' own buttons, on 初一(1) with three
 ' students and the subjects 语文, 数学, 英语 added as MY_KM adds them.
 Public Class ScoreEntryTests
     Private ReadOnly conn As String = TestDatabase.Fresh()

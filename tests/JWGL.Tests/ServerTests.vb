@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 
-' The data server (002_part, issue 11) listening on 127.0.0.1 at a free port, and the client's Module1
+' The data server (002_part) listening on 127.0.0.1 at a free port, and the client's Module1
 ' in remote mode pointed at it; the server's handlers open the database at Application.StartupPath.
 Public Class ServerTests
     Implements IDisposable

@@ -1,5 +1,5 @@
 
-' Issue 5: special-course slots (TEZHKM), subject-group slots (MY_KEZU) and the timetable run
+' Special-course slots (TEZHKM), subject-group slots (MY_KEZU) and the timetable run
 ' (MY_PAKE) on a small school entered through the program's own forms.
 Public Class TimetableTests
     Private ReadOnly conn As String = TestDatabase.Fresh()

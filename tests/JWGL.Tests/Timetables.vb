@@ -1,5 +1,5 @@
 ' A small school and its timetable made through the program's own forms (JSREKE, MY_PAKE), for the
-' timetable tests of issues 5 and 6.
+' timetable tests.
 Public Module Timetables
     ' Grades 初一/初二 of two classes each, five teachers; assignments through JSREKE. 钱七 teaches
     ' both grades; 孙八's twelve 体育 lessons exceed 5 days x 2 a day, so some stay unplaced.
