@@ -60,21 +60,21 @@ Partial Public Class EXCELQSSCRFR
             .RowFilter = ""
         End With
 
-        Dim CURRRR, xu As Integer
-        CURRRR = 1 : xu = 0
-        Dim Xximpr As Double = -1
+        Dim TIECOUNT, xu As Integer
+        TIECOUNT = 1 : xu = 0
+        Dim LASTTOTAL As Double = -1
         For i = 0 To myview.Count - 1
             ' Ties share a rank and the next distinct total skips past them. Totals 90, 90, 85 get
-            ' ranks 1, 1, 3. CURRRR counts how many rows share the current total.
+            ' ranks 1, 1, 3. TIECOUNT counts how many rows share the current total.
             If myview.Item(i).Item("总分") >= 0 Then
-                If Xximpr = Convert.ToDouble(myview.Item(i).Item("总分")) Then
-                    CURRRR = CURRRR + 1 : xu = xu - 0
+                If LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("总分")) Then
+                    TIECOUNT = TIECOUNT + 1
                 Else
-                    xu = xu + CURRRR : CURRRR = 1
+                    xu = xu + TIECOUNT : TIECOUNT = 1
                 End If
             End If
             myview.Item(i).Item("级名") = xu
-            If myview.Item(i).Item("总分") >= 0 Then Xximpr = Convert.ToDouble(myview.Item(i).Item("总分"))
+            If myview.Item(i).Item("总分") >= 0 Then LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("总分"))
 
         Next
 
@@ -83,17 +83,17 @@ Partial Public Class EXCELQSSCRFR
             ' 班别 equals NEJNAME + PBJNAME exactly.
             myview.RowFilter = " 班别= '" + NEJNAME + PBJNAME + "'"
             ''--排序 add
-            CURRRR = 1 : xu = 0 : Xximpr = -1
+            TIECOUNT = 1 : xu = 0 : LASTTOTAL = -1
             For i = 0 To myview.Count - 1
                 If myview.Item(i).Item("总分") >= 0 Then
-                    If Xximpr = Convert.ToDouble(myview.Item(i).Item("总分")) Then
-                        CURRRR = CURRRR + 1 : xu = xu - 0
+                    If LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("总分")) Then
+                        TIECOUNT = TIECOUNT + 1
                     Else
-                        xu = xu + CURRRR : CURRRR = 1
+                        xu = xu + TIECOUNT : TIECOUNT = 1
                     End If
                 End If
                 myview.Item(i).Item("班名") = xu
-                If myview.Item(i).Item("总分") >= 0 Then Xximpr = Convert.ToDouble(myview.Item(i).Item("总分"))
+                If myview.Item(i).Item("总分") >= 0 Then LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("总分"))
             Next
         End If
         ' Without this only the selected class's rows are copied out. With it every class's rows
@@ -226,35 +226,35 @@ Partial Public Class EXCELQSSCRFR
             .Sort = "主科总分 DESC"
             .RowFilter = ""
         End With
-        Dim CURRRR, xu As Integer
-        CURRRR = 1 : xu = 0
-        Dim Xximpr As Double = -1
+        Dim TIECOUNT, xu As Integer
+        TIECOUNT = 1 : xu = 0
+        Dim LASTTOTAL As Double = -1
         For i = 0 To myview.Count - 1
             If myview.Item(i).Item("主科总分") >= 0 Then
-                If Xximpr = Convert.ToDouble(myview.Item(i).Item("主科总分")) Then
-                    CURRRR = CURRRR + 1 : xu = xu - 0
+                If LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("主科总分")) Then
+                    TIECOUNT = TIECOUNT + 1
                 Else
-                    xu = xu + CURRRR : CURRRR = 1
+                    xu = xu + TIECOUNT : TIECOUNT = 1
                 End If
             End If
             myview.Item(i).Item("主科级名") = xu
-            If myview.Item(i).Item("主科总分") >= 0 Then Xximpr = Convert.ToDouble(myview.Item(i).Item("主科总分"))
+            If myview.Item(i).Item("主科总分") >= 0 Then LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("主科总分"))
         Next
 
         If PBJNAME <> "全级" Then
             myview.RowFilter = " 班别= '" + NEJNAME + PBJNAME + "'"
             ''--排序 add
-            CURRRR = 1 : xu = 0 : Xximpr = -1
+            TIECOUNT = 1 : xu = 0 : LASTTOTAL = -1
             For i = 0 To myview.Count - 1
                 If myview.Item(i).Item("主科总分") >= 0 Then
-                    If Xximpr = Convert.ToDouble(myview.Item(i).Item("主科总分")) Then
-                        CURRRR = CURRRR + 1 : xu = xu - 0
+                    If LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("主科总分")) Then
+                        TIECOUNT = TIECOUNT + 1
                     Else
-                        xu = xu + CURRRR : CURRRR = 1
+                        xu = xu + TIECOUNT : TIECOUNT = 1
                     End If
                 End If
                 myview.Item(i).Item("主科班名") = xu
-                If myview.Item(i).Item("主科总分") >= 0 Then Xximpr = Convert.ToDouble(myview.Item(i).Item("主科总分"))
+                If myview.Item(i).Item("主科总分") >= 0 Then LASTTOTAL = Convert.ToDouble(myview.Item(i).Item("主科总分"))
             Next
         End If
         Dim mynewdata As DataTable = my_dataset.Clone() ''- '生成空结构的表
@@ -472,17 +472,17 @@ Partial Public Class EXCELQSSCRFR
     ''' </summary>
     Function kimtoint(ByVal KIMNAME As String, ByVal XMNAME As String, ByVal KIMMAXSCR As Double, ByVal PBJNAME As String) As String
         Dim kimtab As DataTable = pbjdatatab(publdatatab, Trim(NEJBOX.Text), PBJNAME, KIMNAME)
-        Dim CURRRR, xu As Integer
-        CURRRR = 1 : xu = 0
-        Dim Xximpr As Double = -1
+        Dim TIECOUNT, xu As Integer
+        TIECOUNT = 1 : xu = 0
+        Dim LASTTOTAL As Double = -1
         For i As Integer = 0 To kimtab.Rows.Count - 1
             If kimtab.Rows(i).Item(KIMNAME) >= 0 Then
-                If Xximpr = Convert.ToDouble(kimtab.Rows(i).Item(KIMNAME)) Then
-                    CURRRR = CURRRR + 1
+                If LASTTOTAL = Convert.ToDouble(kimtab.Rows(i).Item(KIMNAME)) Then
+                    TIECOUNT = TIECOUNT + 1
                 Else
-                    xu = xu + CURRRR : CURRRR = 1
+                    xu = xu + TIECOUNT : TIECOUNT = 1
                 End If
-                Xximpr = Convert.ToDouble(kimtab.Rows(i).Item(KIMNAME))
+                LASTTOTAL = Convert.ToDouble(kimtab.Rows(i).Item(KIMNAME))
             End If
             If Trim(kimtab.Rows(i).Item("姓名")) = XMNAME Then Return MISHSTR(xu, kimtab.Rows(i).Item(KIMNAME), KIMMAXSCR, kimtab.Rows.Count)
         Next

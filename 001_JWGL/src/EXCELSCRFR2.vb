@@ -769,8 +769,8 @@ COMPERR:
             mysourcedata.Columns.RemoveAt(wi)
         End If
         mysourcedata.Columns.Add("级名", GetType(Integer))
-        Dim aaaa As New DataView
-        With aaaa
+        Dim kimview As New DataView
+        With kimview
             .Table = mysourcedata
             ' The subject name is used as-is as the sort column, so it has to be a column name the
             ' DataView can parse.
@@ -780,35 +780,35 @@ COMPERR:
         Dim myqsm As Integer = 1
         Dim paiming As Integer = 0
         Dim xj As Single = -1
-        For i = 0 To aaaa.Count - 1
+        For i = 0 To kimview.Count - 1
 
-            If IsDBNull(aaaa(i)(mykim)) Then
+            If IsDBNull(kimview(i)(mykim)) Then
 
             Else
 
 
                 ' Only non-negative scores move the rank counter or the tie value. The -999
                 ' absence marker is never counted as a score.
-                If aaaa(i)(mykim) >= 0 Then
-                    If xj = CDbl(aaaa(i)(mykim)) Then
+                If kimview(i)(mykim) >= 0 Then
+                    If xj = CDbl(kimview(i)(mykim)) Then
                         myqsm = myqsm + 1
                         paiming = paiming
                     Else
                         paiming = paiming + myqsm
                         myqsm = 1
                     End If
-                    aaaa(i)("级名") = paiming
+                    kimview(i)("级名") = paiming
                 End If
-                If aaaa(i)(mykim) >= 0 Then
-                    xj = CDbl(aaaa(i)(mykim))
+                If kimview(i)(mykim) >= 0 Then
+                    xj = CDbl(kimview(i)(mykim))
                 End If
             End If
         Next
         Dim myky As Integer = 0
-        For i = 0 To aaaa.Count - 1
-            If aaaa(i)("姓名").Equals(nameobj) Then
+        For i = 0 To kimview.Count - 1
+            If kimview(i)("姓名").Equals(nameobj) Then
 
-                myky = aaaa(i)("级名")
+                myky = kimview(i)("级名")
 
                 Exit For
             End If

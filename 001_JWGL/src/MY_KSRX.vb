@@ -198,10 +198,10 @@ Friend Class MY_KSRX
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        Dim ooootree As TreeNode
+        Dim node As TreeNode
         Dim cctp1 As String
-        ooootree = e.Node
-        cctp1 = Trim(ooootree.Text)
+        node = e.Node
+        cctp1 = Trim(node.Text)
         my_sql = "SELECT * FROM KSRX WHERE 考试类型='" & Replace(cctp1, "'", "''") & "'"
         On Error Resume Next
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)

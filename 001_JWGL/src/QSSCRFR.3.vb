@@ -145,15 +145,15 @@ Partial Public Class QSSCRFR
             CLsta(1, 0) = "实考人数"
             Dim SKRS As Integer = 0
             CLsta(2, 0) = "总  分"
-            Dim zzzf As Double = 0
+            Dim ZFsum As Double = 0
 
             For I = 1 To kimcoun
                 For I_kj = 0 To myclasst.Rows.Count - 1
                     ' A negative value marks a score as not sat and is left out of SKRS and the
                     ' total. An empty cell reads as 0 through Val and counts as sat.
                     If Val(myclasst.Rows(I_kj)(table(I)).ToString) >= 0 Then
-                        ' zzzf is a Double, so fractional scores from Val add up without rounding.
-                        zzzf = zzzf + Val(myclasst.Rows(I_kj)(table(I)).ToString)
+                        ' ZFsum is a Double, so fractional scores from Val add up without rounding.
+                        ZFsum = ZFsum + Val(myclasst.Rows(I_kj)(table(I)).ToString)
                         SKRS = SKRS + 1
                     End If
                 Next
@@ -161,13 +161,13 @@ Partial Public Class QSSCRFR
 
             '总分
             CLsta(1, I_jsj) = Str(SKRS)
-            CLsta(2, I_jsj) = Str(zzzf)
+            CLsta(2, I_jsj) = Str(ZFsum)
 
             '平均分 
             CLsta(3, 0) = "平均分"
             If SKRS <> 0 Then
-                CLsta(3, I_jsj) = Str(Math.Round(zzzf / SKRS, 2))
-                BJ_PJF = Math.Round(zzzf / SKRS, 2)
+                CLsta(3, I_jsj) = Str(Math.Round(ZFsum / SKRS, 2))
+                BJ_PJF = Math.Round(ZFsum / SKRS, 2)
             End If
 
             '标准差
@@ -177,9 +177,9 @@ Partial Public Class QSSCRFR
                 sum_two = 0
                 For I_kj = 0 To myclasst.Rows.Count - 1
                     If Val(myclasst.Rows(I_kj)(table(I)).ToString) >= 0 Then
-                        ' The deviation is taken from zzzf divided by SKRS, the same count that
+                        ' The deviation is taken from ZFsum divided by SKRS, the same count that
                         ' divides the sum.
-                        sum_two = sum_two + (Val(myclasst.Rows(I_kj)(table(I)).ToString) - zzzf / SKRS) ^ 2
+                        sum_two = sum_two + (Val(myclasst.Rows(I_kj)(table(I)).ToString) - ZFsum / SKRS) ^ 2
                     End If
                 Next
             Next
@@ -523,7 +523,7 @@ Partial Public Class QSSCRFR
             ' A0 is the YSPFB percentage as a fraction, and the same R1 sizes both the top and the
             ' bottom group.
             CLsta(28, 0) = "前" & Trim(Str(A0 * 100)) & "%平均"
-            zzzf = 0
+            ZFsum = 0
             Dim R1 As Integer = 0
             ' R1 rounds SKRS times A0 to a whole head count, and an exact half rounds down. With
             ' YSPFB at 25, 42 sat scores give 10.5 and R1 = 10, while 43 give 10.75 and R1 = 11.
@@ -538,18 +538,18 @@ Partial Public Class QSSCRFR
                 ' only when myclasst arrives ordered by score, highest first.
                 For I_kj = 0 To R1 - 1
                     If Val(myclasst.Rows(I_kj)(table(I)).ToString) >= 0 Then
-                        zzzf = zzzf + Val(myclasst.Rows(I_kj)(table(I)).ToString)
+                        ZFsum = ZFsum + Val(myclasst.Rows(I_kj)(table(I)).ToString)
                     End If
                 Next
             Next
 
             If R1 <> 0 Then
-                CLsta(28, I_jsj) = Str(Math.Round(zzzf / R1, 2)) & "(" & Str(R1) & "人)"
+                CLsta(28, I_jsj) = Str(Math.Round(ZFsum / R1, 2)) & "(" & Str(R1) & "人)"
             End If
 
             '后10平均分
             CLsta(29, 0) = "后" & Trim(Str(A0 * 100)) & "%平均"
-            zzzf = 0
+            ZFsum = 0
             R1 = 0
             If (SKRS * A0 - Int(SKRS * A0) > 0.5) Then
                 R1 = Int(SKRS * A0) + 1
@@ -562,13 +562,13 @@ Partial Public Class QSSCRFR
                 ' scored rows fill the start of the table and any not-sat rows follow them.
                 For I_kj = SKRS - R1 To SKRS - 1
                     If Val(myclasst.Rows(I_kj)(table(I)).ToString) >= 0 Then
-                        zzzf = zzzf + Val(myclasst.Rows(I_kj)(table(I)).ToString)
+                        ZFsum = ZFsum + Val(myclasst.Rows(I_kj)(table(I)).ToString)
                     End If
                 Next
             Next
 
             If R1 <> 0 Then
-                CLsta(29, I_jsj) = Str(Math.Round(zzzf / R1, 2)) & "(" & Str(R1) & "人)"
+                CLsta(29, I_jsj) = Str(Math.Round(ZFsum / R1, 2)) & "(" & Str(R1) & "人)"
             End If
             CLsta(30, 0) = "四项综合分"
             ' Three terms compare the class against the whole-grade value, but the struggling term

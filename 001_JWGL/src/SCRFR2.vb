@@ -739,10 +739,9 @@ Public Class SCRFR2
             End If
         Next
         Dim qsbz2 As Integer = 0
-        Dim kkktyui As DataView = newqsavgdata
-        For myi = 0 To kkktyui.Count - 1
-            If kkktyui.Item(myi).Item("姓名").Equals(nameobj) Then
-                qsbz2 = kkktyui.Item(myi).Item("级名")
+        For myi = 0 To newqsavgdata.Count - 1
+            If newqsavgdata.Item(myi).Item("姓名").Equals(nameobj) Then
+                qsbz2 = newqsavgdata.Item(myi).Item("级名")
                 Exit For
             End If
         Next
