@@ -552,13 +552,7 @@ Module Module1
                         If objlen < bytesRecv Then
                             bytesRecv = objlen
                         End If
-                        Dim got As Integer = 0
-                        Do While got < bytesRecv
-                            Dim n As Integer = mysocket.Receive(data12, recvArea + got, bytesRecv - got, SocketFlags.None)
-                            If n = 0 Then Exit Do
-                            got += n
-                        Loop
-                        totalRecv += got
+                        totalRecv += RECEIVEALL(mysocket, data12, recvArea, bytesRecv)
 
                         mysocket.Send(encoder.GetBytes("okok"))
 

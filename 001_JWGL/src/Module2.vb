@@ -45,6 +45,18 @@ Module Module2
         End Try
     End Function
 
+    ' Receives count bytes into buffer at offset, over as many reads as TCP hands them over in;
+    ' fewer only when the other side closes. Gives the number received.
+    Public Function RECEIVEALL(ByVal socket As System.Net.Sockets.Socket, ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer) As Integer
+        Dim got As Integer = 0
+        Do While got < count
+            Dim n As Integer = socket.Receive(buffer, offset + got, count - got, System.Net.Sockets.SocketFlags.None)
+            If n = 0 Then Exit Do
+            got += n
+        Loop
+        Return got
+    End Function
+
     Public Function byteDecompress(ByVal ret_ByteToPara As Byte()) As Byte()
 
         Dim objStreamSource As MemoryStream = Nothing

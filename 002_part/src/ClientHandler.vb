@@ -50,12 +50,7 @@ Public Class ClientHandler
             acceptSocket.Send(encode.GetBytes(Str(connvitstr)))
 
             Dim command1 As String = String.Empty
-            Dim gotlen As Integer = 0
-            Do While gotlen < nsizebuf
-                Dim rlen As Integer = acceptSocket.Receive(buf1byte, gotlen, nsizebuf - gotlen, SocketFlags.None)
-                If rlen <= 0 Then Exit Do
-                gotlen = gotlen + rlen
-            Loop
+            Dim gotlen As Integer = RECEIVEALL(acceptSocket, buf1byte, 0, nsizebuf)
             command1 = encode.GetString(buf1byte, 0, gotlen)
 
 

@@ -47,12 +47,7 @@ Public Class ClientHandler2
             '接收指令代码********************************************
             Dim buffer_Str3 As String = String.Empty
 
-            Dim got3 As Integer = 0
-            While got3 < len2
-                Dim n3 As Integer = acceptSocket2.Receive(s3, got3, len2 - got3, SocketFlags.None)
-                If n3 = 0 Then Exit While
-                got3 += n3
-            End While
+            RECEIVEALL(acceptSocket2, s3, 0, len2)
             buffer_Str3 = encode.GetString(s3.ToArray(), 0, s3.Count())
 
             Dim strMsg2 As String = Mid(buffer_Str3, 7, buffer_Str3.Length - 6)
@@ -78,13 +73,7 @@ Public Class ClientHandler2
             While remaining <> 0
                 Dim amtTransferred As Integer = Math.Min(MYSETCONNVIT, remaining)
 
-                Dim chunkGot As Integer = 0
-                While chunkGot < amtTransferred
-                    Dim n As Integer = acceptSocket2.Receive(s, offset + chunkGot, amtTransferred - chunkGot, SocketFlags.None)
-                    If n = 0 Then Exit While
-                    chunkGot += n
-                End While
-                received += chunkGot
+                received += RECEIVEALL(acceptSocket2, s, offset, amtTransferred)
                 acceptSocket2.Send(encode.GetBytes("okok"))
 
                 offset += amtTransferred
