@@ -93,6 +93,7 @@ Partial Class MY_USE
         If MsgBox("是否删除" & mynej & "本记录", MsgBoxStyle.YesNo, "删除") = MsgBoxResult.Yes Then
             My_sql = "DELETE FROM USEM WHERE ID=" & ID_STR
             If INSERTTABLE(My_sql, SQLDATACONNSTRING) Then
+                ' Stays empty for the first node, whose missing PrevNode makes the next line fail.
                 id_str_loca_prev = ""
                 id_str_loca_prev = (TreeView1.Nodes.Item(ID_STR_loca)).PrevNode.Name
                 ID_STR_loca = Trim(id_str_loca_prev)
