@@ -80,6 +80,23 @@ Public Class AppraisalTests
         End Using
     End Sub
 
+    ' A rating typed with a quote is saved as typed, on add and on edit, and an emptied score as 0.
+    <Fact>
+    Public Sub TypedQuotesAndEmptyScoresAreSaved()
+        Using form As MY_JSYWKH = Open("张三")
+            form.MY_ADD.PerformClick()
+            form.SD1.Text = "良'"
+            form.C7.Text = ""
+            Dialogs.Answering(Sub() form.MY_SAVE.PerformClick())
+            Assert.Equal({"新增成功保存"}, Dialogs.Shown)
+            form.MY_EDIT.PerformClick()
+            form.SD2.Text = "中'"
+            Dialogs.Answering(Sub() form.MY_SAVE.PerformClick())
+            Assert.Equal({"编辑成功保存"}, Dialogs.Shown)
+        End Using
+        Assert.Equal("良' 中' 0", Stored("思想政治,师德师风,其他分"))
+    End Sub
+
     ' With no file the designer weights score; 权重参数设置 opens the weight form, whose 保存
     ' writes the file and hands the weights to the open form; a form opened later reads the file.
     <Fact>
