@@ -625,7 +625,7 @@ Partial Public Class EXCELQSSCRFR
             xn = Trim(XYDCOMM.Text)
             xq = Trim(xqcass.Text)
             ' Single quotes are doubled so the text values stay inside their SQL string literals.
-            my_sql = "SELECT  姓名,科目  FROM JCBW2   where  班别='" & Replace(mynej, "'", "''") & "' AND 学年度='" & Replace(xn, "'", "''") & "' AND 学期='" & Replace(xq, "'", "''") & "' "
+            my_sql = "SELECT  姓名,科目  FROM JCBW2   where  班别='" & Replace(mybgt & mynoname(mynoj), "'", "''") & "' AND 学年度='" & Replace(xn, "'", "''") & "' AND 学期='" & Replace(xq, "'", "''") & "' "
             sadotab = READTABLE(my_sql, SQLDATACONNSTRING)
             newstring(31, 0) = "任课教师"
             Dim i_js As Integer
@@ -664,7 +664,7 @@ Partial Public Class EXCELQSSCRFR
             Next
             newadotab.Rows.Add(myrow)
             j = j + 1
-        Loop Until j = 31
+        Loop Until j = 32
         Return newadotab
     End Function
 End Class

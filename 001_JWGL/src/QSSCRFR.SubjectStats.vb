@@ -583,7 +583,7 @@ Partial Public Class QSSCRFR
             Dim AD16 As DataTable
             ' Quotes in the filter values are doubled so that a value containing an apostrophe
             ' stays inside its SQL string literal.
-            my_sql = "SELECT  姓名,科目  FROM JCBW2   where  班别='" + Replace(mynej, "'", "''") + "' AND 学年度='" + Replace(XYDY, "'", "''") + "' AND 学期='" + Replace(XQJ, "'", "''") + "' "
+            my_sql = "SELECT  姓名,科目  FROM JCBW2   where  班别='" + Replace(kouktmu & clmc(I_jsj), "'", "''") + "' AND 学年度='" + Replace(XYDY, "'", "''") + "' AND 学期='" + Replace(XQJ, "'", "''") + "' "
             AD16 = READTABLE(my_sql, SQLDATACONNSTRING)
             CLsta(31, 0) = "任课教师"
             For I = 1 To kimcoun
@@ -608,9 +608,8 @@ Partial Public Class QSSCRFR
             daccddtt.Columns.Add(kouktmu & clmc(II), Type.GetType("System.String")).Caption = kouktmu & clmc(II)
         Next
         Dim JJ As Integer
-        ' Only rows 0 to 30 of CLsta are copied, so the teacher row 31 is not part of the returned
-        ' table.
-        For JJ = 0 To 30
+        ' Rows 0 to 31 of CLsta are copied, the teacher row 31 included.
+        For JJ = 0 To 31
             Dim drrr2 As DataRow
             drrr2 = daccddtt.NewRow()
             For II = 0 To mybbjs

@@ -108,6 +108,7 @@ Public Class ExcelQsscrfrTests
         Dialogs.Answering(Sub() form.Button2.PerformClick())
         Assert.Equal({"请选择 1 科统计成绩科目"}, Dialogs.Shown)
         Tick("英语")
+        INSERTTABLE("INSERT INTO JCBW2 (学年度,学期,班别,姓名,科目)VALUES ('" & Trim(form.XYDCOMM.Text) & "','" & Trim(form.xqcass.Text) & "','初一(1)','王老师','英语')", conn)
         form.Button2.PerformClick()
         Assert.Equal({"项目", "初一(1)", "初一(2)", "初一全级"}, Grid().Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
         Assert.Equal(" 3", Cell("项目", "应考人数", "初一(1)"))
@@ -115,6 +116,7 @@ Public Class ExcelQsscrfrTests
         Assert.Equal(" 75", Cell("项目", "平均分", "初一(1)"))
         Assert.Equal(" 67", Cell("项目", "平均分", "初一全级"))
         Assert.Equal(" 5", Cell("项目", "标准差", "初一(1)"))
+        Assert.Equal("王老师", Cell("项目", "任课教师", "初一(1)"))
         Assert.Equal("初一英语科各班成绩统计表", form.Label9.Text)
 
         Dim book As String = Path.Combine(folder, "单项导出.xls")

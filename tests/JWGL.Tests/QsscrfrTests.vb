@@ -67,13 +67,14 @@ Public Class QsscrfrTests
 
     <Fact>
     Public Sub SingleSubjectStatisticsCountAndRateEachClassAndTheGrade()
+        INSERTTABLE("INSERT INTO JCBW2 (学年度,学期,班别,姓名,科目)VALUES ('2024-2025','第一学期','初三(1)','王老师','数学')", conn)
         Tick("数学")
         Dialogs.Answering(Sub() form.Button2.PerformClick())
         Assert.Empty(Dialogs.Shown)
         Dim t As DataTable = Result()
         Assert.Equal({"项目", "初三(1)", "初三(2)", "初三全级"}, t.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray)
         For Each expected In {"应考人数,3,3,6", "实考人数,2,3,5", "总  分,150,205,355", "平均分,75,68.33,71",
-                              "及格人数,2,2,4", "及格率,100%,66.7%,80%", "优秀人数,0,1,1", "优秀率,0%,33.3%,20%", "学困人数,0,0,0", "标准差,5,27.79,22"}
+                              "及格人数,2,2,4", "及格率,100%,66.7%,80%", "优秀人数,0,1,1", "优秀率,0%,33.3%,20%", "学困人数,0,0,0", "标准差,5,27.79,22", "任课教师,王老师,,"}
             Dim s() As String = expected.Split(","c)
             Assert.Equal(s.Skip(1).ToArray, {Cell(t, "项目", s(0), "初三(1)"), Cell(t, "项目", s(0), "初三(2)"), Cell(t, "项目", s(0), "初三全级")})
         Next
