@@ -84,10 +84,10 @@ Friend Class MY_JSDANGAN
         ' KM must hold a row for the selected subject, or Rows(0) fails before any figures are
         ' worked out.
         Dim ktot1 As Integer = adonej.Rows(0)("满分")
-        Dim BPF1 As Single = 0.85
-        Dim BPF2 As Single = 0.75
-        Dim BPF3 As Single = 0.6
-        Dim BPF4 As Single = 0.3
+        Dim BPF1 As Double = 0.85
+        Dim BPF2 As Double = 0.75
+        Dim BPF3 As Double = 0.6
+        Dim BPF4 As Double = 0.3
         ' If the settings file exists, its first row (bpfso1 to bpfso4) replaces the default
         ' fractions.
         If File.Exists(KMIMYLILENAME) Then
@@ -140,7 +140,7 @@ Friend Class MY_JSDANGAN
                             If cj >= BPF3 Then
                                 bpfo3 = bpfo3 + 1
                             End If
-                            If cj <= BPF3 Then
+                            If cj < BPF4 Then
                                 bpfo4 = bpfo4 + 1
                             End If
                         End If
@@ -185,7 +185,7 @@ Friend Class MY_JSDANGAN
                     If cj >= BPF3 Then
                         bpfo23 = bpfo23 + 1
                     End If
-                    If cj <= BPF3 Then
+                    If cj < BPF4 Then
                         bpfo24 = bpfo24 + 1
                     End If
                 End If
@@ -255,17 +255,18 @@ Friend Class MY_JSDANGAN
             RSCOUN.Text = tykem
         End If
 
+        XSJL.Text = ""
         my_sql = "SELECT * FROM HUJITAB  where 学年度='" & SqlStr(xydstr) & "' AND 学期='" & SqlStr(xqstr) & "' AND 指导教师='" & SqlStr(mynamej1) & "' AND 类别='学生'"
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then
             For hujtai As Integer = 0 To adonej.Rows.Count - 1
                 Dim xueshnjl As String
                 xueshnjl = Str(hujtai + 1) & ":" & adonej.Rows(hujtai)("班别") & adonej.Rows(hujtai)("姓名") & adonej.Rows(hujtai)("时间") & adonej.Rows(hujtai)("奖名") & adonej.Rows(hujtai)("等级") & "指导教师" & adonej.Rows(hujtai)("指导教师") & vbCrLf
-                ' Award lines are appended, not written over, so the box has to be emptied before
-                ' this runs.
+                ' Award lines are appended to the box, emptied above for this year and term.
                 XSJL.AppendText(xueshnjl)
             Next
         End If
+        JSJL.Text = ""
         my_sql = "SELECT * FROM HUJITAB  where 学年度='" & SqlStr(xydstr) & "' AND 学期='" & SqlStr(xqstr) & "' AND 姓名='" & SqlStr(mynamej1) & "' AND 类别='教师'"
         adonej = READTABLE(my_sql, SQLDATACONNSTRING)
         If adonej.Rows.Count <> 0 Then
@@ -732,7 +733,7 @@ Friend Class MY_JSDANGAN
     Public Sub typedata(ByVal objdatatab As DataTable)
         ' Setting the index can fire KEZU_SelectedIndexChanged. The stored subject written below
         ' then replaces whatever that showed.
-        KEZU.SelectedIndex = 1
+        If KEZU.Items.Count > 1 Then KEZU.SelectedIndex = 1
         If IsDBNull(objdatatab.Rows(0)("学年度")) = False Then
             XYDCOMM.Text = Trim(objdatatab.Rows(0)("学年度"))
         Else

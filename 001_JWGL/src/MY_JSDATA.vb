@@ -303,7 +303,7 @@ Public Function checkstr(ByVal tystr As String) As Boolean
 End Function
 
 Public Sub typedata(ByVal objdatatab As DataTable)
-    KEZU.SelectedIndex = 1 '默认
+    If KEZU.Items.Count > 1 Then KEZU.SelectedIndex = 1 '默认
     '姓名
     If Not IsDBNull(objdatatab.Rows(0).Item("姓名")) Then
         JSname.Text = Trim(CStr(objdatatab.Rows(0).Item("姓名")))

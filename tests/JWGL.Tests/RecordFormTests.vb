@@ -74,6 +74,18 @@ Public Class RecordFormTests
         Assert.Equal({"男", "本科", "高级教师", "语文"}, {added("性别"), added("学历"), added("职称"), added("科组")})
     End Sub
 
+    ' With one subject in KM the picked teacher's record is still shown.
+    <Fact>
+    Public Sub TeacherIsShownWhenKMHoldsOneSubject()
+        INSERTTABLE("INSERT INTO KM (科目)VALUES ('语文')", conn)
+        INSERTTABLE("INSERT INTO JSDATA (姓名,电话)VALUES ('王老师','111')", conn)
+        Using f As New MY_JSDATA
+            f.Show()
+            f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+            Assert.Equal({"王老师", "111"}, {f.JSname.Text, f.DIHUMA.Text})
+        End Using
+    End Sub
+
     ' Two students of one name in a class: picking the second shows its own record, in the student
     ' and graduate forms and lists.
     <Theory>

@@ -35,7 +35,8 @@ Public Class TeacherFileTests
         Assert.Equal("JWGL.教师业务表.rdlc    SCHOOLNAME: XX市XX学校 | 70", ReportWindow.Got(viewer, "平均"))
     End Sub
 
-    ' The first subject can be picked for a new file and gets its figures (80 and 60: mean 70).
+    ' The first subject can be picked for a new file and gets its figures (80 and 60: mean 70, both
+    ' pass, none below the struggling line of 30).
     <Fact>
     Public Sub ANewFileOfTheFirstSubjectGetsItsFigures()
         INSERTTABLE("DELETE FROM JSDANGAN", conn)
@@ -48,6 +49,22 @@ Public Class TeacherFileTests
             Dialogs.Answering(Sub() f.MY_SAVE.PerformClick())
         End Using
         Dim saved As DataRow = READTABLE("SELECT * FROM JSDANGAN", conn).Rows(0)
-        Assert.Equal({"语文", "70", "初一(1)"}, {saved("科目").ToString(), saved("平均").ToString(), saved("任教班级").ToString()})
+        Assert.Equal({"语文", "70", "初一(1)", "100", "0", "0"}, {"科目", "平均", "任教班级", "合格率", "学困率", "校学困率"}.Select(Function(c) saved(c).ToString()))
+    End Sub
+
+    ' Changing the term to and fro while editing lists the term's awards once.
+    <Fact>
+    Public Sub TermChangeWhileEditingListsTheAwardsOnce()
+        For Each award As String In {"'第一学期','甲奖'", "'第二学期','乙奖'"}
+            INSERTTABLE("INSERT INTO HUJITAB (学年度,学期,奖名,班别,姓名,类别)VALUES ('2024-2025'," & award & ",'初一(1)','王老师','教师')", conn)
+        Next
+        Using f As New MY_JSDANGAN
+            f.Show()
+            f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+            f.MY_EDIT.PerformClick()
+            f.xqcass.SelectedIndex = 1
+            f.xqcass.SelectedIndex = 0
+            Assert.Equal({" 1:初一(1)王老师甲奖"}, f.JSJL.Lines.Where(Function(l) l <> ""))
+        End Using
     End Sub
 End Class
