@@ -149,6 +149,7 @@ Module Module1
                 If mybz = 3 Then
                     mybz = 0
                     mybz2 = mybz2 / 2
+                    If mybz2 = 0 Then mysocket.Dispose() : Return "0"
                 End If
                 mysocket.Send(encoder.GetBytes(Trim(Str(mybz2))))   '这个就是向服务器发信息 
                 Dim mystr2 As String = String.Empty
@@ -231,7 +232,7 @@ Module Module1
             End If
         Catch
 
-            mysocket.Shutdown(SocketShutdown.Both)
+            If mysocket.Connected Then mysocket.Shutdown(SocketShutdown.Both)
             mysocket.Dispose()
             mybz = mybz + 1
             GoTo 1111
@@ -308,6 +309,7 @@ Module Module1
                     If mybz = 3 Then
                         mybz = 0
                         mybz2 = mybz2 / 2
+                        If mybz2 = 0 Then mysocket.Dispose() : Return False
                     End If
                     mysocket.Send(encoder.GetBytes(Trim(Str(mybz2))))   '这个就是向服务器发信息 
                     Dim mystr2 As String = String.Empty
@@ -381,6 +383,7 @@ Module Module1
 
                     End If
                     mysocket.Dispose()
+                    mybz = mybz + 1
                     GoTo 1111
 
                 Else
@@ -389,9 +392,10 @@ Module Module1
                     mysocket.Dispose()
                 End If
             Catch
-                mysocket.Shutdown(SocketShutdown.Both)
+                If mysocket.Connected Then mysocket.Shutdown(SocketShutdown.Both)
 
                 mysocket.Dispose()
+                mybz = mybz + 1
                 GoTo 1111
             End Try
         End If
@@ -505,6 +509,7 @@ Module Module1
                     If mybz = 3 Then
                         mybz = 0
                         mybz2 = mybz2 / 2
+                        If mybz2 = 0 Then mysocket.Dispose() : Return New DataTable
                     End If
                     mysocket.Send(encoder.GetBytes(Trim(Str(mybz2))))   '这个就是向服务器发信息 
                     Dim mystr2 As String = String.Empty
@@ -590,7 +595,7 @@ Module Module1
                     Return Nothing
                 End If
             Catch
-                mysocket.Shutdown(SocketShutdown.Both)
+                If mysocket.Connected Then mysocket.Shutdown(SocketShutdown.Both)
 
                 mysocket.Dispose()
                 mybz = mybz + 1

@@ -89,6 +89,16 @@ Public Class ClientHandler2
                 Dim DATAMemoryStream = New MemoryStream()
                 DATAMemoryStream.Write(tempOBJ, 0, tempOBJ.Count)
                 DATAMemoryStream.Seek(0, SeekOrigin.Begin)
+                ' The client's schema gives its columns the XSD types; one that names a .NET type
+                ' (msdata:DataType/InstanceType) or loads another schema is refused before any row is read.
+                Dim typeCheck As Xml.XmlReader = Xml.XmlReader.Create(DATAMemoryStream)
+                Do While typeCheck.Read() AndAlso Not (typeCheck.Depth = 0 AndAlso typeCheck.NodeType = Xml.XmlNodeType.EndElement)
+                    If typeCheck.GetAttribute("DataType", "urn:schemas-microsoft-com:xml-msdata") IsNot Nothing OrElse typeCheck.GetAttribute("InstanceType", "urn:schemas-microsoft-com:xml-msdata") IsNot Nothing OrElse typeCheck.GetAttribute("schemaLocation") IsNot Nothing Then
+                        acceptSocket2.Send(encode.GetBytes("0"))
+                        GoTo CleanUp
+                    End If
+                Loop
+                DATAMemoryStream.Seek(0, SeekOrigin.Begin)
                 Dim ds_OBJDATA As New DataSet
                 ds_OBJDATA.ReadXml(DATAMemoryStream, XmlReadMode.ReadSchema)
                 DATAMemoryStream.Dispose()
@@ -109,7 +119,7 @@ CleanUp:
 
     Function READTABLE(ByVal OBJLOCASTR As String, ByVal MY_KIM_CONS_NAME As String) As DataTable  '获取表内容
         MYSDFZISE = TYPESDFSIZE(MY_KIM_CONS_NAME)
-        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
+        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Path.GetFileName(Trim(MY_KIM_CONS_NAME)) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
         Dim objTable As New DataTable
         Dim ada As New SqlCeDataAdapter
         Dim conn As New SqlCeConnection(connect_sdf)
@@ -131,7 +141,7 @@ CleanUp:
         Dim retcal As String = "0"
         If objdata.Rows.Count <> 0 Then
             MYSDFZISE = TYPESDFSIZE(dataname)
-            Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Trim(dataname) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
+            Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Path.GetFileName(Trim(dataname)) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
             Select Case objdata.TableName
 
                 Case "JSDANGAN"
@@ -189,7 +199,7 @@ CleanUp:
 
     Function INSERTTABLE(ByVal OBJLOCASTR As String, ByVal MY_KIM_CONS_NAME As String) As String   '是否更新成功
         MYSDFZISE = TYPESDFSIZE(MY_KIM_CONS_NAME)
-        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
+        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Path.GetFileName(Trim(MY_KIM_CONS_NAME)) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
         Dim con As New SqlCeConnection(connect_sdf)
         Dim comm As New SqlCeCommand(OBJLOCASTR, con)
         Try

@@ -87,6 +87,40 @@ Public Class ServerTests
         Assert.Equal("1", n.GetString(stored("SCHCOUN")))
     End Sub
 
+    ' A server that closes each connection at once: a read and a write try a few times and give up,
+    ' as they do when no server answers.
+    <Fact>
+    Public Sub ServerThatDropsTheConnectionIsGivenUp()
+        server.Close()
+        Dim accepted As Integer = 0
+        Dim listeners() As TcpListener = {New TcpListener(IPAddress.Loopback, Module1.TCPSERVERIPT), New TcpListener(IPAddress.Loopback, Module1.TCPSERVERIPT + 1)}
+        For Each listener As TcpListener In listeners
+            listener.Start()
+            Dim t As New Threading.Thread(Sub()
+                                              Try
+                                                  For i As Integer = 1 To 100
+                                                      listener.AcceptSocket().Close()
+                                                      Threading.Interlocked.Increment(accepted)
+                                                  Next
+                                              Catch ex As SocketException
+                                              End Try
+                                              listener.Stop()
+                                          End Sub)
+            t.IsBackground = True
+            t.Start()
+        Next
+        Dim table As DataTable = Nothing
+        Dim changed As Boolean = True
+        Dialogs.Answering(Sub()
+                              table = READTABLE("SELECT * FROM USEM", "")
+                              changed = INSERTTABLE("UPDATE USEM SET PASSE='1'", "")
+                          End Sub)
+        Array.ForEach(listeners, Sub(l) l.Stop())
+        Assert.Equal(0, table.Rows.Count)
+        Assert.False(changed)
+        Assert.InRange(accepted, 2, 20)
+    End Sub
+
     <Fact>
     Public Sub ClosingTheServerWindowStopsListening()
         server.Close()
