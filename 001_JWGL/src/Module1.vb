@@ -1231,31 +1231,31 @@ Module Module1
                 Try
                     If Not IsNothing(sheet.GetRow(i).GetCell(j)) Then
                         If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.String Then
-                            dtt(j) = sheet.GetRow(i).GetCell(j).StringCellValue
+                            dtt(j - cellcount) = sheet.GetRow(i).GetCell(j).StringCellValue
                         End If
                         If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Boolean Then
-                            dtt(j) = " "
+                            dtt(j - cellcount) = " "
                         End If
                         If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Formula Then
-                            dtt(j) = " "
+                            dtt(j - cellcount) = " "
                         End If
                         If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Error Then
-                            dtt(j) = " "
+                            dtt(j - cellcount) = " "
                         End If
                         If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Blank Then
-                            dtt(j) = " "
+                            dtt(j - cellcount) = " "
                         End If
                         If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Unknown Then
-                            dtt(j) = " "
+                            dtt(j - cellcount) = " "
                         End If
                         If sheet.GetRow(i).GetCell(j).CellType = NPOI.SS.UserModel.CellType.Numeric Then
-                            dtt(j) = CStr(sheet.GetRow(i).GetCell(j).NumericCellValue)
+                            dtt(j - cellcount) = CStr(sheet.GetRow(i).GetCell(j).NumericCellValue)
                         End If
                     Else
-                        dtt(j) = " "
+                        dtt(j - cellcount) = " "
                     End If
                 Catch ew As Exception
-                    dtt(j) = " "
+                    dtt(j - cellcount) = " "
                 End Try
             Next
             dt.Rows.Add(dtt)

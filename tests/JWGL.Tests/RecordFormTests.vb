@@ -152,17 +152,20 @@ Public Class RecordFormTests
 End Class
 
 Public Class ExcelImportTests
-    ' An absent cell (a student's missing score) stays in its own column.
-    <Fact>
-    Public Sub ImportKeepsValuesInTheirColumnsPastABlankCell()
+    ' An absent cell (a student's missing score) stays in its own column, also in a table that
+    ' begins in column B.
+    <Theory>
+    <InlineData(0)>
+    <InlineData(1)>
+    Public Sub ImportKeepsValuesInTheirColumnsPastABlankCell(ByVal first As Integer)
         Dim file As String = Path.Combine(Path.GetTempPath(), "jwgl-成绩.xls")
         Dim book As New HSSFWorkbook()
         Dim sheet As ISheet = book.CreateSheet("成绩")
         Dim header As IRow = sheet.CreateRow(0)
-        header.CreateCell(0).SetCellValue("姓名") : header.CreateCell(1).SetCellValue("语文")
-        header.CreateCell(2).SetCellValue("数学") : header.CreateCell(3).SetCellValue("英语")
+        header.CreateCell(first).SetCellValue("姓名") : header.CreateCell(first + 1).SetCellValue("语文")
+        header.CreateCell(first + 2).SetCellValue("数学") : header.CreateCell(first + 3).SetCellValue("英语")
         Dim row As IRow = sheet.CreateRow(1)
-        row.CreateCell(0).SetCellValue("张三") : row.CreateCell(2).SetCellValue(90) : row.CreateCell(3).SetCellValue(85)
+        row.CreateCell(first).SetCellValue("张三") : row.CreateCell(first + 2).SetCellValue(90) : row.CreateCell(first + 3).SetCellValue(85)
         Using fs As New FileStream(file, FileMode.Create)
             book.Write(fs)
         End Using
