@@ -58,7 +58,7 @@ Public Class ClientHandler
 
 
             Dim OBJLOCASTR As String = Mid(command1, 5, command1.Length - 4)
-            Dim KIM_CONS_NAME As String = Mid(command1, 1, 4)
+            Dim KIM_CONS_NAME As String = Path.GetFileName(Mid(command1, 1, 4))
 
             Dim sqldtadd As DataTable = READTABLE(OBJLOCASTR, KIM_CONS_NAME)
 
@@ -126,7 +126,7 @@ FailRequest:
         MYSDFZISE = TYPESDFSIZE(MY_KIM_CONS_NAME)
 
 
-        Dim MyConnString As String = "Data Source=" + Application.StartupPath + "\DATA\" + Path.GetFileName(Trim(MY_KIM_CONS_NAME)) + ".SDF" + ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" + MYSDFZISE
+        Dim MyConnString As String = "Data Source=" + Application.StartupPath + "\DATA\" + Trim(MY_KIM_CONS_NAME) + ".SDF" + ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" + MYSDFZISE
         Dim sdasdf As DataTable = New DataTable()
         Dim MyDataAddapters As SqlCeDataAdapter = New SqlCeDataAdapter()
         Dim mycland As New SqlCeConnection(MyConnString)

@@ -51,7 +51,7 @@ Public Class ClientHandler2
             buffer_Str3 = encode.GetString(s3.ToArray(), 0, s3.Count())
 
             Dim strMsg2 As String = Mid(buffer_Str3, 7, buffer_Str3.Length - 6)
-            Dim STRinseparatedby As String = Mid(buffer_Str3, 3, 4)
+            Dim STRinseparatedby As String = Path.GetFileName(Mid(buffer_Str3, 3, 4))
             Dim strFilename As String = Mid(buffer_Str3, 1, 2)
 
             acceptSocket2.Send(encode.GetBytes("发送数据1"))
@@ -119,7 +119,7 @@ CleanUp:
 
     Function READTABLE(ByVal OBJLOCASTR As String, ByVal MY_KIM_CONS_NAME As String) As DataTable  '获取表内容
         MYSDFZISE = TYPESDFSIZE(MY_KIM_CONS_NAME)
-        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Path.GetFileName(Trim(MY_KIM_CONS_NAME)) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
+        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
         Dim objTable As New DataTable
         Dim ada As New SqlCeDataAdapter
         Dim conn As New SqlCeConnection(connect_sdf)
@@ -141,7 +141,7 @@ CleanUp:
         Dim retcal As String = "0"
         If objdata.Rows.Count <> 0 Then
             MYSDFZISE = TYPESDFSIZE(dataname)
-            Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Path.GetFileName(Trim(dataname)) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
+            Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Trim(dataname) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
             Select Case objdata.TableName
 
                 Case "JSDANGAN"
@@ -199,7 +199,7 @@ CleanUp:
 
     Function INSERTTABLE(ByVal OBJLOCASTR As String, ByVal MY_KIM_CONS_NAME As String) As String   '是否更新成功
         MYSDFZISE = TYPESDFSIZE(MY_KIM_CONS_NAME)
-        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Path.GetFileName(Trim(MY_KIM_CONS_NAME)) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
+        Dim connect_sdf As String = "Data Source=" & Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF" & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;Max Database Size=" & MYSDFZISE
         Dim con As New SqlCeConnection(connect_sdf)
         Dim comm As New SqlCeCommand(OBJLOCASTR, con)
         Try

@@ -3,7 +3,7 @@ Module Module1
     Public MYSDFZISE As String = ""
 
     Public Function TYPESDFSIZE(ByVal MY_KIM_CONS_NAME As String) As Integer
-        Dim objsdflplilern As String = Application.StartupPath & "\DATA\" & IO.Path.GetFileName(Trim(MY_KIM_CONS_NAME)) & ".SDF"
+        Dim objsdflplilern As String = Application.StartupPath & "\DATA\" & Trim(MY_KIM_CONS_NAME) & ".SDF"
         Dim objlen As Integer = 0
         If IO.File.Exists(objsdflplilern) = True Then
             objlen = Int(FileLen(objsdflplilern) / 1024 / 1024)
